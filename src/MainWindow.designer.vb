@@ -1,0 +1,56 @@
+Partial Class MainWindow
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OpenFileDialog_DBFile As OpenFileDialog
+    Friend WithEvents StatusStrip_MainWindow As StatusStrip
+    Friend WithEvents TabControl_BTB As TabControl
+    Friend WithEvents TabPage_Bautagesberichte As TabPage
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents RadioButtonList_BTBFilterLMonth As RadioButton
+    Friend WithEvents RadioButtonList_BTBFilterAlle As RadioButton
+    Friend WithEvents RadioButtonList_BTBFilterLWeek As RadioButton
+    Friend WithEvents Label_ListBTBCountShow As Label
+    Friend WithEvents TabControl_BHA As TabControl
+    Friend WithEvents TabPage_BHAÜbersicht As TabPage
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label_ListBHACountShow As Label
+    Friend WithEvents FlowLayoutPanel_Calender As FlowLayoutPanel
+    Friend WithEvents ImageList_Menu As ImageList
+    Friend WithEvents ToolStripProgressBar_Main As ToolStripProgressBar
+    Friend WithEvents DataGridView_BTB As DataGridView
+    Friend WithEvents DataGridView_BHA As DataGridView
+    Friend WithEvents DataGridViewImageColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents SaveFileDialog_CSV As SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents SaveFileDialogMDB As SaveFileDialog
+    Friend WithEvents ToolStripStatusLabel_DBFile As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel_ProjektName As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel_Dongle As ToolStripStatusLabel
+    Friend WithEvents TabControl_Menu As TabControl
+    Friend WithEvents TabPage_MenuProject As TabPage
+    Friend WithEvents Button_Menu_Exit As Button
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Button_MenuOpenProject As Button
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Button_MenuNeuProject As Button
+    Friend WithEvents TabPage_MenuBTB As TabPage
+    Friend WithEvents Button_MenuImportListFotoBTB As Button
+    Friend WithEvents Panel25 As Panel
+    Friend WithEvents Button_MenuDruckenBTB As Button
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents Button_MenuSperrenBTB As Button
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents Button_MenüLöschenBTB As Button
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents Button_MenuÄndernBTB As Button
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Button_MenuNeuBTB As Button
+    Friend WithEvents TabPage_MenuBHA As TabPage
+    Friend WithEvents Button_BHAExportBauSim As Button
+    Friend WithEvents Panel21 As Panel
+    Friend WithEvents GroupBox_BHA_Ansicht As GroupBox
+    Friend WithEvents CheckedListBox_BHATypes As CheckedListBox
+    Friend WithEvents CheckBox_BHAUnvollständig As CheckBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class dlg_BAPEditor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel9 As Panel
+    Friend WithEvents StatusStrip_Status As StatusStrip
+    Friend WithEvents ToolStripStatusLabel_Progress As ToolStripStatusLabel
+    Friend WithEvents ToolStripProgressBar_Progress As ToolStripProgressBar
+    Friend WithEvents ToolStripStatusLabel6 As ToolStripStatusLabel
+    Friend WithEvents Panel_DGV As Panel
+    Friend WithEvents DataGridView_EditBAP As DataGridView
+    Friend WithEvents Splitter2 As Splitter
+    Friend WithEvents Chart_BAP As DataVisualization.Charting.Chart
+    Friend WithEvents Timer_EditBAP As Timer
+    Friend WithEvents OpenFileDialog_MSP As OpenFileDialog
+    Friend WithEvents TabControl_Menu As TabControl
+    Friend WithEvents TabPage_Vrg As TabPage
+    Friend WithEvents TabPage_BAP As TabPage
+    Friend WithEvents Button_NewSubLevelVorgang As Button
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Button_NewLevelVorgang As Button
+    Friend WithEvents Button_VorgangDelete As Button
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents Button_VorgangMoveDown As Button
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents Button_VorgangMoveUp As Button
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents Button_VorgangLevelDown As Button
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Button_VorgangLevelUp As Button
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents Button_ImportFromMSP As Button
+    Friend WithEvents Panel13 As Panel
+    Friend WithEvents Button_BAPKalender As Button
+    Friend WithEvents RadioButton_CalcBAPAktiv As RadioButton
+    Friend WithEvents Button_Close As Button
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents Button_EditBAPSaveBAP As Button
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents RadioButton_BAPSHowAnfangEnde As RadioButton
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents RadioButton_BAPShowName As RadioButton
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents Button_BAPExpand As Button
+    Friend WithEvents Panel14 As Panel
+    Friend WithEvents Button_BAPCollapse As Button
+    Friend WithEvents TreeView_EditBAP As TreeView
+    Friend WithEvents Panel15 As Panel
+    Friend WithEvents ComboBox_Kalender As ComboBox
+    Friend WithEvents Column_Name As DataGridViewTextBoxColumn
+    Friend WithEvents Column_Nr As DataGridViewTextBoxColumn
+    Friend WithEvents Column_UID As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,4 @@
+Partial Class dlg_BTB
+    Inherits System.Windows.Forms.Form
+
+End Class

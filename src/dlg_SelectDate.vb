@@ -1,0 +1,24 @@
+Public Class dlg_SelectDate
+
+    ''' <summary>
+    ''' Uses the default form instance, so the last selection carries over between calls.
+    ''' </summary>
+    Public Shared Function Init() As DateTime
+        dlg_SelectDate.MonthCalendar1.TodayDate = Now
+
+        dlg_SelectDate.ShowDialog()
+
+        ' Only Button_Apply sets OK; Schließen and the title-bar close return MinValue.
+        If dlg_SelectDate.DialogResult = DialogResult.OK Then
+            Return dlg_SelectDate.MonthCalendar1.SelectionStart
+        Else
+            Return DateTime.MinValue
+        End If
+
+    End Function
+
+
+    Private Sub dlg_SelectDate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class

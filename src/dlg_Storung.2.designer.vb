@@ -1,0 +1,63 @@
+Partial Class dlg_Storung
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox_BHA_Urs_Plan_Grund_txt As System.Windows.Forms.TextBox
+    Friend WithEvents CheckedListBox_BHA_Urs_Plan_Grund_list As System.Windows.Forms.CheckedListBox
+    Friend WithEvents TabPage_BHA_Urs_Anordnung As System.Windows.Forms.TabPage
+    Friend WithEvents Panel_BHAAnordnung As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox_BHA_Urs_Anord_memo As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckedListBox_BHA_Urs_Anord_Art_list As System.Windows.Forms.CheckedListBox
+    Friend WithEvents CheckedList_BHA_Box_Urs_Anord_Verus_list As System.Windows.Forms.CheckedListBox
+    Friend WithEvents TextBox_BHA_Urs_Anord_Verurs_txt As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBox_BHA_Urs_Anord_Grund_txt As System.Windows.Forms.TextBox
+    Friend WithEvents CheckedListBox_BHA_Urs_Anord_Grund_list As System.Windows.Forms.CheckedListBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Panel_BHA_Allgemein As System.Windows.Forms.Panel
+    Friend WithEvents Panel_BHA_Allg As System.Windows.Forms.Panel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label_BHANr As System.Windows.Forms.Label
+    Friend WithEvents TextBox_BHAOrt As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_BHATitel As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents MaskedTextBox_BHAAbmeldung As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBox_BHAVon As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBox_BHABis As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBox_BHADatum As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ComboBox_BHABearbeiter As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_BHATyp As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip_BHA As System.Windows.Forms.MenuStrip
+    Friend WithEvents Panel_BHAÜbersicht As System.Windows.Forms.Panel
+    Friend WithEvents TabControl_BHA As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_BHA As System.Windows.Forms.TabPage
+    Friend WithEvents ImageList_Check As System.Windows.Forms.ImageList
+    Friend WithEvents ListView_BTB_Ress_Verfügbar As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader47 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader38 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader39 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Panel_BHA_BTB_Time As System.Windows.Forms.Panel
+    Friend WithEvents ListView_BTB As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader29 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NothingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip_BHACountRess As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents OpenFileDialog_Fotos As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ContextMenuStrip_TreeView As System.Windows.Forms.ContextMenuStrip
+
+    Friend WithEvents ToolStripMenuItem_Expand As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_Collapse As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem_AlleMarkieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_KeineMarkieren As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridView_FotoBTB As System.Windows.Forms.DataGridView
+End Class
