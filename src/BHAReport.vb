@@ -10,6 +10,34 @@ Public Class BHAReport
     Public Shared BHAToPrint As CentralDataStore.BehinderungenBasisStruktur
     Public Shared DemoText As String
 
+    ''' <summary>
+    ''' Writes one obstruction into a new document, saves it as PDF in DirPathPDF and returns the file
+    ''' name without the folder, which the batch print records as the obstruction's print name.
+    ''' </summary>
+    Public Shared Function Init(BHA As CentralDataStore.BehinderungenBasisStruktur, DirPathPDF As String) As String
+        BHAToPrint = BHA
+        DemoText = CentralDataStore.SoftwareStatus.DemoText & ""
+
+        Dim WordApp As New Word.Application
+        BHARpt = WordApp.Documents.Add()
+        ' Each section checks its own flags and print options.
+        BHAReport.Header(BHARpt)
+        BHAReport.UrsachenWitterung(BHARpt)
+        BHAReport.UrsachenVorleistungen(BHARpt)
+        BHAReport.UrsachenPlanung(BHARpt)
+        BHAReport.UrsachenAnordnung(BHARpt)
+        BHAReport.Auswirkungen(BHARpt)
+        BHAReport.Ressourcen(BHARpt)
+        BHAReport.Fotos(BHARpt)
+        BHAReport.Footer(BHARpt)
+
+        Dim PDFName As String = "BHA_" & BHAToPrint.LfdNr.ToString("0000") & "_" & BHAToPrint.Datum.ToString("yyyy-MM-dd") & ".pdf"
+        BHARpt.SaveAs2(IO.Path.Combine(DirPathPDF, PDFName), WdSaveFormat.wdFormatPDF)
+        BHARpt.Close()
+        WordApp.Quit()
+        Return PDFName
+    End Function
+
 
     ''' <summary>
     ''' This appends the photo section only when there are photos and photo printing is on: a
@@ -751,8 +779,10 @@ Public Class BHAReport
             Dim p As Word.Paragraph
             ' The logo goes through a temporary file for every section, so each primary header
             ' gets its own copy.
-            il.AddPicture(CentralOperations.SaveTempPictureFile(CentralDataStore.ProjectData.Logo, False))
-            CentralOperations.SaveTempPictureFile(Nothing, True)
+            If CentralDataStore.ProjectData.Logo IsNot Nothing Then
+                il.AddPicture(CentralOperations.SaveTempPictureFile(CentralDataStore.ProjectData.Logo, False))
+                CentralOperations.SaveTempPictureFile(Nothing, True)
+            End If
             headerRange.Paragraphs(1).Alignment = WdParagraphAlignment.wdAlignParagraphRight
             headerRange.InsertParagraphAfter()
             'Text 

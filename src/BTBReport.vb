@@ -19,6 +19,59 @@ Public Class BTBReport
     Public Shared LV_Lst As System.Windows.Forms.ListView
     Public Shared LV_Remarks As System.Windows.Forms.ListView
 
+    'Init
+    '---------
+    ''' <summary>
+    ''' Writes the report of one day into a new document, saves it as PDF in DirPathPDF and returns the
+    ''' file name without the folder, which dlg_StapelDruck records as the report's print name.
+    ''' </summary>
+    Public Shared Function Init(BTB As CentralDataStore.BautagesberichtStruktur, DirPathPDF As String) As String
+        BTBToPrint = BTB
+        DemoText = CentralDataStore.SoftwareStatus.DemoText & ""
+        LV_Pers = New System.Windows.Forms.ListView
+        LV_Ger = New System.Windows.Forms.ListView
+        LV_Lst = New System.Windows.Forms.ListView
+        LV_Remarks = New System.Windows.Forms.ListView
+        CreatePersListView(BTBToPrint)
+        CreateGerListView(BTBToPrint)
+
+        Dim WordApp As New Microsoft.Office.Interop.Word.Application
+        BTBRpt = WordApp.Documents.Add()
+        BTBReport.Header(BTBRpt)
+        BTBReport.Weather(BTBRpt)
+        If OptionsBTB.PrintBTB.Personal = True Then BTBReport.Personal(BTBRpt)
+        If OptionsBTB.PrintBTB.Gerate = True Then BTBReport.Gerate(BTBRpt)
+        If OptionsBTB.PrintBTB.Bauleistung = True Then
+            CreateLstListView(BTBToPrint, True)
+            BTBReport.Vertragsleistungen(BTBRpt)
+            CreateLstListView(BTBToPrint, False)
+            BTBReport.Nachtragsleistungen(BTBRpt)
+        End If
+        If OptionsBTB.PrintBTB.Remarks = True Then BTBReport.Remarks(BTBRpt)
+        If OptionsBTB.PrintBTB.BHA = True Then BTBReport.BHA(BTBRpt)
+        ' Fotos checks its print option itself.
+        BTBReport.Fotos(BTBRpt)
+        BTBReport.Unterschriften(BTBRpt)
+        BTBReport.Footer(BTBRpt)
+
+        Dim PDFName As String = "BTB_" & BTBToPrint.Nr.ToString("0000") & "_" & BTBToPrint.Datum.ToString("yyyy-MM-dd") & ".pdf"
+        BTBRpt.SaveAs2(IO.Path.Combine(DirPathPDF, PDFName), Microsoft.Office.Interop.Word.WdSaveFormat.wdFormatPDF)
+        BTBRpt.Close()
+        WordApp.Quit()
+        Return PDFName
+    End Function
+
+    ''' <summary>
+    ''' Mono's RichTextBox reads RTF as ASCII and drops cell borders: other characters are written as
+    ''' \uN? escapes and each \cell gets a tab before it, so the copied text keeps umlauts and columns.
+    ''' </summary>
+    Public Shared Function RtfForRichTextBox(Rtf As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each ch As Char In Rtf
+            If ch > ChrW(127) Then sb.Append("\u" & AscW(ch).ToString & "?") Else sb.Append(ch)
+        Next
+        Return System.Text.RegularExpressions.Regex.Replace(sb.ToString, "\\cell(?![a-z])", "\tab\cell")
+    End Function
 
     'Unterschriften
     '---------
@@ -560,7 +613,7 @@ Public Class BTBReport
             ' The RTF goes through a RichTextBox and the clipboard so that Word turns it into a
             ' real table. This replaces whatever was on the clipboard. With no groups nothing is
             ' pasted, and only the heading and rule appear.
-            RTF.SelectedRtf = RTFCode.ToString()
+            RTF.SelectedRtf = BTBReport.RtfForRichTextBox(RTFCode.ToString())
             RTF.SelectAll()
             RTF.Copy()
             Rpt.Paragraphs.Item(Rpt.Paragraphs.Count).Range.Paste()
@@ -746,7 +799,7 @@ Public Class BTBReport
 
         ' Unlike the services table, this is pasted even with no items, so the header row always
         ' appears.
-        RTF.SelectedRtf = RTFCode.ToString()
+        RTF.SelectedRtf = BTBReport.RtfForRichTextBox(RTFCode.ToString())
 
         RTF.SelectAll()
         RTF.Copy()

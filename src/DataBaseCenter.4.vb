@@ -63,7 +63,7 @@ Partial Public Class DataBaseCenter
                     ReDim BTB(anz).BAP.Vorgange(UBound(bap) + 1)
                     If BTB(anz).BAPVorgang <> "" Then
                         For iz = 0 To UBound(bap)
-                            Dim Index As Integer = Array.FindIndex(Bauablauf.Vorgange, Function(x As CentralDataStore.BauablaufVorgangeStruktur) x.ID = bap(iz))
+                            Dim Index As Integer = Array.FindIndex(Bauablauf.Vorgange, Function(x As CentralDataStore.BauablaufVorgangeStruktur) x.UID = bap(iz))
                             ' An ID with no match in Bauablauf.Vorgange leaves its slot at the
                             ' default value, so AnzahlVorgange can exceed the number of filled
                             ' slots.

@@ -19,7 +19,7 @@ Partial Public Class DataBaseCenter
             Dim BTBNr = BTBList.Item(i)
             ' With Option Strict Off the string "-1" is converted to the Integer -1.
             Dim index As Integer = "-1"
-            index = Array.FindIndex(Bautagesberichte.BTB, Function(x) x.BTBNr = BTBNr)
+            index = Array.FindIndex(Bautagesberichte.BTB, Function(x) x.ID = BTBNr)
             If index <> -1 Then
                 RetVal.BTB(i + 1) = Bautagesberichte.BTB(index)
                 ReDim RetVal.BTB(i + 1).Personal(1000)
@@ -73,7 +73,7 @@ Partial Public Class DataBaseCenter
             If Not DBNull.Value.Equals(RowStg.Item("ml")) Then
                 dblMix = RowStg.Item("ml")
             End If
-            Dim intBTBIndex = Array.FindIndex(Bautagesberichte.BTB, Function(x) x.BTBNr = BTBNr)
+            Dim intBTBIndex = Array.FindIndex(Bautagesberichte.BTB, Function(x) x.ID = BTBNr)
             intLstIndex = Array.FindIndex(Bautagesberichte.BTB(intBTBIndex).Bauleistung, Function(x) x.id = intId)
             ' Work items missing from the in-memory report are skipped and take no slot.
             If intLstIndex <> -1 Then

@@ -265,7 +265,7 @@ Partial Public Class DataBaseCenter
 
             cc = -1
 
-            cc = Array.FindIndex(OptionsBTB.RemarksIntern.RemarksList, Function(p) p.RefKat = ret.Remarks(pp).RefKat)
+            cc = Array.FindIndex(OptionsBTB.RemarksIntern.RemarksList, Function(p) p.ID = ret.Remarks(pp).RefKat)
             If cc <> -1 Then
                 ' Any single remark whose category text is exactly "Störung" or "Behinderung" sets
                 ' the flag. The Or keeps it set for the remaining remarks.

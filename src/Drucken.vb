@@ -48,6 +48,27 @@ Public Class RemarksReport
     Public Shared DemoText As String
     Public Shared TableDGV As DataGridView
 
+    ''' <summary>
+    ''' Prints the entries as the grid shows them: saves the list as PDF beside the project file, says
+    ''' where and returns its path.
+    ''' </summary>
+    Public Shared Function Init(dgv As DataGridView) As String
+        TableDGV = dgv
+        DemoText = CentralDataStore.SoftwareStatus.DemoText & ""
+
+        Dim WordApp As New Word.Application
+        Rpt = WordApp.Documents.Add()
+        RemarksReport.Header(Rpt)
+        RemarksReport.Tabelle(Rpt)
+        RemarksReport.Footer(Rpt)
+
+        Dim PDFPath As String = CentralOperations.SaveTempReportFile(Rpt, IO.Path.DirectorySeparatorChar & "Eintraege.pdf")
+        Rpt.Close()
+        WordApp.Quit()
+        MessageBox.Show("Bericht wurde unter" & vbNewLine & vbNewLine & PDFPath & vbNewLine & vbNewLine & "gespeichert!", "Bericht gespeichert.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        Return PDFPath
+    End Function
+
     Public Shared Sub Tabelle(ByVal Rpt As Word.Document)
         Dim sb As New StringBuilder
         Dim rtb As New RichTextBox
@@ -96,7 +117,7 @@ Public Class RemarksReport
         sb.Append("}")
         ' The RichTextBox turns the RTF into a table. Copy then replaces the clipboard contents,
         ' and the table is pasted into the last paragraph of the document.
-        rtb.SelectedRtf = sb.ToString()
+        rtb.SelectedRtf = BTBReport.RtfForRichTextBox(sb.ToString())
 
         rtb.SelectAll()
         rtb.Copy()

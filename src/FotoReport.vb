@@ -11,6 +11,37 @@ Public Class FotoReport
     Public Shared MaxDatum As Date
     Public Shared DemoText As String
 
+    ''' <summary>
+    ''' Prints the rows the evaluation shows (its filter and sort) whose "Drucken" is ticked: saves the
+    ''' photo documentation as PDF beside the project file, says where and returns its path.
+    ''' </summary>
+    Public Shared Function Init(FotoTable As DataTable) As String
+        FotosToPrint = FotoTable.DefaultView.ToTable()
+        DemoText = CentralDataStore.SoftwareStatus.DemoText & ""
+        ' The date range of the printed photos goes into the header.
+        CountPics = 0
+        For Each Row As DataRow In FotosToPrint.Rows
+            If Row.Item("Drucken") = True Then
+                CountPics += 1
+                If CountPics = 1 Or Row.Item("Datum") < MinDatum Then MinDatum = Row.Item("Datum")
+                If CountPics = 1 Or Row.Item("Datum") > MaxDatum Then MaxDatum = Row.Item("Datum")
+            End If
+        Next
+        ProgressWindow.ProgressBarSettings(True, CountPics, "Erstelle Bericht...", dlg_AuswBilder.StatusStrip_Status, dlg_AuswBilder.ToolStripProgressBar_Progress, dlg_AuswBilder.ToolStripStatusLabel_Progress)
+
+        Dim WordApp As New Word.Application
+        FotoRpt = WordApp.Documents.Add()
+        FotoReport.Header(FotoRpt)
+        FotoReport.Fotos(FotoRpt)
+        FotoReport.Footer(FotoRpt)
+
+        Dim PDFPath As String = CentralOperations.SaveTempReportFile(FotoRpt, IO.Path.DirectorySeparatorChar & "Fotodokumentation.pdf")
+        FotoRpt.Close()
+        WordApp.Quit()
+        MessageBox.Show("Bericht wurde unter" & vbNewLine & vbNewLine & PDFPath & vbNewLine & vbNewLine & "gespeichert!", "Bericht gespeichert.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        Return PDFPath
+    End Function
+
     Public Shared Sub Fotos(ByVal FotoRpt As Word.Document)
 
         ' Adds a trailing empty paragraph so the font settings below and the first photo table

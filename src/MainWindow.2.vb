@@ -11,18 +11,18 @@ Partial Public Class MainWindow
     ''' </summary>
     Private Sub StartProject()
         'Anzeige Öffne Projekt und Anpassung StatusBar
-        ProgressBarSettings(True, 4, "Öffne Projekt...", StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main)
+        ProgressWindow.ProgressBarSettings(True, 4, "Öffne Projekt...", StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main)
 
         ' If the connection fails, nothing below runs: project data, tables, calendar and menus
         ' stay as they were.
         If SetDBConnection(OpenFileDialog_DBFile.FileName) Then
-            ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
 
             ProjectData.FilePath = OpenFileDialog_DBFile.FileName
             ProjectData.FileName = IO.Path.GetFileName(OpenFileDialog_DBFile.FileName)
 
             LoadProjectOptions()
-            ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
 
             ToolStripStatusLabel_DBFile.Text = ProjectData.FilePath & "\" & ProjectData.FileName
             If ProjectData.ProjectName IsNot Nothing Then
@@ -36,10 +36,10 @@ Partial Public Class MainWindow
             End If
 
             LoadBTBOptions()
-            ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
 
             LoadRessources()
-            ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
 
             LoadBauablaufplan()
 
@@ -98,7 +98,7 @@ Partial Public Class MainWindow
             SetSelectionInBTBTable(Bautagesberichte.BTB(Bautagesberichte.AnzahlBTB).ID, Nothing)
             SetDateInBTBCalender(Bautagesberichte.BTB(Bautagesberichte.AnzahlBTB).Datum)
         Else
-            ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
             MessageBox.Show("Die Datei " & OpenFileDialog_DBFile.FileName & " kann nicht gefunden werden!" & vbCrLf &
                             "Öffnen Sie das Projekt neu.", "Project kann nicht geladen werden!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
@@ -218,7 +218,7 @@ Partial Public Class MainWindow
         End If
 
         'Statusbar Aktualisieren
-        ProgressBarSettings(True, BTBList.AnzahlBTB, "Erstelle Bautagebücherliste...", StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main)
+        ProgressWindow.ProgressBarSettings(True, BTBList.AnzahlBTB, "Erstelle Bautagebücherliste...", StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main)
 
         'Aktuallisiere Object_ListDaten
         Dim myFRows As Integer = 0
@@ -342,7 +342,7 @@ Partial Public Class MainWindow
                 End If
             End If
             ' Runs for every report, filtered or not, so the bar reaches AnzahlBTB.
-            ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
         Next
 
         'Aktualisiere Label_ListBTBCountShow

@@ -116,7 +116,7 @@ Partial Public Class MainWindow
     End Sub
 
     Private Sub Button_Ausw_BAP_Click(sender As Object, e As EventArgs) Handles Button_Ausw_BAP.Click
-        dlg_BAPEditor.Init()
+        dlg_BAP.Init(Bautagesberichte, Behinderungen)
     End Sub
 
     ''' <summary>
@@ -133,10 +133,10 @@ Partial Public Class MainWindow
         ' Header of the export file; its column order must match the row built below, where lst
         ' and ml are always written as 0.
         Dim TextStr As String = "ref;name;von;bis;typ;bem;lst;ml;storid"
-        Call ProgressBarSettings(True, Behinderungen.AnzahlBehinderungen, "Exportiere Störungen...", StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main)
+        Call ProgressWindow.ProgressBarSettings(True, Behinderungen.AnzahlBehinderungen, "Exportiere Störungen...", StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main)
         ' Disruptions are indexed from 1; with none, the file holds only the header line.
         For id As Integer = 1 To Behinderungen.AnzahlBehinderungen
-            Call ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
+            Call ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
             Dim vartyp As String = Behinderungen.BehinderungenDaten(id).Typ
             ' Every type other than "Behinderung" is exported as "Leistungsänderung".
             If vartyp = "Behinderung" Then

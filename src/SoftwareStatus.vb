@@ -7,7 +7,7 @@ Public Class SoftwareStatus
     Public Shared Sub SetStatus()
 
         ' Get the global static object that keeps the status variables for the software
-        With CentralDataStore.SoftwareStatus
+        With New CentralDataStore.SoftwareStatus
 
             ' Set status of the software
             ' Run

@@ -807,11 +807,11 @@ Public Class dlg_AuswBauleistung
             ProgressWindow.ProgressBarRun(1, Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress, "Daten zusammenstellen...(" & i.ToString & "/" & (Me.DataGridView_Abschnitte.Rows.Count - 1).ToString & ")")
 
             'test cancel
-            If i > 15 And SoftwareStatus.DemoRun Then
+            If i > 15 And CentralDataStore.SoftwareStatus.DemoRun Then
                 ' In demo mode the export stops after row index 16, i.e. 17 rows, and appends the
                 ' demo text.
                 ProgressWindow.AbbortBarRun(Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
-                TextCSV += vbCrLf & SoftwareStatus.DemoText
+                TextCSV += vbCrLf & CentralDataStore.SoftwareStatus.DemoText
                 Exit For
             End If
 

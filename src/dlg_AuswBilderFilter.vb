@@ -101,11 +101,11 @@ Public Class dlg_AuswBilderFilter
 
         ' The progress maximum is one step per report plus one per disruption, matching the two
         ' loops below.
-        ProgressBarSettings(True, Bautagesberichte.AnzahlBTB + Behinderungen.AnzahlBehinderungen, "Lade Eigenschaften...", StatusStrip_Lst, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarSettings(True, Bautagesberichte.AnzahlBTB + Behinderungen.AnzahlBehinderungen, "Lade Eigenschaften...", StatusStrip_Lst, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
 
         TreeView_Lst.Nodes.Clear()
         For i = 1 To Bautagesberichte.AnzahlBTB
-            ProgressBarRun(1, StatusStrip_Lst, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_Lst, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
             ' Only reports inside the picker bounds, which come from the filter's date limits, are
             ' scanned.
             If Bautagesberichte.BTB(i).Datum >= MinDate And Bautagesberichte.BTB(i).Datum <= MaxDate Then
@@ -135,7 +135,7 @@ Public Class dlg_AuswBilderFilter
 
         TreeView_BHA.Nodes.Clear()
         For i = 1 To Behinderungen.AnzahlBehinderungen
-            ProgressBarRun(1, StatusStrip_Lst, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_Lst, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
 
             ' Only disruptions that have photos are offered.
             If Behinderungen.BehinderungenDaten(i).FotosCount > 0 Then

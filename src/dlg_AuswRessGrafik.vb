@@ -25,22 +25,22 @@ Public Class dlg_AuswRessGrafik
         ' Schritt 1 - Einzeldaten darstellen
 
         ' Tabelle nach Ressource sortieren
-        ProgressBarSettings(True, 2, "Daten sortieren...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
-        ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+        ProgressWindow.ProgressBarSettings(True, 2, "Daten sortieren...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
 
         ' Liste nach Ressource sortieren
         RessTable.Sort(RessTable.Columns("RessID"), System.ComponentModel.ListSortDirection.Ascending)
-        ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+        ProgressWindow.ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
 
         ' Grafik löschen
         Chart_Ress.Series.Clear()
 
 
         ' Einträge in Diagrammserie übernehmen
-        ProgressBarSettings(True, RessTable.Rows.Count - 1, "Lade Einzeldaten...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarSettings(True, RessTable.Rows.Count - 1, "Lade Einzeldaten...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
         LastName = ""
         For i = 0 To RessTable.Rows.Count - 1
-            ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
             ' Wert in Tabelle aufsuchen
             Dim Value_D As Date = CDate(RessTable.Rows(i).Cells("Datum").Value)
             Dim Value_A As Integer = CInt(RessTable.Rows(i).Cells("Anzahl").Value)
@@ -72,20 +72,20 @@ Public Class dlg_AuswRessGrafik
         ' Schritt 2 - Kumulierte Daten darstellen
 
         ' Tabelle nach Datum sortieren
-        ProgressBarSettings(True, 2, "Daten sortieren...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
-        ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+        ProgressWindow.ProgressBarSettings(True, 2, "Daten sortieren...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
 
         ' Liste nach Datum sortieren
         RessTable.Sort(RessTable.Columns("Datum"), System.ComponentModel.ListSortDirection.Ascending)
-        ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+        ProgressWindow.ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
 
 
         ' Kumulierte Daten aufbereiten
         LastDate = CDate("01.01.1900")
         CumSum = 0
-        ProgressBarSettings(True, RessTable.Rows.Count - 1, "Lade Summendaten...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarSettings(True, RessTable.Rows.Count - 1, "Lade Summendaten...", StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
         For i = 0 To RessTable.Rows.Count - 1
-            ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
+            ProgressWindow.ProgressBarRun(1, StatusStrip_Ress, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress, "")
             ' Wert in Tabelle aufsuchen
             Dim Value_D As Date = CDate(RessTable.Rows(i).Cells("Datum").Value)
             Dim Value_A As Int32 = CInt(RessTable.Rows(i).Cells("Anzahl").Value)

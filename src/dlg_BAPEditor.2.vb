@@ -59,7 +59,7 @@ Partial Public Class dlg_BAPEditor
         Me.ComboBox_ShownCalender.Items.Clear()
         ' Calendars are indexed from 1 to AnzahlKalender.
         For iLauf As Integer = 1 To Me.BAPEdit.AnzahlKalender
-            Me.ComboBox_ShownCalender.Items.Add(Me.BAPEdit.Kalender.Item(iLauf).Name)
+            Me.ComboBox_ShownCalender.Items.Add(Me.BAPEdit.Kalender(iLauf).Name)
         Next
         ' With no calendars, the combo text is left as it was.
         If Me.ComboBox_ShownCalender.Items.Count > 0 Then Me.ComboBox_ShownCalender.Text = Me.ComboBox_ShownCalender.Items.Item(0).ToString

@@ -10,20 +10,20 @@ Partial Public Class dlg_BAPEditor
         Dim tmpPSPNr() As String
         Dim KalName As String
 
-        ProgressBarSettings(True, 2, "Öffne MS-Projectdatei...", Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
-        ProgressBarRun(1, Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarSettings(True, 2, "Öffne MS-Projectdatei...", Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarRun(1, Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
 
         'Neue MSProject-Applikation öffnen
         MSPApp = New Microsoft.Office.Interop.MSProject.Application
         MSPApp.FileOpenEx(Me.OpenFileDialog_MSP.FileName)
 
-        ProgressBarRun(1, Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
+        ProgressWindow.ProgressBarRun(1, Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
 
         TmpBAP = New CentralDataStore.BauablaufplanStruktur
         With TmpBAP
 
             .AnzahlVorgange = 0
-            ProgressBarSettings(True, MSPApp.ActiveProject.Tasks.Count, "Lese MS-Projectdatei...", StatusStrip_Status, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
+            ProgressWindow.ProgressBarSettings(True, MSPApp.ActiveProject.Tasks.Count, "Lese MS-Projectdatei...", StatusStrip_Status, ToolStripProgressBar_Progress, ToolStripStatusLabel_Progress)
             For Each Task In MSPApp.ActiveProject.Tasks
                 ' Blank rows in a Project file show up as Nothing in Tasks. They still advance the
                 ' progress bar below but do not use an index.
@@ -114,7 +114,7 @@ Partial Public Class dlg_BAPEditor
                     .Vorgange(.AnzahlVorgange).KalenderName = KalName
                     .Vorgange(.AnzahlVorgange).KalenderUID = -1
                 End If
-                ProgressBarRun(1, Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
+                ProgressWindow.ProgressBarRun(1, Me.StatusStrip_Status, Me.ToolStripProgressBar_Progress, Me.ToolStripStatusLabel_Progress)
                 ' DoEvents lets the status strip repaint during the long COM loop. Other UI events
                 ' can run while the import is in progress.
                 My.Application.DoEvents()

@@ -14,10 +14,10 @@ Partial Public Class dlg_BTB
         If Not Label_BHANr.Text = "Neu" Then
             With ListView_Behinderungen
                 Dim ID As Integer = .SelectedItems(0).Tag
-                Dim Index As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = ID)
+                Dim Index As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = ID)
                 _BHA.ID = ID
-                _BHA.Nr = BehinderungenDaten(Index).Nr
-                _BHA.LfdNr = BehinderungenDaten(Index).LfdNr
+                _BHA.Nr = BB.BehinderungenDaten(Index).Nr
+                _BHA.LfdNr = BB.BehinderungenDaten(Index).LfdNr
             End With
         Else
             _BHA.ID = -1
@@ -138,14 +138,14 @@ Partial Public Class dlg_BTB
             If ListView_Behinderungen.Items(index).Checked Then
                 Dim BHAID As Integer = ListView_Behinderungen.Items(index).Tag
                 Dim BTBID As Integer = BTB.ID
-                Dim BHAIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = BHAID)
-                Dim BHANummer As Integer = BehinderungenDaten(BHAIndex).Nr
-                Dim BHABez As String = BehinderungenDaten(BHAIndex).BezKurz
+                Dim BHAIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = BHAID)
+                Dim BHANummer As Integer = BB.BehinderungenDaten(BHAIndex).Nr
+                Dim BHABez As String = BB.BehinderungenDaten(BHAIndex).BezKurz
                 Dim BHATitel As String = BHANummer.ToString & " " & BHABez
-                Dim booBTBVorhanden As Boolean = Array.FindIndex(BehinderungenDaten(BHAIndex).BTB, Function(f) f.Datum = BTB.Datum) > 0
+                Dim booBTBVorhanden As Boolean = Array.FindIndex(BB.BehinderungenDaten(BHAIndex).BTB, Function(f) f.Datum = BTB.Datum) > 0
                 ' The check Ende <> Nothing keeps an unset end from counting as finished.
-                Dim booAbmeldung As Boolean = BehinderungenDaten(BHAIndex).Ende < BTB.Datum And BehinderungenDaten(BHAIndex).Ende <> Nothing
-                Dim booNoZeiten As Boolean = BehinderungenDaten(BHAIndex).Anfang = Nothing And BehinderungenDaten(BHAIndex).Ende = Nothing
+                Dim booAbmeldung As Boolean = BB.BehinderungenDaten(BHAIndex).Ende < BTB.Datum And BB.BehinderungenDaten(BHAIndex).Ende <> Nothing
+                Dim booNoZeiten As Boolean = BB.BehinderungenDaten(BHAIndex).Anfang = Nothing And BB.BehinderungenDaten(BHAIndex).Ende = Nothing
                 If Not booBTBVorhanden And Not booAbmeldung And Not booNoZeiten Then
                     SaveOrRemoveBTBBHALink(BTBID, BHANummer, True, -1)
                     Dim BTBStruktur As BautagesberichteStruktur
@@ -153,10 +153,10 @@ Partial Public Class dlg_BTB
                     ' After the link is saved, the report list for this obstruction is read again.
                     ' ReDim Preserve then cuts it to upper bound AnzahlBTB, so 3 reports leave
                     ' indices 0 to 3.
-                    BTBStruktur = GetBTBsForBHA(BehinderungenDaten(BHAIndex).Nr)
-                    BehinderungenDaten(BHAIndex).BTB = BTBStruktur.BTB
-                    ReDim Preserve BehinderungenDaten(BHAIndex).BTB(BTBStruktur.AnzahlBTB)
-                    BehinderungenDaten(BHAIndex).AnzahlBTB = BTBStruktur.AnzahlBTB
+                    BTBStruktur = GetBTBsForBHA(BB.BehinderungenDaten(BHAIndex).Nr)
+                    BB.BehinderungenDaten(BHAIndex).BTB = BTBStruktur.BTB
+                    ReDim Preserve BB.BehinderungenDaten(BHAIndex).BTB(BTBStruktur.AnzahlBTB)
+                    BB.BehinderungenDaten(BHAIndex).AnzahlBTB = BTBStruktur.AnzahlBTB
                 Else
                     If booBTBVorhanden And Not booAbmeldung And Not booNoZeiten Then
                         MessageBox.Show("Störung/ Behinderung " & BHATitel & " ist bereits zugeordnet.", "Hinweis!", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -183,15 +183,15 @@ Partial Public Class dlg_BTB
             If ListView_Behinderungen.Items(index).Checked Then
                 Dim BHAID As Integer = ListView_Behinderungen.Items(index).Tag
                 Dim BTBID As Integer = BTB.ID
-                Dim BHAIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = BHAID)
-                Dim BHANummer As Integer = BehinderungenDaten(BHAIndex).Nr
+                Dim BHAIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = BHAID)
+                Dim BHANummer As Integer = BB.BehinderungenDaten(BHAIndex).Nr
                 SaveOrRemoveBTBBHALink(BTBID, BHANummer, False, -1)
                 Dim BTBStruktur As BautagesberichteStruktur
                 ReDim BTBStruktur.BTB(10000)
-                BTBStruktur = GetBTBsForBHA(BehinderungenDaten(BHAIndex).Nr)
-                BehinderungenDaten(BHAIndex).BTB = BTBStruktur.BTB
-                ReDim Preserve BehinderungenDaten(BHAIndex).BTB(BTBStruktur.AnzahlBTB)
-                BehinderungenDaten(BHAIndex).AnzahlBTB = BTBStruktur.AnzahlBTB
+                BTBStruktur = GetBTBsForBHA(BB.BehinderungenDaten(BHAIndex).Nr)
+                BB.BehinderungenDaten(BHAIndex).BTB = BTBStruktur.BTB
+                ReDim Preserve BB.BehinderungenDaten(BHAIndex).BTB(BTBStruktur.AnzahlBTB)
+                BB.BehinderungenDaten(BHAIndex).AnzahlBTB = BTBStruktur.AnzahlBTB
             End If
         Next
         LoadBehinderungen()
@@ -255,18 +255,18 @@ Partial Public Class dlg_BTB
     Private Sub BHAFotoDateiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BHAFotoDateiToolStripMenuItem.Click
         If OpenFileDialog_Fotos.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Dim ID As Integer = ListView_Behinderungen.SelectedItems(0).Tag
-            Dim ValIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = ID)
+            Dim ValIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = ID)
 
-            If OpenFileDialog_Fotos.FileNames.Count + BehinderungenDaten(ValIndex).FotosCount <= 100 Then
+            If OpenFileDialog_Fotos.FileNames.Count + BB.BehinderungenDaten(ValIndex).FotosCount <= 100 Then
                 BHAFotoLöschenToolStripMenuItem.Enabled = False
                 ProgressWindow.ProgressBarSettings(True, OpenFileDialog_Fotos.FileNames.Count, "Bilder importieren...", StatusStrip_BTB, ToolStripProgressBar_BTB, ToolStripStatusLabel_Progress)
                 For Each fName In OpenFileDialog_Fotos.FileNames
                     SaveImageinDB(GetResizedImagesByFileName(fName, ID, 2))
                     ProgressWindow.ProgressBarRun(1, StatusStrip_BTB, ToolStripProgressBar_BTB, ToolStripStatusLabel_Progress, "")
                 Next
-                BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(ID)
-                BehinderungenDaten(ValIndex).FotosCount = BehinderungenDaten(ValIndex).Fotos(0).Count
-                BehinderungenDaten(ValIndex).FlagFotos = BehinderungenDaten(ValIndex).FotosCount > 0
+                BB.BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(ID)
+                BB.BehinderungenDaten(ValIndex).FotosCount = BB.BehinderungenDaten(ValIndex).Fotos(0).Count
+                BB.BehinderungenDaten(ValIndex).FlagFotos = BB.BehinderungenDaten(ValIndex).FotosCount > 0
                 LoadFotosBHA(ValIndex)
             Else
                 If OpenFileDialog_Fotos.FileNames.Count > 100 Then
@@ -278,26 +278,26 @@ Partial Public Class dlg_BTB
 
     Private Sub DataGridView_BHAFotos_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles DataGridView_BHAFotos.MouseDoubleClick
         Dim ID As Integer = ListView_Behinderungen.SelectedItems(0).Tag
-        Dim ValIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = ID)
+        Dim ValIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = ID)
         ' The cell Tag holds the photo ID. The photo is found by that ID, not by its position in
         ' the grid, and nothing opens when the ID is not found.
         Dim CellTag As Integer = DataGridView_BHAFotos.Rows(DataGridView_BHAFotos.CurrentCell.RowIndex).Cells(DataGridView_BHAFotos.CurrentCell.ColumnIndex).Tag
         Dim index As Integer = -1
-        index = Array.FindIndex(BehinderungenDaten(ValIndex).Fotos, Function(f) f.ID = CellTag)
+        index = Array.FindIndex(BB.BehinderungenDaten(ValIndex).Fotos, Function(f) f.ID = CellTag)
         If index > -1 Then
-            dlg_ZoomBild.Init(BehinderungenDaten(ValIndex).Fotos(index))
+            dlg_ZoomBild.Init(BB.BehinderungenDaten(ValIndex).Fotos(index))
         End If
     End Sub
 
     Private Sub DataGridView_BHAFotos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_BHAFotos.CellClick
         Dim ID As Integer = ListView_Behinderungen.SelectedItems(0).Tag
-        Dim ValIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = ID)
+        Dim ValIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = ID)
         Dim CellTag As Integer = DataGridView_BHAFotos.Rows(DataGridView_BHAFotos.CurrentCell.RowIndex).Cells(DataGridView_BHAFotos.CurrentCell.ColumnIndex).Tag
         Dim index As Integer = -1
-        index = Array.FindIndex(BehinderungenDaten(ValIndex).Fotos, Function(f) f.ID = CellTag)
+        index = Array.FindIndex(BB.BehinderungenDaten(ValIndex).Fotos, Function(f) f.ID = CellTag)
         If index > -1 Then
-            Label_FotoBHAID.Text = BehinderungenDaten(ValIndex).Fotos(index).ID
-            Label_FotoBHADatum.Text = BehinderungenDaten(ValIndex).Fotos(index).DateExif.ToString
+            Label_FotoBHAID.Text = BB.BehinderungenDaten(ValIndex).Fotos(index).ID
+            Label_FotoBHADatum.Text = BB.BehinderungenDaten(ValIndex).Fotos(index).DateExif.ToString
             BHAFotoLöschenToolStripMenuItem.Enabled = True
         End If
     End Sub
@@ -310,7 +310,7 @@ Partial Public Class dlg_BTB
     Private Sub BautagesberichtToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BautagesberichtToolStripMenuItem.Click
         Dim FotoArray(1000) As PictureStrukture
         Dim BHAID As Integer = ListView_Behinderungen.SelectedItems(0).Tag
-        Dim ValIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = BHAID)
+        Dim ValIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = BHAID)
         FotoArray = dlg_SelectFoto.Init(BTB.Fotos, BTB.FotosCount)
         If Not FotoArray Is Nothing Then
             For index = 1 To FotoArray.Length - 1 Step 1
@@ -318,9 +318,9 @@ Partial Public Class dlg_BTB
             Next
         End If
         FotoArray = Nothing
-        BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(BHAID)
-        BehinderungenDaten(ValIndex).FotosCount = BehinderungenDaten(ValIndex).Fotos(0).Count
-        BehinderungenDaten(ValIndex).FlagFotos = BehinderungenDaten(ValIndex).FotosCount > 0
+        BB.BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(BHAID)
+        BB.BehinderungenDaten(ValIndex).FotosCount = BB.BehinderungenDaten(ValIndex).Fotos(0).Count
+        BB.BehinderungenDaten(ValIndex).FlagFotos = BB.BehinderungenDaten(ValIndex).FotosCount > 0
         LoadFotosBHA(ValIndex)
     End Sub
 
@@ -330,19 +330,19 @@ Partial Public Class dlg_BTB
     ''' </summary>
     Private Sub BHAFotoLöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BHAFotoLöschenToolStripMenuItem.Click
         Dim ID As Integer = ListView_Behinderungen.SelectedItems(0).Tag
-        Dim ValIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = ID)
+        Dim ValIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = ID)
         If DataGridView_BHAFotos.SelectedCells.Count > 0 AndAlso MessageBox.Show("Ausgewähle Bilder löschen?", "Warnung!", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Yes Then
             For index = 0 To DataGridView_BHAFotos.SelectedCells.Count - 1
                 Dim FotoID As Integer = DataGridView_BHAFotos.Rows(DataGridView_BHAFotos.SelectedCells(index).RowIndex).Cells(DataGridView_BHAFotos.SelectedCells(index).ColumnIndex).Tag
                 Dim FIndex As Integer = -1
-                FIndex = Array.FindIndex(BehinderungenDaten(ValIndex).Fotos, Function(f) f.ID = FotoID)
+                FIndex = Array.FindIndex(BB.BehinderungenDaten(ValIndex).Fotos, Function(f) f.ID = FotoID)
                 If FIndex > -1 Then
-                    DeleteDataByKey("bilder", "id", BehinderungenDaten(ValIndex).Fotos(FIndex).ID, "Bild löschen?", False)
+                    DeleteDataByKey("bilder", "id", BB.BehinderungenDaten(ValIndex).Fotos(FIndex).ID, "Bild löschen?", False)
                 End If
             Next
-            BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(ID)
-            BehinderungenDaten(ValIndex).FotosCount = BehinderungenDaten(ValIndex).Fotos(0).Count
-            BehinderungenDaten(ValIndex).FlagFotos = BehinderungenDaten(ValIndex).FotosCount > 0
+            BB.BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(ID)
+            BB.BehinderungenDaten(ValIndex).FotosCount = BB.BehinderungenDaten(ValIndex).Fotos(0).Count
+            BB.BehinderungenDaten(ValIndex).FlagFotos = BB.BehinderungenDaten(ValIndex).FotosCount > 0
             LoadFotosBHA(ValIndex)
         End If
     End Sub
@@ -376,15 +376,15 @@ Partial Public Class dlg_BTB
     ''' </summary>
     Private Sub FotoBHAZwischenablageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FotoBHAZwischenablageToolStripMenuItem.Click
         Dim ID As Integer = ListView_Behinderungen.SelectedItems(0).Tag
-        Dim ValIndex As Integer = Array.FindIndex(BehinderungenDaten, Function(f) f.ID = ID)
-        If BehinderungenDaten(ValIndex).FotosCount + 1 <= 100 Then
+        Dim ValIndex As Integer = Array.FindIndex(BB.BehinderungenDaten, Function(f) f.ID = ID)
+        If BB.BehinderungenDaten(ValIndex).FotosCount + 1 <= 100 Then
             Dim PicStruc As PictureStrukture = GetImageFromClipboard(ID, 2)
             If Not PicStruc.FileName = Nothing Then
                 SaveImageinDB(PicStruc)
                 PicStruc = Nothing
-                BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(ID)
-                BehinderungenDaten(ValIndex).FotosCount = BehinderungenDaten(ValIndex).Fotos(0).Count
-                BehinderungenDaten(ValIndex).FlagFotos = BehinderungenDaten(ValIndex).FotosCount > 0
+                BB.BehinderungenDaten(ValIndex).Fotos = GetPictureForBHA(ID)
+                BB.BehinderungenDaten(ValIndex).FotosCount = BB.BehinderungenDaten(ValIndex).Fotos(0).Count
+                BB.BehinderungenDaten(ValIndex).FlagFotos = BB.BehinderungenDaten(ValIndex).FotosCount > 0
                 LoadFotosBHA(ValIndex)
             Else
                 MessageBox.Show("Es konnte kein Bild aus der Zwischenablage übernommen werden!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -64,7 +64,7 @@ Partial Public Class dlg_BTB
     Private Sub ErweiterteEigenschaftenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FotoBTBErweiterteEigenschaftenToolStripMenuItem.Click
         Dim RS As Integer = DataGridView_FotosBTB.Rows(DataGridView_FotosBTB.CurrentCell.RowIndex).Cells(0).Value
         Dim currentimageIndex As Integer = -1
-        currentimageIndex = Array.FindIndex(BTB.Fotos, Function(f) f.RS = RS)
+        currentimageIndex = Array.FindIndex(BTB.Fotos, Function(f) f.ID = RS)
         If currentimageIndex > -1 Then
             dlg_ImageAttributes.Init(BTB.Fotos(currentimageIndex), BTB, Nothing)
         End If
@@ -95,7 +95,7 @@ Partial Public Class dlg_BTB
                     Dim currentimageIndex As Integer
                     DataGridView_FotosBTB.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Not DataGridView_FotosBTB.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
                     DBNO = DataGridView_FotosBTB.Rows(e.RowIndex).Cells(0).Value
-                    currentimageIndex = Array.FindIndex(BTB.Fotos, Function(f) f.RS = DBNO)
+                    currentimageIndex = Array.FindIndex(BTB.Fotos, Function(f) f.ID = DBNO)
                     BTB.Fotos(currentimageIndex).Print.BTB = DataGridView_FotosBTB.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
                     DataBaseCenter.ExecuteSQLString("update bilder set print_btb=" & BTB.Fotos(currentimageIndex).Print.BTB.ToString & " where id=" & DBNO.ToString)
             End Select
@@ -105,7 +105,7 @@ Partial Public Class dlg_BTB
     Private Sub FotoBTBVollBildToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FotoBTBVollBildToolStripMenuItem.Click
         Dim RS As Integer = DataGridView_FotosBTB.Rows(DataGridView_FotosBTB.CurrentCell.RowIndex).Cells(0).Value
         Dim currentimageIndex As Integer = -1
-        currentimageIndex = Array.FindIndex(BTB.Fotos, Function(f) f.RS = RS)
+        currentimageIndex = Array.FindIndex(BTB.Fotos, Function(f) f.ID = RS)
         If currentimageIndex > -1 Then
             dlg_ZoomBild.Init(BTB.Fotos(currentimageIndex))
         End If
@@ -241,7 +241,7 @@ Partial Public Class dlg_BTB
                         For ta = 0 To TreeView_Pers.Nodes(y).Nodes(z).Nodes.Count - 1
 
                             Dim PersUID As Integer = TreeView_Pers.Nodes(y).Nodes(z).Nodes(ta).Tag
-                            Dim index As Integer = Array.FindIndex(Ressources.Personal, Function(f) f.UID = PersUID)
+                            Dim index As Integer = Array.FindIndex(Ressources.Personal, Function(f) f.id = PersUID)
                             Dim personalart As Boolean = Ressources.Personal(index).art = "Einzelperson"
                             Dim flagknowALREADY As Boolean = False
                             For ta2 = 0 To ListView_Pers.Items.Count - 1
@@ -278,7 +278,7 @@ Partial Public Class dlg_BTB
 
                         For ta = 0 To TreeView_Ger.Nodes(y).Nodes(z).Nodes.Count - 1
                             Dim GeraetUID As Integer = TreeView_Ger.Nodes(y).Nodes(z).Nodes(ta).Tag
-                            Dim gerateIndex As Integer = Array.FindIndex(Ressources.Personal, Function(Out) Out.UID = GeraetUID)
+                            Dim gerateIndex As Integer = Array.FindIndex(Ressources.Personal, Function(Out) Out.id = GeraetUID)
                             Dim gerate_Flag_already As Boolean = False
                             For ta2 = 0 To ListView_Ger.Items.Count - 1
                                 gerate_Flag_already = gerate_Flag_already Or (ListView_Ger.Items(ta2).SubItems(8).Text = GeraetUID)
@@ -388,7 +388,7 @@ Partial Public Class dlg_BTB
 
             PersHinzufügenToolStripMenuItem.Enabled = False
             PersÄndernToolStripMenuItem.Enabled = True
-            Dim IndexPersonal = Array.FindIndex(Ressources.Personal, Function(find) find.UID = PersUID)
+            Dim IndexPersonal = Array.FindIndex(Ressources.Personal, Function(find) find.id = PersUID)
 
             Label_PersID.Text = Ressources.Personal(IndexPersonal).id
             MaskedTextBox_PersZeitVon.Text = ListView_Pers.SelectedItems(0).SubItems(3).Text

@@ -43,7 +43,7 @@ Partial Public Class dlg_Storung
             Dim DMax As Date = BB.Ende.ToShortDateString
             ' An unset end date equals Nothing (the Date default), so an open disruption runs up
             ' to BTB_MaxDate.
-            If DMax = Nothing Then DMax = BTB_MaxDate.ToShortDateString
+            If DMax = Nothing Then DMax = ProjectData.BTB_MaxDate.ToShortDateString
             Dim aktD As Date = BTB.BTB(i).Datum.ToShortDateString
             If aktD >= DMin And aktD <= DMax Then
                 Me.ListView_BTB.Items.Add(a)

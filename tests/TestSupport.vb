@@ -1,0 +1,77 @@
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Shared steps of the tests: the program's culture, a project file in a temp folder made and
+''' opened the way MainWindow does it, and answers to the message boxes the program shows.
+''' </summary>
+Public Module TestSupport
+
+    ''' <summary>The program's default instance of MainWindow (My.Forms), as the code uses it.</summary>
+    Public ReadOnly Property Main As MainWindow
+        Get
+            Return Global.Qualevo.My.MyProject.Forms.MainWindow
+        End Get
+    End Property
+
+    Public Sub UseGermanCulture()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+        Thread.CurrentThread.CurrentUICulture = New CultureInfo("de-DE")
+    End Sub
+
+    ''' <summary>A new folder under the temp path.</summary>
+    Public Function NewTempFolder() As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), "qualevo_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>Makes a new project file as the "Neu" button does (CreatNewProject) and returns its path.</summary>
+    Public Function CreateProject() As String
+        UseGermanCulture()
+        Dim file As String = Path.Combine(NewTempFolder(), "projekt.mdb")
+        DataBaseCenter.CreatNewProject(file)
+        Return file
+    End Function
+
+    ''' <summary>Opens a project file through MainWindow's own StartProject, as "Öffnen" does.</summary>
+    Public Sub OpenProject(file As String)
+        UseGermanCulture()
+        Main.OpenFileDialog_DBFile.FileName = file
+        Dim m As MethodInfo = GetType(MainWindow).GetMethod("StartProject", BindingFlags.Instance Or BindingFlags.NonPublic)
+        m.Invoke(Main, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Answers every message box (and modal dialog named in extraForms) that opens while action
+    ''' runs with the given result. Returns the texts of the message boxes seen.
+    ''' </summary>
+    Public Function AnswerDialogs(answer As DialogResult, action As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                                       seen.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & MessageTextOf(f))
+                                       f.DialogResult = answer
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    Private Function MessageTextOf(f As Form) As String
+        Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If fi Is Nothing Then Return ""
+        Return " " & CStr(fi.GetValue(f))
+    End Function
+
+End Module
