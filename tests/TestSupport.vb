@@ -44,13 +44,21 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' Answers every message box (and modal dialog named in extraForms) that opens while action
-    ''' runs with the given result. Returns the texts of the message boxes seen.
+    ''' Answers every message box that opens while action runs with the given result, and a file
+    ''' dialog (if given) with filePath as the chosen file. Returns the texts of the message boxes seen.
     ''' </summary>
-    Public Function AnswerDialogs(answer As DialogResult, action As Action) As List(Of String)
+    Public Function AnswerDialogs(answer As DialogResult, action As Action, Optional fileDialog As FileDialog = Nothing, Optional filePath As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
+                               If fileDialog IsNot Nothing AndAlso Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.GetType().Name = "DialogForm") Then
+                                   ' Mono's file dialog: type the name and press its Open/Save button.
+                                   Dim d As FileDialog = fileDialog
+                                   fileDialog = Nothing
+                                   Dim fl As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", fl).GetValue(d), ComboBox).Text = filePath
+                                   CType(GetType(FileDialog).GetField("openSaveButton", fl).GetValue(d), Button).PerformClick()
+                               End If
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                                        seen.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & MessageTextOf(f))

@@ -153,7 +153,7 @@ Namespace Global.System.Data.OleDb
             Return s
         End Function
 
-        ''' <summary>Token ranges (first, last) between the top-level commas of toks(first..last).</summary>
+        ''' <summary>The tokens of toks(first..last) between its top-level commas.</summary>
         Private Shared Function SplitTop(toks As IList(Of Tok), first As Integer, last As Integer) As List(Of List(Of Tok))
             Dim parts As New List(Of List(Of Tok))
             Dim cur As New List(Of Tok)
@@ -207,7 +207,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Friend Shared Function IsDdl(text As String) As Boolean
-            Dim w = text.TrimStart().Split(" "c)(0).ToUpperInvariant()
+            Dim w = text.TrimStart().Split(" "c, vbTab, vbCr, vbLf)(0).ToUpperInvariant()
             Return w = "CREATE" OrElse w = "ALTER" OrElse w = "DROP"
         End Function
 
@@ -258,20 +258,28 @@ Namespace Global.System.Data.OleDb
             Dim tables = toks.Where(Function(t) (t.Kind = K.Word OrElse t.Kind = K.Ident) AndAlso schema.IsTable(t.Name)).Select(Function(t) t.Name).Distinct(StringComparer.OrdinalIgnoreCase).ToList()
             Dim insertCols = InsertColumns(toks, s)
             Dim st As New JetStatement
+            Dim inSet As Boolean = False
             For i = 0 To toks.Count - 1
                 Dim t = toks(i)
                 Select Case t.Kind
                     Case K.Word
                         If t.Upper = "TRUE" Then t.Text = "-1"
                         If t.Upper = "FALSE" Then t.Text = "0"
+                        If t.Upper = "SET" AndAlso w(0) = "UPDATE" Then inSet = True
+                        If t.Upper = "WHERE" Then inSet = False
                     Case K.Str
-                        If IsDateTarget(toks, s, i, insertCols, tables, schema) Then
+                        If IsDate(TargetType(toks, s, i, insertCols, tables, schema)) Then
                             Dim d As DateTime
                             If DateTime.TryParse(t.Text.Substring(1, t.Text.Length - 2).Replace("''", "'"), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then t.Text = "'" & IsoDate(d) & "'"
                         End If
+                    Case K.Num
+                        ' A Yes/No column stores every number but 0 as -1 (True), as Jet does.
+                        Dim p = s.IndexOf(i), n As Double
+                        If (insertCols.ContainsKey(i) OrElse (inSet AndAlso toks(s(p - 1)).Text = "=")) AndAlso IsBit(TargetType(toks, s, i, insertCols, tables, schema)) AndAlso
+                           Double.TryParse(t.Text, NumberStyles.Float, CultureInfo.InvariantCulture, n) AndAlso n <> 0 Then t.Text = "-1"
                     Case K.Param
                         If st.Values.Count >= pars.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
-                        st.Values.Add(ParamValue(pars(st.Values.Count), IsDateTarget(toks, s, i, insertCols, tables, schema)))
+                        st.Values.Add(ParamValue(pars(st.Values.Count), TargetType(toks, s, i, insertCols, tables, schema)))
                         t.Text = "@p" & st.Values.Count.ToString()
                 End Select
             Next
@@ -284,8 +292,16 @@ Namespace Global.System.Data.OleDb
             Return d.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
         End Function
 
-        ''' <summary>Rule 5: the value bound to a marker, in the form the Jet column stores.</summary>
-        Private Shared Function ParamValue(p As OleDbParameter, dateTarget As Boolean) As Object
+        Private Shared Function IsDate(type As String) As Boolean
+            Return type IsNot Nothing AndAlso (type.StartsWith("DATE") OrElse type.StartsWith("TIME"))
+        End Function
+
+        Private Shared Function IsBit(type As String) As Boolean
+            Return type = "BIT" OrElse type = "YESNO" OrElse type = "LOGICAL" OrElse type = "BOOLEAN"
+        End Function
+
+        ''' <summary>Rule 5: the value bound to a marker, in the form the Jet column (of type target) stores.</summary>
+        Private Shared Function ParamValue(p As OleDbParameter, target As String) As Object
             Dim v = p.Value
             If v Is Nothing OrElse v Is DBNull.Value Then Return DBNull.Value
             If p.TypeSet Then
@@ -299,8 +315,9 @@ Namespace Global.System.Data.OleDb
             End If
             If TypeOf v Is Boolean Then Return If(CBool(v), -1, 0)
             If TypeOf v Is DateTime Then Return IsoDate(CDate(v))
-            Dim d As DateTime
-            If dateTarget AndAlso TypeOf v Is String AndAlso DateTime.TryParse(CStr(v), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return IsoDate(d)
+            Dim d As DateTime, n As Double
+            If IsDate(target) AndAlso TypeOf v Is String AndAlso DateTime.TryParse(CStr(v), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return IsoDate(d)
+            If IsBit(target) AndAlso Double.TryParse(Convert.ToString(v, CultureInfo.InvariantCulture), NumberStyles.Float, CultureInfo.InvariantCulture, n) Then Return If(n <> 0, -1, 0)
             Return v
         End Function
 
@@ -330,8 +347,8 @@ Namespace Global.System.Data.OleDb
             Return map
         End Function
 
-        ''' <summary>Rule 6: does the literal or marker at toks(i) go to, or get compared with, a DATETIME column?</summary>
-        Private Shared Function IsDateTarget(toks As List(Of Tok), s As List(Of Integer), i As Integer, insertCols As Dictionary(Of Integer, Tok), tables As List(Of String), schema As JetSchema) As Boolean
+        ''' <summary>Rule 6: the declared type of the column that the literal or marker at toks(i) goes to or is compared with, or Nothing.</summary>
+        Private Shared Function TargetType(toks As List(Of Tok), s As List(Of Integer), i As Integer, insertCols As Dictionary(Of Integer, Tok), tables As List(Of String), schema As JetSchema) As String
             Dim p = s.IndexOf(i)
             Dim col As Tok = Nothing, qual As Tok = Nothing
             If insertCols.ContainsKey(i) Then
@@ -344,13 +361,13 @@ Namespace Global.System.Data.OleDb
                 col = toks(s(p + 2))
                 If p + 4 < s.Count AndAlso toks(s(p + 3)).Text = "." Then qual = col : col = toks(s(p + 4))
             End If
-            If col Is Nothing OrElse (col.Kind <> K.Word AndAlso col.Kind <> K.Ident) Then Return False
+            If col Is Nothing OrElse (col.Kind <> K.Word AndAlso col.Kind <> K.Ident) Then Return Nothing
             For Each t In tables
                 If qual IsNot Nothing AndAlso Not String.Equals(qual.Name, t, StringComparison.OrdinalIgnoreCase) Then Continue For
                 Dim type = schema.ColumnType(t, col.Name)
-                If type IsNot Nothing AndAlso (type.StartsWith("DATE") OrElse type.StartsWith("TIME")) Then Return True
+                If type IsNot Nothing Then Return type
             Next
-            Return False
+            Return Nothing
         End Function
 
     End Class

@@ -161,7 +161,7 @@ Namespace Global.Microsoft.Office.Interop.Word
 
         ' Puts in the clipboard's text, which is what RichTextBox.Copy left there.
         Public Sub Paste()
-            Last.Parts.Add(New PastedText With {.Text = System.Windows.Forms.Clipboard.GetText()})
+            Last.Parts.Add(New PastedText With {.Text = System.Windows.Forms.Clipboard.GetText().Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)})
         End Sub
     End Class
 
