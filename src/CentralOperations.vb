@@ -458,7 +458,7 @@ Public Class CentralOperations
         TMPDT.Columns.Add("ID", GetType(System.String))
         TMPDT.Columns.Add("Auswahl", GetType(System.Boolean))
         TMPDT.Columns.Add("Drucken", GetType(System.Boolean))
-        TMPDT.Columns.Add("Bild", GetType(System.Drawing.Image))
+        TMPDT.Columns.Add("Bild", GetType(System.Drawing.Bitmap))
         TMPDT.Columns.Add("Bilddatum", GetType(System.DateTime))
         TMPDT.Columns.Add("Bildtext", GetType(System.String))
         TMPDT.Columns.Add("Bautagebuch", GetType(System.String))

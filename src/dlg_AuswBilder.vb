@@ -37,7 +37,7 @@ Public Class dlg_AuswBilder
         FotoTable.Columns.Clear()
         FotoTable.Columns.Add("ID", GetType(String))
         FotoTable.Columns.Add("Drucken", GetType(Boolean))
-        FotoTable.Columns.Add("Bild", GetType(Image))
+        FotoTable.Columns.Add("Bild", GetType(Bitmap))
         FotoTable.Columns.Add("Datum", GetType(Date))
         FotoTable.Columns.Add("Bildtext", GetType(String))
         FotoTable.Columns.Add("Bauablauf", GetType(String))
