@@ -6,6 +6,7 @@ Module BauSimHost
 
     <STAThread>
     Sub Main()
+        Console.OutputEncoding = Text.Encoding.UTF8
         Dim file As String = MainWindow.StartByBauSim()
         Console.WriteLine("Projekt: " & file)
 
@@ -18,6 +19,9 @@ Module BauSimHost
         Next
 
         dlg_AnalyseAbschnitte.RemoteClose()
+
+        ' Qualevo stays open in BauSIM mode (with its BauSIM export) until its main window is closed.
+        System.Windows.Forms.Application.Run(System.Windows.Forms.Application.OpenForms("MainWindow"))
     End Sub
 
 End Module
