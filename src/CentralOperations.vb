@@ -541,8 +541,8 @@ Public Class CentralOperations
             DGV.Columns("Drucken").Width = 60
             CType(DGV.Columns("Bild"), DataGridViewImageColumn).ImageLayout = DataGridViewImageCellLayout.Zoom
 
-            DGV.Columns("id").ReadOnly = True
-            DGV.Columns("id").Visible = False
+            DGV.Columns("ID").ReadOnly = True
+            DGV.Columns("ID").Visible = False
             DGV.Columns("Auswahl").Visible = SelectCheckBoxes
             DGV.Columns("Drucken").Visible = PrintCheckBox
             DGV.Columns("Bild").ReadOnly = True

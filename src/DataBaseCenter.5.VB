@@ -180,7 +180,7 @@ Partial Public Class DataBaseCenter
                 strBefehl = "insert into behinderungen_vorgang (ref_bb,ref_vorgang) values (?,?)"
                 ExecuteBHABAPCommand(strBefehl, BHANr, Liste(index))
             Next
-        Else
+        ElseIf VrgUID <> "" Then
             strBefehl = "insert into behinderungen_vorgang (ref_bb,ref_vorgang) values (?,?)"
             ExecuteBHABAPCommand(strBefehl, BHANr, VrgUID)
         End If

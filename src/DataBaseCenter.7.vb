@@ -405,14 +405,14 @@ Partial Public Class DataBaseCenter
         ExecuteSQLUpdate("druckoptionen_bb", "ger_zeit", OptionsBTB.PrintBHA.GerZeit, Nothing, Nothing, False)
         ' Fotos
         ExecuteSQLUpdate("druckoptionen_bb", "bilder", OptionsBTB.PrintBHA.Fotos, Nothing, Nothing, False)
-        ExecuteSQLUpdate("druckoptionen_bb", "bilder_attr", OptionsBTB.PrintBHA.Fotos_Prop, Nothing, Nothing, False)
+        ExecuteSQLUpdate("druckoptionen_bb", "bilder_attr", OptionsBTB.PrintBHA.Fotos_Attr, Nothing, Nothing, False)
         ExecuteSQLUpdate("druckoptionen_bb", "bilder_prop", OptionsBTB.PrintBHA.Fotos_Prop, Nothing, Nothing, False)
         ExecuteSQLUpdate("druckoptionen_bb", "bilder_txt", OptionsBTB.PrintBHA.Fotos_Txt, Nothing, Nothing, False)
         'Leistung
         ExecuteSQLUpdate("druckoptionen_bb", "leistungen", OptionsBTB.PrintBHA.Leistungen, Nothing, Nothing, False)
 
         ' Foto Doku Druck
-        ExecuteSQLUpdate("druckoptionen_doku", "bilder_attr", OptionsBTB.PrintFotoDoku.Fotos_Prop, Nothing, Nothing, False)
+        ExecuteSQLUpdate("druckoptionen_doku", "bilder_attr", OptionsBTB.PrintFotoDoku.Fotos_Attr, Nothing, Nothing, False)
         ExecuteSQLUpdate("druckoptionen_doku", "bilder_prop", OptionsBTB.PrintFotoDoku.Fotos_Prop, Nothing, Nothing, False)
         ExecuteSQLUpdate("druckoptionen_doku", "bilder_txt", OptionsBTB.PrintFotoDoku.Fotos_Txt, Nothing, Nothing, False)
 

@@ -92,10 +92,9 @@ Partial Public Class DataBaseCenter
                                  & "'" & Replace(RessToSave.ZeitPause, "'", "''") & "'," _
                                  & RessToSave.ZeitDauer.Replace(",", ".") & "," _
                                  & RessToSave.ZeitDauerTTL.Replace(",", ".") & ")")
-        ' The new row is looked up by pers_ref_id, so the link below points at it only while no
-        ' other row in that table carries the same pers_ref_id; -1 is passed as the fallback when
-        ' nothing is found.
-        Dim id As Integer = CInt(GetSingleDBFieldValue("select id from " & tblnamess & " where pers_ref_id=" & RessToSave.ress_ref_id.ToString, "id", -1))
+        ' The new row is the newest one with this pers_ref_id (another obstruction may hold the
+        ' same report resource); -1 is passed as the fallback when nothing is found.
+        Dim id As Integer = CInt(GetSingleDBFieldValue("select max(id) as id from " & tblnamess & " where pers_ref_id=" & RessToSave.ress_ref_id.ToString, "id", -1))
         ExecuteSQLString("insert into behinderungen_ressourcen (ref_bb,ref_btb,typ_ressource,ref_ressource) values(" & ref_bb.ToString & "," & ref_btb.ToString & "," & typ.ToString & "," & id.ToString & ")")
     End Sub
 

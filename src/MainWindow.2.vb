@@ -24,7 +24,7 @@ Partial Public Class MainWindow
             LoadProjectOptions()
             ProgressWindow.ProgressBarRun(1, StatusStrip_MainWindow, ToolStripProgressBar_Main, ToolStripStatusLabel_Main, "")
 
-            ToolStripStatusLabel_DBFile.Text = ProjectData.FilePath & "\" & ProjectData.FileName
+            ToolStripStatusLabel_DBFile.Text = ProjectData.FilePath
             If ProjectData.ProjectName IsNot Nothing Then
                 ' Line breaks become spaces so a multi-line project name fits the one-line status
                 ' label; the tooltip keeps the full text. vbCrLf is replaced before vbCr so a CRLF
@@ -189,8 +189,12 @@ Partial Public Class MainWindow
         ProjectData.ProjectFilePath = CentralDataStore.ProjectData.FilePath
         ProjectData.ProjectName = CentralDataStore.ProjectData.ProjectName
         ProjectData.ProjectPrintPath = CentralDataStore.ProjectData.PrintPath
-        ' Written on every close, even when no project was opened in this session.
-        RegistryOperations.WriteLastProjectFilePathToRegistry(ProjectData)
+        ' Written on every close, even when no project was opened in this session. Mono keeps
+        ' registry values in memory for a while; the key held open here lets Flush save them now.
+        Using DataKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Qualevo\Data")
+            RegistryOperations.WriteLastProjectFilePathToRegistry(ProjectData)
+            DataKey.Flush()
+        End Using
     End Sub
 
     Private Sub SicherungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Button_Menu_PropBkp.Click

@@ -311,6 +311,8 @@ Partial Public Class MainWindow
                 ' date.
                 CentralDataOperations.DeleteBTB(Datum)
                 OpenBautagesberichte(Datum)
+                ' As at the start, the last report is selected; the deleted one's ID must not stay selected.
+                If CentralDataStore.Bautagesberichte.AnzahlBTB > 0 Then SetSelectionInBTBTable(CentralDataStore.Bautagesberichte.BTB(CentralDataStore.Bautagesberichte.AnzahlBTB).ID, Nothing)
             End If
         Else
             MessageBox.Show("Löschen nicht möglich, da der Bautagesbericht gesperrt ist!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -108,7 +108,8 @@ Public Class dlg_AuswBilder
                 ' column.
                 FotoTable.Rows.Add(xFotoID, Bautagesberichte.BTB(i).Fotos(j).Print.Auswertung.ToString, xFoto, xFotoDate, xFotoText, xBAString, xBauLstString, xBehString, xFotoText2)
                 ' Rebinding after each row makes the new row the last grid row, so its Tag can
-                ' carry the photo ID. Zoom, copy and save read that Tag.
+                ' carry the photo ID. A filter or sort rebuilds the rows without it, so zoom, copy
+                ' and save read the ID from Cells(0).
                 DataGridView_Foto.DataSource = FotoTable
                 DataGridView_Foto.Rows(DataGridView_Foto.Rows.Count - 1).Tag = xFotoID
 
@@ -130,6 +131,8 @@ Public Class dlg_AuswBilder
             DataGridView_Foto.Columns("ID").ReadOnly = True
             ' The ID stays in the row; it is hidden but still read through Cells(0).
             DataGridView_Foto.Columns("ID").Visible = False
+            ' Mono toggles a writable check box cell itself on top of the CellClick toggle.
+            DataGridView_Foto.Columns("Drucken").ReadOnly = True
             DataGridView_Foto.Columns("Bild").ReadOnly = True
             DataGridView_Foto.Columns("Datum").ReadOnly = True
             DataGridView_Foto.Columns("Bildtext").ReadOnly = True
@@ -255,7 +258,7 @@ Public Class dlg_AuswBilder
     Private Sub Button_FotoZoom_Click(sender As Object, e As EventArgs) Handles Button_FotoZoom.Click
         If MaxRowCount > 0 Then
             If DataGridView_Foto.SelectedRows.Count = 1 Then
-                Dim xFotoID As Integer = DataGridView_Foto.Rows(DataGridView_Foto.SelectedCells(0).RowIndex).Tag
+                Dim xFotoID As Integer = DataGridView_Foto.Rows(DataGridView_Foto.SelectedCells(0).RowIndex).Cells(0).Value
                 Dim RefID As Integer = -1
                 Dim xFoto As New CentralDataStore.PictureStrukture
                 For i = 1 To Bautagesberichte.AnzahlBTB
@@ -299,7 +302,7 @@ Public Class dlg_AuswBilder
     Private Sub Button_CopyFotoToClp_Click(sender As Object, e As EventArgs) Handles Button_CopyFotoToClp.Click
         If MaxRowCount > 0 Then
             If DataGridView_Foto.SelectedRows.Count = 1 Then
-                Dim xFotoID As Object = DataGridView_Foto.SelectedRows(0).Tag
+                Dim xFotoID As Object = DataGridView_Foto.SelectedRows(0).Cells(0).Value
                 Dim RefID As Integer = -1
                 For i = 1 To Bautagesberichte.AnzahlBTB
                     RefID = Array.FindIndex(Bautagesberichte.BTB(i).Fotos, Function(f) f.ID = xFotoID)
@@ -323,7 +326,7 @@ Public Class dlg_AuswBilder
         If MaxRowCount > 0 Then
             If DataGridView_Foto.SelectedRows.Count = 1 Then
                 If SaveFileDialogJPG.ShowDialog = DialogResult.OK Then
-                    Dim xFotoID As Object = DataGridView_Foto.SelectedRows(0).Tag
+                    Dim xFotoID As Object = DataGridView_Foto.SelectedRows(0).Cells(0).Value
                     Dim RefID As Integer = -1
                     For i = 1 To Bautagesberichte.AnzahlBTB
                         RefID = Array.FindIndex(Bautagesberichte.BTB(i).Fotos, Function(f) f.ID = xFotoID)

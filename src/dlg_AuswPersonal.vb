@@ -98,7 +98,7 @@ Public Class dlg_AuswPersonal
             DataGridView_Pers.Columns("Name").ReadOnly = True
             DataGridView_Pers.Columns("von").ReadOnly = True
             DataGridView_Pers.Columns("bis").ReadOnly = True
-            DataGridView_Pers.Columns("akh").ReadOnly = True
+            DataGridView_Pers.Columns("AKh").ReadOnly = True
             ' The same sort string is compared and restored in SetFilter and ExportToCSV, so all
             ' three must stay identical.
             PersTable.DefaultView.Sort = "Datum,Firma,Qualifikation,Name"

@@ -10,7 +10,8 @@ Partial Public Class dlg_BAPEditor
             Dim currSelTNode As TreeNode = Nothing
             currSelTNode = Me.TreeView_EditBAP.SelectedNode
             If (currSelTNode.PrevNode IsNot Nothing) And Not (currSelTNode.PrevNode Is currSelTNode.Parent) Then
-                Dim TargetNode As TreeNode = currSelTNode.PrevNode.Parent
+                ' Top-level tasks have no parent node; their siblings are the tree's own nodes.
+                Dim TargetNode As TreeNodeCollection = If(currSelTNode.Parent Is Nothing, Me.TreeView_EditBAP.Nodes, currSelTNode.Parent.Nodes)
                 ' The previous sibling's index is unchanged by removing the node after it.
                 ' Example: node at 3, previous at 2; after removal, inserting at 2 puts the node
                 ' before its old neighbour, which moves to 3.
@@ -18,8 +19,8 @@ Partial Public Class dlg_BAPEditor
                 currSelTNode.Remove()
                 ' Only a clone goes back into the tree, so the selection must be set to the
                 ' inserted copy; the old reference stays detached.
-                TargetNode.Nodes.Insert(NewIndex, currSelTNode.Clone)
-                Me.TreeView_EditBAP.SelectedNode = TargetNode.Nodes.Item(NewIndex)
+                TargetNode.Insert(NewIndex, currSelTNode.Clone)
+                Me.TreeView_EditBAP.SelectedNode = TargetNode.Item(NewIndex)
                 Me.TreeView_EditBAP.Focus()
                 Me.NeedToSave = True
             Else
@@ -45,14 +46,14 @@ Partial Public Class dlg_BAPEditor
             Dim currSelTNode As TreeNode = Nothing
             currSelTNode = Me.TreeView_EditBAP.SelectedNode
             If (currSelTNode.NextNode IsNot Nothing) Then
-                Dim TargetNode As TreeNode = currSelTNode.NextNode.Parent
+                Dim TargetNode As TreeNodeCollection = If(currSelTNode.Parent Is Nothing, Me.TreeView_EditBAP.Nodes, currSelTNode.Parent.Nodes)
                 ' Both index and target are taken before Remove, since a detached node has no
                 ' NextNode. Example: current at 2, next at 3 gives NewIndex 4; after removal the
                 ' next sibling sits at 2, so inserting at 3 places the node right after it.
                 Dim NewIndex As Integer = currSelTNode.NextNode.Index + 1
                 currSelTNode.Remove()
-                TargetNode.Nodes.Insert(NewIndex - 1, currSelTNode.Clone)
-                Me.TreeView_EditBAP.SelectedNode = TargetNode.Nodes.Item(NewIndex - 1)
+                TargetNode.Insert(NewIndex - 1, currSelTNode.Clone)
+                Me.TreeView_EditBAP.SelectedNode = TargetNode.Item(NewIndex - 1)
                 Me.TreeView_EditBAP.Focus()
                 Me.NeedToSave = True
             Else
@@ -137,12 +138,15 @@ Partial Public Class dlg_BAPEditor
             ElseIf TreeView_EditBAP.SelectedNode.Level = 1 Then
                 'Soll als Hauptvorgang eingefügt werden. PSPNr ändern.
                 Dim NewIndex As Integer = currSelTNode.Parent.Index + 1
-
+                Dim oldParent As TreeNode = currSelTNode.Parent
 
                 TreeView_EditBAP.Nodes.Insert(NewIndex, Me.TreeView_EditBAP.SelectedNode.Clone)
 
                 currSelTNode.Remove()
                 TreeView_EditBAP.SelectedNode = TreeView_EditBAP.Nodes.Item(NewIndex)
+                ' As in the branch above: the former parent is a summary task only while it keeps children.
+                Me.BAPEdit.Vorgange(GetTmpBAPIndex(CInt(oldParent.Tag))).Sammel = (oldParent.Nodes.Count > 0)
+                Me.NeedToSave = True
 
                 Me.BAPEdit.Vorgange(GetTmpBAPIndex(CInt(TreeView_EditBAP.SelectedNode.Tag))).PSPNr = GetNodePSP(Me.TreeView_EditBAP.SelectedNode)
 

@@ -134,6 +134,9 @@ Partial Public Class dlg_BAPEditor
     Private Sub Button_BAPKalender_Click(sender As Object, e As EventArgs) Handles Button_BAPKalender.Click
 
         dlg_BAPKalender.Init(BAPEdit)
+        ' The calendar lists show the calendars as the dialog left them.
+        LoadKalender()
+        ShowVisibleNodesInDGV()
 
     End Sub
 
@@ -144,10 +147,14 @@ Partial Public Class dlg_BAPEditor
 
     End Sub
 
+    ' The switch's state; Mono flips a button-style RadioButton on click despite AutoCheck False.
+    Private CalcBAPAktiv As Boolean
+
     Private Sub RadioButton_CalcBAPAktiv_Click(sender As Object, e As EventArgs) Handles RadioButton_CalcBAPAktiv.Click
         ' The handler flips Checked itself, so each click toggles the state. A full recalculation
         ' only runs when the option is switched on.
-        Me.RadioButton_CalcBAPAktiv.Checked = Not Me.RadioButton_CalcBAPAktiv.Checked
+        CalcBAPAktiv = Not CalcBAPAktiv
+        Me.RadioButton_CalcBAPAktiv.Checked = CalcBAPAktiv
         If Me.RadioButton_CalcBAPAktiv.Checked = True Then
 
             CalcCompleteBAP()

@@ -11,6 +11,8 @@ Public Class dlg_BAPKalender
         dlg_BAPKalender.LoadKalender()
 
         dlg_BAPKalender.ShowDialog()
+        ' The caller's plan takes the calendars as now stored, so that saving it keeps them.
+        BAP = dlg_BAPKalender.TmpBAP
 
         Return dlg_BAPKalender.NeedToSave
 

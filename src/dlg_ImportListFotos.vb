@@ -142,6 +142,9 @@ Public Class dlg_ImportListFotos
 
                 If Not idx = -1 And idxpic = -1 Then
                     DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(file, CentralDataStore.Bautagesberichte.BTB(idx).ID, 1))
+                    ' The stored report gets its photos back, so the editor shows them and a repeated import finds them.
+                    CentralDataStore.Bautagesberichte.BTB(idx).Fotos = CentralDataStore.GetPictureForBTB(CentralDataStore.Bautagesberichte.BTB(idx).ID)
+                    CentralDataStore.Bautagesberichte.BTB(idx).FotosCount = CentralDataStore.Bautagesberichte.BTB(idx).Fotos(0).Count
                     dr.Cells("Status").Value = My.Resources.check2_all_green
                     dr.Cells("Bem").Value = "In BTB-Nr.: " & CentralDataStore.Bautagesberichte.BTB(idx).Nr.ToString & " / Datum: " & CentralDataStore.Bautagesberichte.BTB(idx).Datum.ToShortDateString & " gespeichert."
                 End If

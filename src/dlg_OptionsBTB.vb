@@ -8,6 +8,9 @@ Public Class dlg_OptionsBTB
     ''' state from an earlier showing does not carry over.
     ''' </summary>
     Shared Sub Init()
+        ' The categories' "used" flags are read again, since reports may have used them since the project was opened.
+        DataBaseCenter.LoadDataWithTagToList(OptionsBTB.RemarksIntern.RemarksList, "remarks_kat", "kat", "id")
+        DataBaseCenter.LoadDataWithTagToList(OptionsBTB.RemarksIntern.InternList, "intern_kat", "kat", "id")
         dlg_OptionsBTB.LoadBTBOptions()
         dlg_OptionsBTB.Mode_New_Remarks = False
         dlg_OptionsBTB.Mode_Change_Remarks = False

@@ -5,6 +5,8 @@ Public Class dlg_Ressourcenpool
 	''' </summary>
 	Public Shared Sub Init()
 
+		' Read again, so that resources used in reports since the project was opened count as used.
+		CentralDataStore.LoadRessources()
 		dlg_Ressourcenpool.DeletePersProps()
 		dlg_Ressourcenpool.DeleteGerProps()
 		dlg_Ressourcenpool.SelectedFirma = ""
@@ -487,6 +489,8 @@ Public Class dlg_Ressourcenpool
 		MenuStrip_Ger.Enabled = False
 
 		ToolStripTextBox_FrimaName.Visible = True
+		' Mono lays a ToolStripTextBox out with no width of its own; the minimum gives it its designed width.
+		ToolStripTextBox_FrimaName.Control.MinimumSize = New Size(100, 0)
 		ToolStripButton_FirmaSpeichern.Visible = True
 		' The save button stays off until TextChanged sees text.
 		ToolStripButton_FirmaSpeichern.Enabled = False

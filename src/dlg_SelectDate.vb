@@ -5,6 +5,8 @@ Public Class dlg_SelectDate
     ''' </summary>
     Public Shared Function Init() As DateTime
         dlg_SelectDate.MonthCalendar1.TodayDate = Now
+        ' Mono draws no day numbers in a MonthCalendar below an 11 pt font; the dialog grows with it.
+        dlg_SelectDate.MonthCalendar1.Font = New Font(dlg_SelectDate.MonthCalendar1.Font.FontFamily, 11)
 
         dlg_SelectDate.ShowDialog()
 

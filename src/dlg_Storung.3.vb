@@ -233,8 +233,8 @@ LoadBTBListview:
                 If BB.BTB(i).FlagWind Then text &= "Wind,"
                 If BB.BTB(i).FlagSchnee Then text &= "Schnee,"
                 If BB.BTB(i).FlagRegen Then text &= "Regen,"
-                ' SonstWitt.Length is read directly, so SonstWitt must not be Nothing here.
-                If BB.BTB(i).SonstWitt.Length > 0 Then text &= BB.BTB(i).SonstWitt
+                ' A report never saved by its editor has SonstWitt Nothing, which counts as empty.
+                If BB.BTB(i).SonstWitt <> "" Then text &= BB.BTB(i).SonstWitt
                 ' The IsNullOrEmpty check comes first, so text(text.Length - 1) is never read on
                 ' an empty or Nothing text. Only a trailing comma is removed, which happens when
                 ' SonstWitt added nothing.

@@ -125,11 +125,12 @@ Partial Public Class dlg_Storung
 
 
         Dim AIDNr As BehinderungenBasisStruktur
-        ' The returned ID and Nr replace the in-memory keys. For a new record Nr is -1 until here,
+        ' The returned ID, Nr and LfdNr replace the in-memory keys. For a new record Nr is -1 until here,
         ' so the BAP link below must run after this save.
         AIDNr = DataBaseCenter.SaveBehinderung(BB)
         BB.ID = AIDNr.ID
         BB.Nr = AIDNr.Nr
+        BB.LfdNr = AIDNr.LfdNr
 
 
         ''Speicherung der BAP Verknüpfung mit dem Protokoll
@@ -387,9 +388,9 @@ Partial Public Class dlg_Storung
             Next
             Dim Foto2Id As String
             For AI As Integer = 0 To DataGridView_FotoBTB.Rows.Count - 1
-                ' Column 0 is the selection checkbox toggled in DataGridView_FotoBTB_CellClick,
+                ' The "Auswahl" column is the selection checkbox toggled in DataGridView_FotoBTB_CellClick,
                 ' and the row Tag holds the picture ID.
-                If DataGridView_FotoBTB.Rows(AI).Cells(0).Value = True Then
+                If DataGridView_FotoBTB.Rows(AI).Cells("Auswahl").Value = True Then
                     Foto2Id = DataGridView_FotoBTB.Rows(AI).Tag
                     DataBaseCenter.ExecuteSQLString("insert into bilder_ref (ref_bild,typ,ref_typ) Values(" & Foto2Id & "," & "3," & BB.Nr.ToString & ")")
                 End If

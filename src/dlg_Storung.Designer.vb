@@ -326,6 +326,7 @@ Partial Class dlg_Storung
         Me.DataGridView_BHAFotos.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.DataGridView_BHAFotos.Location = New System.Drawing.Point(3, 50)
         Me.DataGridView_BHAFotos.MultiSelect = False
+        Me.DataGridView_BHAFotos.ReadOnly = True
         Me.DataGridView_BHAFotos.Name = "DataGridView_BHAFotos"
         DataGridViewCellStyle29.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle29.BackColor = System.Drawing.SystemColors.Control
@@ -1594,6 +1595,7 @@ Partial Class dlg_Storung
         Me.DataGridView_FotoBTB.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.DataGridView_FotoBTB.Location = New System.Drawing.Point(151, 418)
         Me.DataGridView_FotoBTB.MultiSelect = False
+        Me.DataGridView_FotoBTB.ReadOnly = True
         Me.DataGridView_FotoBTB.Name = "DataGridView_FotoBTB"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control

@@ -134,7 +134,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                         If dp.XIsDate Then XIsDate = True
                     Next
                 Next
-                Dim pad = If(hasColumns, 1.0, 0.0)
+                Dim pad = If(hasColumns, 1.0, If(xs.Count > 0, (xs.Max - xs.Min) * 0.02, 0))
                 XMin = If(Double.IsNaN(area.AxisX.Minimum), If(xs.Count > 0, xs.Min - pad, 0), area.AxisX.Minimum)
                 XMax = If(Double.IsNaN(area.AxisX.Maximum), If(xs.Count > 0, xs.Max + pad, 1), area.AxisX.Maximum)
                 If XMax <= XMin Then XMax = XMin + 1
@@ -146,7 +146,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                     If hi <= lo Then hi = lo + 1
                     Dim st = NiceStep(hi - lo, 8, False)
                     If Double.IsNaN(YMin) Then YMin = Math.Floor(lo / st) * st
-                    If Double.IsNaN(YMax) Then YMax = Math.Ceiling(hi / st) * st
+                    If Double.IsNaN(YMax) Then YMax = Math.Ceiling(hi / st + 0.01) * st
                 End If
                 If YMax <= YMin Then YMax = YMin + 1
             End Sub
@@ -269,12 +269,9 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
             ' Series
             g.SetClip(plot)
-            Dim colW = plot.Width / 60.0F
-            For Each s In Series
-                If s.Points.Count < 2 Then Continue For
-                Dim d = Math.Abs(l.MapX(s.Points(1).XValue) - l.MapX(s.Points(0).XValue))
-                If d > 0 Then colW = Math.Min(colW, d)
-            Next
+            ' Columns share the width of one X unit (a day), side by side per column series
+            Dim colW = Math.Max(2.0F, Math.Min(plot.Width / 10.0F, Math.Abs(l.MapX(l.XMin + 1) - l.MapX(l.XMin))))
+            Dim columns = Series.Where(Function(q) q.ChartType = SeriesChartType.Column AndAlso q.Points.Count > 0).ToList
             For si = 0 To Series.Count - 1
                 Dim s = Series(si)
                 Dim clr = If(s.Color.IsEmpty, Palette(si Mod Palette.Length), s.Color)
@@ -285,9 +282,11 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                     End Using
                 ElseIf s.ChartType = SeriesChartType.Column Then
                     Dim baseY = l.MapY(Math.Max(l.YMin, Math.Min(l.YMax, 0)))
+                    Dim w = colW * 0.8F / columns.Count
+                    Dim left = -colW * 0.4F + columns.IndexOf(s) * w
                     For i = 0 To pts.Length - 1
                         Using b As New SolidBrush(If(s.Points(i).Color.IsEmpty, clr, s.Points(i).Color))
-                            g.FillRectangle(b, pts(i).X - colW * 0.4F, Math.Min(pts(i).Y, baseY), colW * 0.8F, Math.Abs(baseY - pts(i).Y))
+                            g.FillRectangle(b, pts(i).X + left, Math.Min(pts(i).Y, baseY), w, Math.Abs(baseY - pts(i).Y))
                         End Using
                     Next
                 End If
@@ -300,8 +299,13 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                     If label = "" AndAlso s.IsValueShownAsLabel Then label = "#VAL"
                     label = label.Replace("#VAL", dp.YValues(0).ToString)
                     If label <> "" AndAlso s.LabelForeColor.A > 0 Then
+                        ' Above right of the point, moved left or below where it would leave the plot
+                        Dim sz = g.MeasureString(label, Font)
+                        Dim lx = pts(i).X + 3, ly = pts(i).Y - sz.Height - 2
+                        If lx + sz.Width > plot.Right Then lx = Math.Max(plot.Left, pts(i).X - 3 - sz.Width)
+                        If ly < plot.Top Then ly = pts(i).Y + 2
                         Using b As New SolidBrush(s.LabelForeColor)
-                            g.DrawString(label, Font, b, pts(i).X + 3, pts(i).Y - Font.Height - 2)
+                            g.DrawString(label, Font, b, lx, ly)
                         End Using
                     End If
                 Next
