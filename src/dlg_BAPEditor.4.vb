@@ -242,6 +242,8 @@ Partial Public Class dlg_BAPEditor
             'Durch Neusortieren entstanden, keine Neuberechnung
         Else
             ShowVisibleNodesInDGV()
+            ' Mono raises AfterCollapse/AfterExpand before it updates the nodes' IsVisible; the timer draws again.
+            Me.CurrentTVNode = Nothing
         End If
     End Sub
 
@@ -250,6 +252,7 @@ Partial Public Class dlg_BAPEditor
             'Durch Neusortieren entstanden, keine Neuberechnung
         Else
             ShowVisibleNodesInDGV()
+            Me.CurrentTVNode = Nothing
         End If
     End Sub
 

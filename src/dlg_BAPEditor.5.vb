@@ -147,14 +147,17 @@ Partial Public Class dlg_BAPEditor
 
     End Sub
 
-    ' The switch's state; Mono flips a button-style RadioButton on click despite AutoCheck False.
-    Private CalcBAPAktiv As Boolean
+    ' Mono flips a button-style RadioButton on click despite AutoCheck False, before Click is raised;
+    ' the switches' handlers flip Checked themselves, so they first take Mono's flip back.
+    Private Sub UndoMonoFlip(sender As Object)
+        If sender IsNot Nothing AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then sender.Checked = Not sender.Checked
+    End Sub
 
     Private Sub RadioButton_CalcBAPAktiv_Click(sender As Object, e As EventArgs) Handles RadioButton_CalcBAPAktiv.Click
         ' The handler flips Checked itself, so each click toggles the state. A full recalculation
         ' only runs when the option is switched on.
-        CalcBAPAktiv = Not CalcBAPAktiv
-        Me.RadioButton_CalcBAPAktiv.Checked = CalcBAPAktiv
+        UndoMonoFlip(sender)
+        Me.RadioButton_CalcBAPAktiv.Checked = Not Me.RadioButton_CalcBAPAktiv.Checked
         If Me.RadioButton_CalcBAPAktiv.Checked = True Then
 
             CalcCompleteBAP()
@@ -205,11 +208,13 @@ Partial Public Class dlg_BAPEditor
     End Sub
 
     Private Sub RadioButton_BAPShowName_Click(sender As Object, e As EventArgs) Handles RadioButton_BAPShowName.Click
+        UndoMonoFlip(sender)
         Me.RadioButton_BAPShowName.Checked = Not Me.RadioButton_BAPShowName.Checked
         ShowVisibleNodesInDGV()
     End Sub
 
     Private Sub RadioButton_BAPSHowAnfangEnde_Click(sender As Object, e As EventArgs) Handles RadioButton_BAPSHowAnfangEnde.Click
+        UndoMonoFlip(sender)
         Me.RadioButton_BAPSHowAnfangEnde.Checked = Not Me.RadioButton_BAPSHowAnfangEnde.Checked
         ShowVisibleNodesInDGV()
     End Sub
@@ -293,6 +298,7 @@ Partial Public Class dlg_BAPEditor
     End Sub
 
     Private Sub RadioButton_ZoomAll_Click(sender As Object, e As EventArgs) Handles RadioButton_ZoomAll.Click
+        UndoMonoFlip(sender)
         Me.RadioButton_ZoomAll.Checked = Not Me.RadioButton_ZoomAll.Checked
         Me.RadioButton_ZoomFaktor.Checked = False
         Me.Panel_ZoomScrollBar.Visible = False
@@ -306,6 +312,7 @@ Partial Public Class dlg_BAPEditor
     End Sub
 
     Private Sub RadioButton_ZoomGant_Click(sender As Object, e As EventArgs) Handles RadioButton_ZoomGant.Click
+        UndoMonoFlip(sender)
         Me.RadioButton_ZoomGant.Checked = Not Me.RadioButton_ZoomGant.Checked
         Me.RadioButton_ZoomFaktor.Checked = False
         Me.Panel_ZoomScrollBar.Visible = False
@@ -319,6 +326,7 @@ Partial Public Class dlg_BAPEditor
     Private Sub RadioButton_ZoomFaktor_Click(sender As Object, e As EventArgs) Handles RadioButton_ZoomFaktor.Click
 
 
+        UndoMonoFlip(sender)
         Me.RadioButton_ZoomFaktor.Checked = Not Me.RadioButton_ZoomFaktor.Checked
         Me.ZoomFaktorActive = Me.RadioButton_ZoomFaktor.Checked
         Me.Panel_ZoomScrollBar.Visible = Me.RadioButton_ZoomFaktor.Checked
@@ -394,16 +402,19 @@ Partial Public Class dlg_BAPEditor
     End Sub
 
     Private Sub RadioButton_BAPSHowIstLst_Click(sender As Object, e As EventArgs) Handles RadioButton_BAPSHowIstLst.Click
+        UndoMonoFlip(sender)
         Me.RadioButton_BAPSHowIstLst.Checked = Not Me.RadioButton_BAPSHowIstLst.Checked
         ShowVisibleNodesInDGV()
     End Sub
 
     Private Sub RadioButton_BAPSHowIstStor_Click(sender As Object, e As EventArgs) Handles RadioButton_BAPSHowIstStor.Click
+        UndoMonoFlip(sender)
         Me.RadioButton_BAPSHowIstStor.Checked = Not Me.RadioButton_BAPSHowIstStor.Checked
         ShowVisibleNodesInDGV()
     End Sub
 
     Private Sub RadioButton_ShowKalender_Click(sender As Object, e As EventArgs) Handles RadioButton_ShowKalender.Click
+        UndoMonoFlip(sender)
         Me.RadioButton_ShowKalender.Checked = Not Me.RadioButton_ShowKalender.Checked
         Me.ComboBox_ShownCalender.Visible = Me.RadioButton_ShowKalender.Checked
         ' Calendar strips are removed when the calendar display is switched off.

@@ -5,8 +5,10 @@ Public Class dlg_SelectDate
     ''' </summary>
     Public Shared Function Init() As DateTime
         dlg_SelectDate.MonthCalendar1.TodayDate = Now
-        ' Mono draws no day numbers in a MonthCalendar below an 11 pt font; the dialog grows with it.
+        ' Mono draws no day numbers in a MonthCalendar below an 11 pt font, and its AutoSize does not
+        ' grow the dialog to the larger months.
         dlg_SelectDate.MonthCalendar1.Font = New Font(dlg_SelectDate.MonthCalendar1.Font.FontFamily, 11)
+        dlg_SelectDate.ClientSize = New Size(dlg_SelectDate.MonthCalendar1.PreferredSize.Width, dlg_SelectDate.Panel_Menu.Height + dlg_SelectDate.MonthCalendar1.PreferredSize.Height)
 
         dlg_SelectDate.ShowDialog()
 

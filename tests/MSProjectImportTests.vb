@@ -7,7 +7,7 @@ Imports System.Reflection
 ''' </summary>
 Public Class MSProjectImportTests
 
-    Private Shared Function ImportSchedule() As BauablaufplanStruktur
+    Private Shared Function ImportSchedule(Optional clicks As Action(Of dlg_BAPEditor) = Nothing) As BauablaufplanStruktur
         UseGermanCulture()
         Dim file As String = Path.Combine(Path.GetDirectoryName(GetType(MSProjectImportTests).Assembly.Location), "data", "schedule.xml")
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
@@ -16,6 +16,7 @@ Public Class MSProjectImportTests
             editor.OpenFileDialog_MSP.FileName = file
             GetType(dlg_BAPEditor).GetMethod("ImportFromMSP", flags).Invoke(editor, Nothing)
             Assert.True(CBool(GetType(dlg_BAPEditor).GetField("NeedToSave", flags).GetValue(editor)))
+            If clicks IsNot Nothing Then clicks(editor)
             Return GetType(dlg_BAPEditor).GetField("BAPEdit", flags).GetValue(editor)
         End Using
     End Function
@@ -84,6 +85,22 @@ Public Class MSProjectImportTests
         Assert.Equal("Tag der Arbeit", kalender.FreieTage(1).Bez)
         Assert.Equal(New Date(2025, 5, 1), kalender.FreieTage(1).von)
         Assert.Equal(New Date(2025, 5, 1), kalender.FreieTage(1).bis.Date)
+    End Sub
+
+    <Fact>
+    Public Sub ViewSwitchesTurnOnAndOffWithEachClick()
+        ' The editor's view and zoom switches are button-style radio buttons whose handlers flip them.
+        ImportSchedule(Sub(editor)
+                           For Each switch In {editor.RadioButton_BAPShowName, editor.RadioButton_BAPSHowAnfangEnde, editor.RadioButton_BAPSHowIstStor}
+                               switch.PerformClick()
+                               Assert.True(switch.Checked)
+                               switch.PerformClick()
+                               Assert.False(switch.Checked)
+                           Next
+                           editor.RadioButton_ZoomGant.PerformClick()
+                           Assert.True(editor.RadioButton_ZoomGant.Checked)
+                           Assert.False(editor.RadioButton_ZoomAll.Checked)
+                       End Sub)
     End Sub
 
 End Class
