@@ -10,15 +10,6 @@ Public Class DailyReportTests
 
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
-    Private Shared Function QueryScalar(file As String, sql As String) As Object
-        Using c As New SqliteConnection("Data Source=" & file)
-            c.Open()
-            Using cmd As New SqliteCommand(sql, c)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     ''' <summary>Runs a private handler of a form as its button or menu item would.</summary>
     Private Shared Sub Click(target As Object, handler As String)
         target.GetType().GetMethod(handler, Flags).Invoke(target, {Nothing, EventArgs.Empty})

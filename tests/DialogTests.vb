@@ -6,34 +6,6 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class DialogTests
 
-    ''' <summary>
-    ''' Runs act on the first visible form of type T once ready(T) holds, from a timer that ticks
-    ''' inside the modal loop of the call that follows.
-    ''' </summary>
-    Private Shared Function WhenShown(Of T As Form)(ready As Func(Of T, Boolean), act As Action(Of T)) As System.Windows.Forms.Timer
-        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
-                                    If f.Visible AndAlso ready(f) Then
-                                        tm.Stop()
-                                        act(f)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
-
-    Private Shared Function QueryScalar(file As String, sql As String) As Object
-        Using c As New SqliteConnection("Data Source=" & file)
-            c.Open()
-            Using cmd As New SqliteCommand(sql, c)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     Private Shared Function NewLeistung(Firma As String, Text As String, Vertrag As Boolean, Nachtrag As Boolean) As BauleistungStruktur
         Dim l As New BauleistungStruktur
         l.Baufirma = Firma

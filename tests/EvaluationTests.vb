@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports Microsoft.Win32
-Imports Mono.Data.Sqlite
 
 ''' <summary>
 ''' Exit and reopen (J1, J4), project data (J5), the serial check in the info dialog (J6) and the
@@ -11,31 +10,6 @@ Public Class EvaluationTests
 
     Private Const DataKey As String = "HKEY_CURRENT_USER\SOFTWARE\Qualevo\Data"
     Private Shared ReadOnly Day1 As New Date(2024, 3, 4)
-
-    Private Shared Function QueryScalar(file As String, sql As String) As Object
-        Using c As New SqliteConnection("Data Source=" & file)
-            c.Open()
-            Using cmd As New SqliteCommand(sql, c)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>Runs act on the first visible form of type T once ready(T) holds (inside a modal loop).</summary>
-    Private Shared Function WhenShown(Of T As Form)(ready As Func(Of T, Boolean), act As Action(Of T)) As System.Windows.Forms.Timer
-        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
-                                    If f.Visible AndAlso ready(f) Then
-                                        tm.Stop()
-                                        act(f)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
 
     Private Shared Sub WaitFor(done As Func(Of Boolean))
         For i = 1 To 200
@@ -158,6 +132,9 @@ Public Class EvaluationTests
             Assert.Equal(file, Registry.GetValue(DataKey, "dir2", Nothing))
             Assert.Equal("Neubau Halle 7", Registry.GetValue(DataKey, "project", Nothing))
             Assert.Equal(printDir, Registry.GetValue(DataKey, "printpath", Nothing))
+            ' Already on disk: Mono's registry otherwise saves a changed key only seconds later or
+            ' at process exit.
+            Assert.Contains(file, IO.File.ReadAllText(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono/registry/CurrentUser/software/qualevo/data/values.xml")))
             Assert.False(IO.File.Exists(Path.Combine(dir, "rest.pdf")))
             Assert.False(IO.File.Exists(Path.Combine(dir, "rest.jpg")))
             Assert.True(IO.File.Exists(Path.Combine(dir, "rest.txt")))

@@ -11,15 +11,6 @@ Public Class ObstructionTests
     Private Shared ReadOnly Day1 As New Date(2026, 3, 2)
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
-    Private Shared Function QueryScalar(file As String, sql As String) As Object
-        Using c As New SqliteConnection("Data Source=" & file)
-            c.Open()
-            Using cmd As New SqliteCommand(sql, c)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     ''' <summary>
     ''' Runs action; once a visible form of type T satisfies ready (inside action's modal loop), works
     ''' it with act. An exception in act closes the form and fails the test.

@@ -11,31 +11,6 @@ Public Class ReportTests
 
     Private Const Demo As String = " DEMO - VERSION"
 
-    Private Shared Function QueryScalar(file As String, sql As String) As Object
-        Using c As New SqliteConnection("Data Source=" & file)
-            c.Open()
-            Using cmd As New SqliteCommand(sql, c)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>Runs act on the first visible form of type T once ready(T) holds (inside a modal loop).</summary>
-    Private Shared Function WhenShown(Of T As Form)(ready As Func(Of T, Boolean), act As Action(Of T)) As System.Windows.Forms.Timer
-        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
-                                    If f.Visible AndAlso ready(f) Then
-                                        tm.Stop()
-                                        act(f)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-        Return tm
-    End Function
-
     Private Shared Function NewLeistung(Firma As String, Text As String, Vertrag As Boolean, Nachtrag As Boolean) As BauleistungStruktur
         Return New BauleistungStruktur With {.Baufirma = Firma, .Leistungstext = Text, .BAPVorgang = "", .Vertrag = Vertrag, .Nachtrag = Nachtrag}
     End Function

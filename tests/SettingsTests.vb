@@ -10,15 +10,6 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class SettingsTests
 
-    Private Shared Function QueryScalar(file As String, sql As String) As Object
-        Using c As New SqliteConnection("Data Source=" & file)
-            c.Open()
-            Using cmd As New SqliteCommand(sql, c)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     ''' <summary>
     ''' Calls show (which opens a modal dialog of type T) and, once the dialog is visible and ready,
     ''' runs act on it from a timer. An error in act closes the dialog and is raised afterwards.

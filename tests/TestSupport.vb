@@ -1,6 +1,7 @@
 Imports System.Globalization
 Imports System.Reflection
 Imports System.Threading
+Imports Mono.Data.Sqlite
 
 ''' <summary>
 ''' Shared steps of the tests: the program's culture, a project file in a temp folder made and
@@ -80,6 +81,32 @@ Public Module TestSupport
         Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         If fi Is Nothing Then Return ""
         Return " " & CStr(fi.GetValue(f))
+    End Function
+
+    ''' <summary>One value read from the project file with SQLite directly, beside the program's connection.</summary>
+    Public Function QueryScalar(file As String, sql As String) As Object
+        Using c As New SqliteConnection("Data Source=" & file)
+            c.Open()
+            Using cmd As New SqliteCommand(sql, c)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Runs act on the first visible form of type T once ready(T) holds (inside a modal loop).</summary>
+    Public Function WhenShown(Of T As Form)(ready As Func(Of T, Boolean), act As Action(Of T)) As System.Windows.Forms.Timer
+        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
+                                    If f.Visible AndAlso ready(f) Then
+                                        tm.Stop()
+                                        act(f)
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+        Return tm
     End Function
 
 End Module
