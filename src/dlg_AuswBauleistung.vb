@@ -356,7 +356,8 @@ Public Class dlg_AuswBauleistung
         Call DGV_Columns_Visible()
 
         Me.LoadData = False
-        Me.DataGridView_Abschnitte.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
+        ' Under Mono, AllCells sizes the rows so that their text is no longer drawn; there they keep their height.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Me.DataGridView_Abschnitte.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
 
 
     End Sub
