@@ -31,7 +31,7 @@ Public Class BHAReport
         BHAReport.Fotos(BHARpt)
         BHAReport.Footer(BHARpt)
 
-        Dim PDFName As String = "BHA_" & BHAToPrint.LfdNr.ToString("0000") & "_" & BHAToPrint.Datum.ToString("yyyy-MM-dd") & ".pdf"
+        Dim PDFName As String = "BHA_" & BHAToPrint.Nr.ToString("0000") & "_" & BHAToPrint.Datum.ToString("yyyy-MM-dd") & ".pdf"
         BHARpt.SaveAs2(IO.Path.Combine(DirPathPDF, PDFName), WdSaveFormat.wdFormatPDF)
         BHARpt.Close()
         WordApp.Quit()
@@ -421,7 +421,7 @@ Public Class BHAReport
     Public Shared Sub UrsachenAnordnung(ByVal Rpt As Word.Document)
 
         Dim Col1 As Single = 1.5 * 56.7 'in Worten!!
-        If BHAToPrint.Urs_Plan_Used = True Then
+        If BHAToPrint.Urs_Anord_Used = True Then
             'Anordnung 
             Rpt.Range.InsertParagraphAfter()
 

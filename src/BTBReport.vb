@@ -137,14 +137,16 @@ Public Class BTBReport
             fototxt.Cell(1, 1).Range.Font.Underline = False
             fototxt.Cell(1, 1).Range.Font.Size = 10
 
+            Dim Row As Integer = 0
             For b = 1 To BTBToPrint.FotosCount
                 If BTBToPrint.Fotos(b).Print.BTB = True Then
+                    Row += 1
                     ' The full-size image is loaded only when it is missing and then stays in the
                     ' structure. The properties line below also reads its Width and Height.
                     If BTBToPrint.Fotos(b).Image Is Nothing Then BTBToPrint.Fotos(b).Image = DataBaseCenter.LoadFullSizePicture(BTBToPrint.Fotos(b).ID)
-                    ' Photo b goes into row 2 * b, so b = 3 gives row 6. Row 1 holds the heading,
-                    ' and the odd rows in between are not written.
-                    fototxt.Cell(1 + b + b - 1, 1).Range.InlineShapes.AddPicture(CentralOperations.SaveTempPictureFile(BTBToPrint.Fotos(b).Image))
+                    ' The Row-th printed photo goes into row 2 * Row, so Row = 3 gives row 6. Row 1
+                    ' holds the heading, and the odd rows in between are not written.
+                    fototxt.Cell(1 + Row + Row - 1, 1).Range.InlineShapes.AddPicture(CentralOperations.SaveTempPictureFile(BTBToPrint.Fotos(b).Image))
                     ' Runs only after AddPicture has read the file whose path was returned above.
                     CentralOperations.SaveTempPictureFile(Nothing, True)
                     ' '#' is a line-break placeholder that is turned into CRLF below. A '#' inside
@@ -182,21 +184,21 @@ Public Class BTBReport
                                      "Größe: " & BTBToPrint.Fotos(b).Image.Width.ToString & " x " & BTBToPrint.Fotos(b).Image.Height.ToString
                     End If
                     txtBTBothoType = txtBTBothoType.Replace("#", Chr(13) + Chr(10))
-                    fototxt.Cell(1 + b + b - 1, 2).Range.Text = txtBTBothoType
+                    fototxt.Cell(1 + Row + Row - 1, 2).Range.Text = txtBTBothoType
                     ' Borders are switched on and then all but the bottom one removed, so each
                     ' photo row ends with a single rule and no box.
-                    fototxt.Cell(1 + b + b - 1, 1).Range.Borders.Enable = True
-                    fototxt.Cell(1 + b + b - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleSingle
-                    fototxt.Cell(1 + b + b - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderTop).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
-                    fototxt.Cell(1 + b + b - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderLeft).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
-                    fototxt.Cell(1 + b + b - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderRight).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
+                    fototxt.Cell(1 + Row + Row - 1, 1).Range.Borders.Enable = True
+                    fototxt.Cell(1 + Row + Row - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleSingle
+                    fototxt.Cell(1 + Row + Row - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderTop).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
+                    fototxt.Cell(1 + Row + Row - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderLeft).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
+                    fototxt.Cell(1 + Row + Row - 1, 1).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderRight).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
 
 
-                    fototxt.Cell(1 + b + b - 1, 2).Range.Borders.Enable = True
-                    fototxt.Cell(1 + b + b - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleSingle
-                    fototxt.Cell(1 + b + b - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderTop).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
-                    fototxt.Cell(1 + b + b - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderLeft).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
-                    fototxt.Cell(1 + b + b - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderRight).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
+                    fototxt.Cell(1 + Row + Row - 1, 2).Range.Borders.Enable = True
+                    fototxt.Cell(1 + Row + Row - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleSingle
+                    fototxt.Cell(1 + Row + Row - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderTop).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
+                    fototxt.Cell(1 + Row + Row - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderLeft).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
+                    fototxt.Cell(1 + Row + Row - 1, 2).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderRight).LineStyle = Microsoft.Office.Interop.Word.WdLineStyle.wdLineStyleNone
 
                 End If
             Next

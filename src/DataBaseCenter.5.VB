@@ -109,7 +109,7 @@ Partial Public Class DataBaseCenter
             BEHLocalMain.BehinderungenDaten(zaehlerrows).DruckDatum = GetSingleDBFieldValue("SELECT * from behinderungen_daten  where id=" + BEHLocalMain.BehinderungenDaten(zaehlerrows).ID.ToString, "print_date", Nothing)
             BEHLocalMain.BehinderungenDaten(zaehlerrows).DruckName = GetSingleDBFieldValue("SELECT * from behinderungen_daten  where id=" + BEHLocalMain.BehinderungenDaten(zaehlerrows).ID.ToString, "print_path", "")
 
-            If (currentCategoryName <> BEHLocalMain.BehinderungenDaten(zaehlerrows).Typ) Then
+            If currentCategoryNode Is Nothing OrElse currentCategoryName <> BEHLocalMain.BehinderungenDaten(zaehlerrows).Typ Then
                 currentCategoryNode = TreeView_BHA.Nodes.Add(BEHLocalMain.BehinderungenDaten(zaehlerrows).Typ)
                 currentCategoryName = BEHLocalMain.BehinderungenDaten(zaehlerrows).Typ
             End If

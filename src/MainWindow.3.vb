@@ -62,10 +62,10 @@ Partial Public Class MainWindow
 
                     If ListBHAIsActive Or ListBHAIsFinish Or ListBHAIsToBeDone Then
                         dgv.Rows.Add()
-                        ' The Tag is the number as text. SetBHASelection hands it to
+                        ' The Tag is the ID as text. SetBHASelection hands it to
                         ' SetSelectionInBHATable, where it is converted to Integer and compared
                         ' against ID.
-                        dgv.Rows(dgv.Rows.Count - 1).Tag = BHA.BehinderungenDaten(j).Nr.ToString
+                        dgv.Rows(dgv.Rows.Count - 1).Tag = BHA.BehinderungenDaten(j).ID.ToString
                         If BHA.BehinderungenDaten(j).Locked = False Then
                             dgv.Rows(dgv.Rows.Count - 1).Cells(0).Value = My.Resources.unlock_green
                         Else

@@ -158,7 +158,7 @@ Partial Public Class dlg_AnalyseAbschnitte
             Dim bha As BehinderungenBasisStruktur = BHAs.BehinderungenDaten(iBHA)
             For iVrg = 1 To bha.BAP.AnzahlVorgange
                 Dim VrgNachfolger As String = bha.BAP.Vorgange(iVrg).NachfolgerUID
-                Dim FNachfolgerUIDArray() As String = Split(VrgNachfolger, ";")
+                Dim FNachfolgerUIDArray() As String = VrgNachfolger.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
                 For [iN] = 0 To UBound(FNachfolgerUIDArray)
                     Dim VrgUID As Integer = CentralBauablauf.GetLinkTyp(FNachfolgerUIDArray([iN])).Vrg
                     Dim NewDate As Date = GetIstMinDateOfVrgByUID(VrgUID)

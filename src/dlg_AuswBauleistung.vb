@@ -316,7 +316,7 @@ Public Class dlg_AuswBauleistung
 
                     'filtercheck
 
-                    FilterRes = CheckFilterBauleistung(Bautagesberichte.BTB(i).Datum, Bautagesberichte.BTB(i).Bauleistung(j), Abschnitte(a))
+                    FilterRes = FilterRes Or CheckFilterBauleistung(Bautagesberichte.BTB(i).Datum, Bautagesberichte.BTB(i).Bauleistung(j), Abschnitte(a))
 
 
                 Next
@@ -483,7 +483,7 @@ Public Class dlg_AuswBauleistung
             BHAIndex = -1
             ' The disruption's report list is rebuilt from the database so the schedule views see
             ' the new link.
-            BHAIndex = Array.FindIndex(CentralDataStore.Behinderungen.BehinderungenDaten, Function(slst As CentralDataStore.BehinderungenBasisStruktur) slst.ID = BHANrText)
+            BHAIndex = Array.FindIndex(CentralDataStore.Behinderungen.BehinderungenDaten, Function(slst As CentralDataStore.BehinderungenBasisStruktur) slst.Nr = BHANrText)
 
             Dim ZwGestLst As CentralDataStore.BautagesberichteStruktur
             ZwGestLst.BTB = New CentralDataStore.BautagesberichtStruktur(10000) {}
@@ -513,7 +513,7 @@ Public Class dlg_AuswBauleistung
                 'Update globale Liste
 
                 BHAIndex = -1
-                BHAIndex = Array.FindIndex(CentralDataStore.Behinderungen.BehinderungenDaten, Function(slst As CentralDataStore.BehinderungenBasisStruktur) slst.ID = BeforeEditBBLst)
+                BHAIndex = Array.FindIndex(CentralDataStore.Behinderungen.BehinderungenDaten, Function(slst As CentralDataStore.BehinderungenBasisStruktur) slst.Nr = BeforeEditBBLst)
 
                 Dim ZwGestLst As CentralDataStore.BautagesberichteStruktur
                 ZwGestLst.BTB = New CentralDataStore.BautagesberichtStruktur(10000) {}

@@ -156,7 +156,7 @@ Public Class dlg_BAP
 
             For n = 0 To UBound(BHANr)
                 Dim BHANrValue As Integer = CInt(BHANr(n))
-                Dim nx1 As Integer = Array.FindIndex(Behinderungen.BehinderungenDaten, Function(f) f.Nr = BHANrValue)
+                Dim nx1 As Integer = Array.FindIndex(Behinderungen.BehinderungenDaten, Function(f) f.ID = BHANrValue)
                 ' Vorgange is read from 1 to AnzahlVorgange here.
                 For i As Integer = 1 To Behinderungen.BehinderungenDaten(nx1).BAP.AnzahlVorgange
                     Dim VrgIndex As Integer = Behinderungen.BehinderungenDaten(nx1).BAP.Vorgange(i).Index

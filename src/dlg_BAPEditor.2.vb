@@ -42,7 +42,8 @@ Partial Public Class dlg_BAPEditor
     End Sub
 
     Private Sub LoadBAPToEdit()
-        Me.MaxUID = CentralDataStore.Bauablauf.MaxUID
+        ' New UIDs continue above every UID of the saved plan and of the edited one.
+        Me.MaxUID = Math.Max(CentralDataStore.Bauablauf.MaxUID, Me.BAPEdit.Vorgange.Max(Function(v) v.UID))
 
         CopyTreeView(MakeBAPTreeView(Me.BAPEdit, False, True), Me.TreeView_EditBAP)
         ' Clearing the node forces the next timer tick to rebuild the grid and chart.

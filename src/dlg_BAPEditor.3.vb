@@ -259,7 +259,7 @@ Partial Public Class dlg_BAPEditor
     '  Following code updates PSP codes in TreeView if node is moved
     '##############################################################################################################
     Private Sub UpdatePSPCodes()
-        ' Only root-level nodes are passed on, and each call renumbers just the node it is given.
+        ' Only root-level nodes are passed on; each call renumbers the node and the nodes below it.
         ' After that, every task's Index and nr1 to nr10 are refreshed from its PSPNr.
         For Each tvn As TreeNode In TreeView_EditBAP.Nodes
             UpdatePSPCodesAllNodes(tvn)
@@ -297,13 +297,16 @@ Partial Public Class dlg_BAPEditor
         Next
     End Sub
     ''' <summary>
-    ''' This renumbers only the node passed in; its children are not visited.
+    ''' This renumbers the node passed in and all nodes below it.
     ''' </summary>
     Private Sub UpdatePSPCodesAllNodes(ByVal tvn As TreeNode)
         Dim tmpBAPIndex As Integer = -1
         tmpBAPIndex = GetTmpBAPIndex(CInt(tvn.Tag))
         ' A node without a matching task gives index -1, and Vorgange(-1) throws.
         BAPEdit.Vorgange(tmpBAPIndex).PSPNr = GetNodePSP(tvn)
+        For Each child As TreeNode In tvn.Nodes
+            UpdatePSPCodesAllNodes(child)
+        Next
     End Sub
     Private Function GetNodePSP(ByVal tvn As TreeNode) As String
         ' Each level uses the node's 1-based position among its siblings. For example, the third

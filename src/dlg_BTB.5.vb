@@ -80,9 +80,9 @@ Partial Public Class dlg_BTB
 
                 For i As Integer = 0 To DataGridView_FotosBTB.SelectedRows.Count - 1
 
-                    ' Deletion reads the photo ID from the row Tag, while the double-click reads
-                    ' it from the cell Tag. Both must hold the same ID.
-                    Dim ElementID As Integer = DataGridView_FotosBTB.Rows(DataGridView_FotosBTB.SelectedRows(i).Index).Tag
+                    ' Deletion reads the photo ID from the hidden ID column; Mono loses a row Tag
+                    ' set while the photo tab is hidden.
+                    Dim ElementID As Integer = DataGridView_FotosBTB.Rows(DataGridView_FotosBTB.SelectedRows(i).Index).Cells("ID").Value
 
                     ' BB here is again the photo element of BTB.Fotos, not the shared store.
                     Dim indexBild = Array.FindIndex(BTB.Fotos, Function(BB) BB.ID = ElementID)

@@ -41,6 +41,13 @@ Partial Public Class dlg_BTB
         If BTB.Temp_max <> "" Then dlg_BTB.ComboBox_TempMax.Text = BTB.Temp_max Else dlg_BTB.ComboBox_TempMax.SelectedIndex = -1
         If BTB.TempBauteil <> "" Then dlg_BTB.ComboBox_TempBauteil.Text = BTB.TempBauteil Else dlg_BTB.ComboBox_TempBauteil.SelectedIndex = -1
         If BTB.WindV <> "" Then dlg_BTB.ComboBox_WindV.Text = BTB.WindV Else dlg_BTB.ComboBox_WindV.SelectedIndex = -1
+        ' Mono keeps typed text that is no list item when SelectedIndex is set to -1 (.NET clears it).
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            If BTB.Temp_min = "" Then dlg_BTB.ComboBox_TempMin.Text = ""
+            If BTB.Temp_max = "" Then dlg_BTB.ComboBox_TempMax.Text = ""
+            If BTB.TempBauteil = "" Then dlg_BTB.ComboBox_TempBauteil.Text = ""
+            If BTB.WindV = "" Then dlg_BTB.ComboBox_WindV.Text = ""
+        End If
         ' A wind direction with no matching item leaves the list unselected.
         dlg_BTB.ComboBox_WinE.SelectedIndex = dlg_BTB.ComboBox_WinE.FindString(BTB.WindE)
         dlg_BTB.CheckBox_Sonne.Checked = BTB.FlagSonne

@@ -24,9 +24,9 @@ Public Class dlg_Sicherung
         TextBox_Directory.Text = CentralDataStore.ProjectData.Backup.Directroy
 
         ListView_Backups.Items.Clear()
-        ' History rows 0 to 100 are scanned, and a row is listed only when its date cell is
-        ' non-empty.
-        For i = 0 To 100
+        ' History rows 1 to 100 are scanned (row 0 holds the number of the latest entry), and a row
+        ' is listed only when its date cell is non-empty.
+        For i = 1 To 100
             If CentralDataStore.ProjectData.Backup.History(i, 0) <> "" Then
                 ListView_Backups.Items.Add(CentralDataStore.ProjectData.Backup.History(i, 0))
                 ListView_Backups.Items(ListView_Backups.Items.Count - 1).SubItems.Add(CentralDataStore.ProjectData.Backup.History(i, 1))

@@ -39,9 +39,8 @@ Partial Public Class dlg_Storung
         'FIll Combobox
         ComboBox_BHABearbeiter.Items.AddRange(CentralDataStore.Behinderungen.BearbeiterList.ToArray)
         'Sichere FC welches Listenelement angeklickt wurde
-        ComboBox_BHABearbeiter.SelectedIndex = dlg_BTB.ComboBox_Bearbeiter.FindString(BB.Bearbeiter)
-        ' SelectedIndex comes from a search in dlg_BTB.ComboBox_Bearbeiter, not in this box. Text
-        ' is set next so that this box always shows BB.Bearbeiter, whatever index was found.
+        ComboBox_BHABearbeiter.SelectedIndex = ComboBox_BHABearbeiter.FindString(BB.Bearbeiter)
+        ' Text is set next so that this box always shows BB.Bearbeiter, whatever index was found.
         ComboBox_BHABearbeiter.Text = BB.Bearbeiter
         TextBox_BHATitel.Text = BB.BezKurz
         TextBox_BHAOrt.Text = BB.Ort
