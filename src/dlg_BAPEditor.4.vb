@@ -347,6 +347,16 @@ Partial Public Class dlg_BAPEditor
 
     End Sub
 
+    ' Under Mono, Enter in the grid moves on to a cell of the rows that CellEndEdit has rebuilt, and fails;
+    ' there Enter ends the edit as a click does.
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        If keyData = Keys.Enter AndAlso Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Me.DataGridView_EditBAP.IsCurrentCellInEditMode Then
+            Me.DataGridView_EditBAP.EndEdit()
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub TreeView_EditBAP_AfterLabelEdit(sender As Object, e As NodeLabelEditEventArgs) Handles TreeView_EditBAP.AfterLabelEdit
         '-------------------------------------------------------------------------------------------------
         'Label der Mulformatenxode neu hinzufügen

@@ -103,4 +103,34 @@ Public Class MSProjectImportTests
                        End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EnterEndsACellEditAboveTheLastRow()
+        ' Info → BAP-Editor on a new project, the schedule imported, 4 typed into the "Dauer" cell of
+        ' "Fundamente" (UID 3) and Enter pressed; CellEndEdit then rebuilds the rows.
+        OpenProject(CreateProject())
+        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim editor As Global.Qualevo.dlg_BAPEditor = Global.Qualevo.My.MyProject.Forms.dlg_BAPEditor
+        dlg_BAPEditor.Init()
+        Try
+            editor.OpenFileDialog_MSP.FileName = Path.Combine(Path.GetDirectoryName(GetType(MSProjectImportTests).Assembly.Location), "data", "schedule.xml")
+            GetType(dlg_BAPEditor).GetMethod("ImportFromMSP", flags).Invoke(editor, Nothing)
+            editor.TreeView_EditBAP.ExpandAll()
+            Dim grid As DataGridView = editor.DataGridView_EditBAP
+            ' The editor's timer shows the expanded rows.
+            Dim until As Date = Date.Now.AddSeconds(5)
+            Do While grid.Rows.Count < 5 AndAlso Date.Now < until
+                Application.DoEvents()
+            Loop
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Column_UID").Value) = "3").Cells("Column_Dauer")
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "4"
+            grid.EditingControl.PreProcessMessage(Message.Create(grid.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+
+            Assert.False(grid.IsCurrentCellInEditMode)
+            Assert.Equal("4", TaskByName(GetType(dlg_BAPEditor).GetField("BAPEdit", flags).GetValue(editor), "Fundamente").Dauer)
+        Finally
+            AnswerDialogs(DialogResult.No, Sub() editor.Button_Close.PerformClick())
+        End Try
+    End Sub
+
 End Class
