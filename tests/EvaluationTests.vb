@@ -4,7 +4,8 @@ Imports Microsoft.Win32
 ''' <summary>
 ''' Exit and reopen (J1, J4), project data (J5), the serial check in the info dialog (J6) and the
 ''' evaluations of personnel, equipment, photos and entries (J31 to J34), each through the call its
-''' menu button makes, on a project with ten daily reports made by the program's save functions.
+''' menu button makes, on a project with ten daily reports made by the program's save functions; the
+''' work-performed evaluation and the schedule chart on a project with a schedule (issue 13).
 ''' </summary>
 Public Class EvaluationTests
 
@@ -106,6 +107,37 @@ Public Class EvaluationTests
             End If
         Next
         ' Opened again, as after the resource pool and the reports were entered.
+        OpenProject(file)
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' A project with the linked tasks 1 "Erdarbeiten" -> 2 "Fundamente" -> 3 "Mauerwerk" -> 4 "Dach",
+    ''' four reports from Day1 with one work item each, on the tasks "1", "2", "2;3" and "4", and the
+    ''' obstruction "Frost" on tasks 2 and 3, saved after another one was deleted: its ID (2) is not its Nr (1).
+    ''' </summary>
+    Private Shared Function MakeScheduleSite() As String
+        Dim file As String = CreateProject()
+        OpenProject(file)
+        Dim bap As BauablaufplanStruktur = DataBaseCenter.GetBauablauf()
+        DataBaseCenter.GetBauablaufplanKalender(bap)
+        Dim names = {"Erdarbeiten", "Fundamente", "Mauerwerk", "Dach"}
+        bap.AnzahlVorgange = 4
+        ReDim bap.Vorgange(4)
+        For t = 1 To 4
+            bap.Vorgange(t) = New BauablaufVorgangeStruktur With {.UID = t, .PSPNr = t.ToString, .Name = names(t - 1), .nr1 = t, .Dauer = "5", .Anfang = Day1.AddDays(7 * t - 7),
+                .Ende = Day1.AddDays(7 * t - 3), .VorgangerUID = If(t > 1, CStr(t - 1), ""), .NachfolgerUID = If(t < 4, CStr(t + 1), ""), .KalenderName = "Standard"}
+        Next
+        DataBaseCenter.SaveBAPToDB(bap)
+        Dim tasks = {"1", "2", "2;3", "4"}
+        For d = 0 To 3
+            Dim id As Integer = DataBaseCenter.CreateNewBTB(Day1.AddDays(d))
+            DataBaseCenter.SaveLeistungToBTB(id, New BauleistungStruktur With {.Baufirma = "Rohbau GmbH", .Leistungstext = "Leistung " & tasks(d), .BAPVorgang = tasks(d), .Vertrag = True}, -1)
+        Next
+        DataBaseCenter.DeleteBHA(DataBaseCenter.SaveBehinderung(New BehinderungenBasisStruktur With {.ID = -1, .Typ = "Behinderung", .BezKurz = "Alt"}))
+        Dim bha As BehinderungenBasisStruktur = DataBaseCenter.SaveBehinderung(New BehinderungenBasisStruktur With {
+            .ID = -1, .Typ = "Behinderung", .BezKurz = "Frost", .Datum = Day1, .Anfang = Day1, .Ende = Day1.AddDays(1)})
+        DataBaseCenter.SaveBHABAP("2;3", bha.Nr.ToString)
         OpenProject(file)
         Return file
     End Function
@@ -422,6 +454,77 @@ Public Class EvaluationTests
         Assert.Equal("BTB-Nr.;KW;Datum;Typ;Kategorie;Eintrag", lines(0))
         Assert.Equal("2;10;" & Day1.AddDays(1).ToShortDateString & ";Sonstige;Abnahme;Bemerkung Tag 2, Sohle", lines(3))
         Assert.Contains("Interne", lines(4))
+    End Sub
+
+    <Fact>
+    Public Sub WorkPerformedTaskFilterKeepsTheItemOnSeveralTasks()
+        MakeScheduleSite()
+        dlg_AuswBauleistung.Init(CentralDataStore.Bautagesberichte, CentralDataStore.Behinderungen)
+        Dim Ausw As dlg_AuswBauleistung = Global.Qualevo.My.MyProject.Forms.dlg_AuswBauleistung
+        Dim grid As DataGridView = Ausw.DataGridView_Abschnitte
+        Try
+            WaitFor(Function() grid.Rows.Count = 4)
+            Dim tm = WhenShown(Of dlg_AuswBauleistungFilter)(Function(f) f.TreeView_BAP.Nodes.Count = 4,
+                                                          Sub(f)
+                                                              FindNode(f.TreeView_BAP.Nodes, "2 Fundamente").Checked = True
+                                                              f.Button_Apply.PerformClick()
+                                                          End Sub)
+            Ausw.Button_Filter.PerformClick()
+            tm.Dispose()
+            Assert.Equal({"Leistung 2", "Leistung 2;3"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Bauleistung").Value)))
+        Finally
+            Ausw.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkPerformedObstructionNrTypedInTheGridLinksTheReportAndClearingUnlinksIt()
+        Dim file As String = MakeScheduleSite()
+        dlg_AuswBauleistung.Init(CentralDataStore.Bautagesberichte, CentralDataStore.Behinderungen)
+        Dim Ausw As dlg_AuswBauleistung = Global.Qualevo.My.MyProject.Forms.dlg_AuswBauleistung
+        Dim grid As DataGridView = Ausw.DataGridView_Abschnitte
+        ' Typed into "Störung-Nr." of the item on "2;3" (third report), then Enter.
+        Dim type As Action(Of String) = Sub(text)
+                                            grid.CurrentCell = grid.Rows(2).Cells("BHANr")
+                                            grid.BeginEdit(True)
+                                            grid.EditingControl.Text = text
+                                            grid.EndEdit()
+                                        End Sub
+        Dim links As String = "select count(*) from behinderungen_btb where ref_bb=1 and ref_btb=" & CentralDataStore.Bautagesberichte.BTB(3).ID
+        Try
+            WaitFor(Function() grid.Rows.Count = 4)
+            type("1")
+            Assert.Equal("Frost", grid.Rows(2).Cells("BHA").Value)
+            Assert.Equal(1L, QueryScalar(file, links))
+            type("")
+            Assert.Equal("", grid.Rows(2).Cells("BHA").Value)
+            Assert.Equal(0L, QueryScalar(file, links))
+        Finally
+            Ausw.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ScheduleChartFilterDrawsTheTickedObstruction()
+        MakeScheduleSite()
+        Dim chart As dlg_BAP = Global.Qualevo.My.MyProject.Forms.dlg_BAP
+        Invoke(Main, "Button_Ausw_BAP_Click", Nothing, EventArgs.Empty)
+        Application.DoEvents()
+        Try
+            Dim tm = WhenShown(Of dlg_AuswBauleistungFilter)(Function(f) f.TreeView_BHA.Nodes.Count = 1,
+                                                          Sub(f)
+                                                              FindNode(f.TreeView_BHA.Nodes, "1 - Frost").Checked = True
+                                                              f.Button_Apply.PerformClick()
+                                                          End Sub)
+            chart.Button_Filter.PerformClick()
+            tm.Dispose()
+            ' One box on each of its tasks, 2 and 3, labelled with its Nr.
+            Dim boxes = chart.Chart_BAP.Series.Where(Function(s) s.Name.StartsWith("BHA")).ToList()
+            Assert.Equal(2, boxes.Count)
+            Assert.All(boxes, Sub(s) Assert.Contains(s.Points, Function(p) p.Label = "[1] Frost"))
+        Finally
+            chart.Close()
+        End Try
     End Sub
 
 End Class

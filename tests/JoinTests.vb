@@ -154,4 +154,19 @@ Public Class JoinTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SectionAnalysisForBauSimTakesAnObstructionOnTheLastTask()
+        Dim file As String = MakeSite(4)
+        ' "Frost" also on 14 "Mauerwerk", which has no successor.
+        DataBaseCenter.SaveBHABAP("12;13;14", CStr(Behinderungen.BehinderungenDaten(1).Nr))
+        OpenProject(file)
+        Dim sections As dlg_AnalyseAbschnitte.Abschnitte_Struktur = dlg_AnalyseAbschnitte.InitFromBauSim()
+        Try
+            Assert.True(sections.AnzahlAbschnitte >= 1)
+            Assert.Equal(Day1, sections.Abschnitt(1).Anfang)
+        Finally
+            dlg_AnalyseAbschnitte.RemoteClose()
+        End Try
+    End Sub
+
 End Class

@@ -47,9 +47,9 @@ Public Class ObstructionTests
         GetType(MainWindow).GetMethod(handler, Flags, Nothing, {GetType(Object), e.GetType()}, Nothing).Invoke(Main, {Nothing, e})
     End Sub
 
-    ''' <summary>A click on the row of the obstruction with this number in MainWindow's list.</summary>
+    ''' <summary>A click on the row showing the obstruction with this number ("[nr] Lfd. Nr ...") in MainWindow's list.</summary>
     Private Shared Sub ClickObstruction(nr As Integer)
-        Dim row As DataGridViewRow = Main.DataGridView_BHA.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Tag) = nr.ToString)
+        Dim row As DataGridViewRow = Main.DataGridView_BHA.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value).StartsWith("[" & nr & "] "))
         Click("DataGridView_BHA_CellClick", New DataGridViewCellEventArgs(4, row.Index))
     End Sub
 
@@ -314,6 +314,96 @@ Public Class ObstructionTests
 
         Assert.Equal("2", CStr(QueryScalar(file, "select group_concat(ref_bild) from bilder_ref where typ=3 and ref_typ=1")))
         Assert.Equal({True, False}, printFlags)
+    End Sub
+
+    ' ------------------------------------------------------------------- slips of issue 12
+
+    <Fact>
+    Public Sub ObstructionWithoutTypeIsListedUnderTheEmptyTypeAndTheProjectOpensAgain()
+        Dim file As String = MakeSite()
+        WithDialog(Of dlg_Storung)(Function(f) f.Label_BHANr.Text = "Neu",
+                                   Sub(f)
+                                       f.TextBox_BHATitel.Text = "Ohne Typ"
+                                       f.MaskedTextBox_BHAVon.Text = "02.03.2026 07:00"
+                                       f.Button_OptionsBTB.PerformClick()
+                                   End Sub,
+                                   Sub() Click("Button_MenuNeuBHA_Click"))
+        OpenProject(file)
+
+        Assert.Equal("Ohne Typ", ListedTitles())
+        Assert.Equal("", CStr(Main.DataGridView_BHA.Rows(0).Tag))
+    End Sub
+
+    <Fact>
+    Public Sub AfterADeleteEditOpensTheObstructionLastClicked()
+        MakeSite(Obstruction("Behinderung", "A", Day1, Nothing), Obstruction("Behinderung", "B", Day1, Nothing),
+                 Obstruction("Behinderung", "C", Day1, Nothing), Obstruction("Behinderung", "D", Day1, Nothing))
+        ClickObstruction(4)
+        AnswerDialogs(DialogResult.Yes, Sub() Click("Button_MenuLöschenBHA_Click"))
+        ' The new one gets ID 5 and Nr 4.
+        WithDialog(Of dlg_Storung)(Function(f) f.Label_BHANr.Text = "Neu",
+                                   Sub(f)
+                                       f.ComboBox_BHATyp.Text = "Behinderung"
+                                       f.TextBox_BHATitel.Text = "E"
+                                       f.Button_OptionsBTB.PerformClick()
+                                   End Sub,
+                                   Sub() Click("Button_MenuNeuBHA_Click"))
+        ClickObstruction(1)
+        ClickObstruction(4)
+        Dim opened As String = Nothing
+        WithDialog(Of dlg_Storung)(Function(f) f.Label_BHANr.Text <> "Neu",
+                                   Sub(f)
+                                       opened = f.TextBox_BHATitel.Text
+                                       f.Button_OptionsBTB.PerformClick()
+                                   End Sub,
+                                   Sub() Click("Button_MenuÄndernBHA_Click"))
+
+        Assert.Equal("E", opened)
+    End Sub
+
+    <Fact>
+    Public Sub ObstructionWithoutAuthorOpensAfterADailyReportWithAuthorWasEdited()
+        Dim nobody As BehinderungenBasisStruktur = Obstruction("Behinderung", "Kran", Day1, Nothing)
+        nobody.Bearbeiter = ""
+        Dim file As String = MakeSite(nobody)
+        ' A third report, by Schulz; the last one is selected when the project opens.
+        DataBaseCenter.ExecuteSQLUpdate("bautagesbericht", "verfasser", "Schulz", "nr", CStr(DataBaseCenter.CreateNewBTB(Day1.AddDays(2))), True)
+        OpenProject(file)
+        WithDialog(Of dlg_BTB)(Function(f) True, Sub(f) f.Button_Close.PerformClick(), Sub() Click("Button_MenuÄndernBTB_Click"))
+        ClickObstruction(1)
+        Dim author As String = Nothing
+        WithDialog(Of dlg_Storung)(Function(f) f.TextBox_BHATitel.Text = "Kran",
+                                   Sub(f)
+                                       author = f.ComboBox_BHABearbeiter.Text
+                                       f.Button_OptionsBTB.PerformClick()
+                                   End Sub,
+                                   Sub() Click("Button_MenuÄndernBHA_Click"))
+
+        Assert.Equal("", author)
+    End Sub
+
+    <Fact>
+    Public Sub PrintWritesOneFilePerObstructionWithItsOrderTable()
+        ' A Störbericht no. 1 caused only by an order and a Stundenlohnleistung no. 1, neither with a date.
+        Dim ordered As BehinderungenBasisStruktur = Obstruction("Störbericht", "Strom", Day1, Nothing)
+        ordered.Urs_Anord_Grund_list = "0"
+        Dim file As String = MakeSite(ordered, Obstruction("Stundenlohnleistung", "Regie", Day1, Nothing))
+        CentralDataStore.ProjectData.PrintPath = NewTempFolder()
+        WithDialog(Of dlg_StapelDruckBHA)(Function(f) f.ListView_BHA.Items.Count = 2,
+                                          Sub(f)
+                                              f.Button_CheckAll.PerformClick()
+                                              f.Button_DruckenBHA.PerformClick()
+                                              f.Button_Close.PerformClick()
+                                          End Sub,
+                                          Sub() Click("Button_MenuDruckenBHA_Click"))
+
+        Assert.Equal(2, Directory.GetFiles(CentralDataStore.ProjectData.PrintPath).Length)
+        For Each title In {"Strom", "Regie"}
+            Dim name As String = CStr(QueryScalar(file, "select print_path from behinderungen_daten where bez_kurz='" & title & "'"))
+            Dim text As String = IO.File.ReadAllText(Path.Combine(CentralDataStore.ProjectData.PrintPath, name))
+            Assert.Contains("Bezeichnung: | " & title, text)
+            Assert.Equal(title = "Strom", text.Contains("Geänderte Leistungen | "))
+        Next
     End Sub
 
 End Class
