@@ -43,7 +43,10 @@ Partial Public Class dlg_BAPEditor
 
     Private Sub LoadBAPToEdit()
         ' New UIDs continue above every UID of the saved plan and of the edited one.
-        Me.MaxUID = Math.Max(CentralDataStore.Bauablauf.MaxUID, Me.BAPEdit.Vorgange.Max(Function(v) v.UID))
+        Me.MaxUID = CentralDataStore.Bauablauf.MaxUID
+        For i As Integer = 1 To Me.BAPEdit.AnzahlVorgange
+            Me.MaxUID = Math.Max(Me.MaxUID, Me.BAPEdit.Vorgange(i).UID)
+        Next
 
         CopyTreeView(MakeBAPTreeView(Me.BAPEdit, False, True), Me.TreeView_EditBAP)
         ' Clearing the node forces the next timer tick to rebuild the grid and chart.

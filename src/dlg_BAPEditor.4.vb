@@ -212,6 +212,9 @@ Partial Public Class dlg_BAPEditor
                 'Es soll gelöscht werden
                 Dim NewSel As TreeNode = Me.TreeView_EditBAP.SelectedNode.Parent
 
+                ' Mono collapses an expanded node that is removed; its AfterCollapse would renumber the
+                ' tasks already taken from the list, so there the node is collapsed first.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then Me.TreeView_EditBAP.SelectedNode.Collapse()
                 ' The task list is reduced while the node is still in the tree, because its PSP is
                 ' read from the node. The parent is captured above for the same reason.
                 RemoveVrgFromTmpBAP(Me.TreeView_EditBAP.SelectedNode)

@@ -199,6 +199,61 @@ Public Class DailyReportTests
     End Sub
 
     <Fact>
+    Public Sub J9_WeatherTypedInOneReportIsNotSavedIntoTheNext()
+        Dim file As String = MakeProject(New Date(2024, 3, 4), New Date(2024, 3, 5))
+        Dim first As Integer = CentralDataStore.Bautagesberichte.BTB(IndexOf(New Date(2024, 3, 4))).ID
+        Dim second As Integer = CentralDataStore.Bautagesberichte.BTB(IndexOf(New Date(2024, 3, 5))).ID
+        ' 4, 12 and 8 °C are no items of the lists; "Schließen" saves them.
+        Main.SetSelectionInBTBTable(first, Nothing)
+        WhileShown(Of dlg_BTB)(Sub(f)
+                                           f.ComboBox_TempMin.Text = "4"
+                                           f.ComboBox_TempMax.Text = "12"
+                                           f.ComboBox_TempBauteil.Text = "8"
+                                           f.Button_Close.PerformClick()
+                                       End Sub,
+                           Sub() Click(Main, "Button_MenuÄndernBTB_Click"))
+        ' The next report, with no weather, is opened and closed.
+        Dim shown As String = Nothing
+        Main.SetSelectionInBTBTable(second, Nothing)
+        WhileShown(Of dlg_BTB)(Sub(f)
+                                           shown = f.ComboBox_TempMin.Text & "/" & f.ComboBox_TempMax.Text & "/" & f.ComboBox_TempBauteil.Text
+                                           f.Button_Close.PerformClick()
+                                       End Sub,
+                           Sub() Click(Main, "Button_MenuÄndernBTB_Click"))
+
+        Assert.Equal(12.0, CDbl(QueryScalar(file, "select maxtemp from bautagesbericht where nr=" & first)))
+        Assert.Equal({DBNull.Value, DBNull.Value, DBNull.Value}, {"mintemp", "maxtemp", "bauteiltemp"}.Select(Function(c) QueryScalar(file, "select " & c & " from bautagesbericht where nr=" & second)))
+        Assert.Equal("//", shown)
+        Assert.Equal("", CentralDataStore.Bautagesberichte.BTB(IndexOf(New Date(2024, 3, 5))).Temp_min)
+    End Sub
+
+    <Fact>
+    Public Sub J9_PhotoDeleteRemovesThePhotoAtTheFirstTry()
+        Dim file As String = MakeProject(New Date(2024, 3, 4))
+        Dim id As Integer = CentralDataStore.Bautagesberichte.BTB(1).ID
+        Dim pic As String = Path.Combine(Path.GetDirectoryName(file), "baustelle.jpg")
+        SaveJpeg(pic, Nothing)
+        DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, id, 1))
+        DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, id, 1))
+        MainWindow.OpenBautagesberichte()
+        Main.SetSelectionInBTBTable(id, Nothing)
+        Dim left As Long = -1
+        WhileShown(Of dlg_BTB)(Sub(f)
+                                           ' "Weitere Einträge" shows the photos; a click on the first one's row, then "Löschen" → "Ja".
+                                           f.TabControl_Main.SelectedTab = f.TabPage_Eintrage
+                                           Dim g As DataGridView = f.DataGridView_FotosBTB
+                                           g.CurrentCell = g.Rows(0).Cells("Bildtext")
+                                           f.GetType().GetMethod("DataGridView_FotosBTB_CellClick", Flags).Invoke(f, {g, New DataGridViewCellEventArgs(g.CurrentCell.ColumnIndex, 0)})
+                                           AnswerDialogs(DialogResult.Yes, Sub() f.FotoBTBLöschenToolStripMenuItem.PerformClick())
+                                           left = CLng(QueryScalar(file, "select count(*) from bilder where ref_btb=" & id))
+                                           f.Button_Close.PerformClick()
+                                       End Sub,
+                           Sub() Click(Main, "Button_MenuÄndernBTB_Click"))
+
+        Assert.Equal(1L, left)
+    End Sub
+
+    <Fact>
     Public Sub J10_DeleteRemovesTheReportWithItsRows()
         Dim file As String = MakeProject(New Date(2024, 3, 4), New Date(2024, 3, 5))
         Dim first As Integer = CentralDataStore.Bautagesberichte.BTB(IndexOf(New Date(2024, 3, 4))).ID

@@ -103,34 +103,51 @@ Public Class MSProjectImportTests
                        End Sub)
     End Sub
 
-    <Fact>
-    Public Sub EnterEndsACellEditAboveTheLastRow()
-        ' Info → BAP-Editor on a new project, the schedule imported, 4 typed into the "Dauer" cell of
-        ' "Fundamente" (UID 3) and Enter pressed; CellEndEdit then rebuilds the rows.
+    ''' <summary>Info → BAP-Editor on a new project, the schedule imported and all tasks expanded; act, then "Schließen" without saving.</summary>
+    Private Shared Sub InEditorWithImport(act As Action(Of dlg_BAPEditor))
         OpenProject(CreateProject())
-        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
         Dim editor As Global.Qualevo.dlg_BAPEditor = Global.Qualevo.My.MyProject.Forms.dlg_BAPEditor
         dlg_BAPEditor.Init()
         Try
             editor.OpenFileDialog_MSP.FileName = Path.Combine(Path.GetDirectoryName(GetType(MSProjectImportTests).Assembly.Location), "data", "schedule.xml")
-            GetType(dlg_BAPEditor).GetMethod("ImportFromMSP", flags).Invoke(editor, Nothing)
+            GetType(dlg_BAPEditor).GetMethod("ImportFromMSP", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(editor, Nothing)
             editor.TreeView_EditBAP.ExpandAll()
-            Dim grid As DataGridView = editor.DataGridView_EditBAP
             ' The editor's timer shows the expanded rows.
             Dim until As Date = Date.Now.AddSeconds(5)
-            Do While grid.Rows.Count < 5 AndAlso Date.Now < until
+            Do While editor.DataGridView_EditBAP.Rows.Count < 5 AndAlso Date.Now < until
                 Application.DoEvents()
             Loop
-            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Column_UID").Value) = "3").Cells("Column_Dauer")
-            grid.BeginEdit(True)
-            grid.EditingControl.Text = "4"
-            grid.EditingControl.PreProcessMessage(Message.Create(grid.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
-
-            Assert.False(grid.IsCurrentCellInEditMode)
-            Assert.Equal("4", TaskByName(GetType(dlg_BAPEditor).GetField("BAPEdit", flags).GetValue(editor), "Fundamente").Dauer)
+            act(editor)
         Finally
+            editor.TabControl_Menu.SelectedTab = editor.TabPage_BAP
             AnswerDialogs(DialogResult.No, Sub() editor.Button_Close.PerformClick())
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub EnterEndsACellEditAboveTheLastRow()
+        ' 4 typed into the "Dauer" cell of "Fundamente" (UID 3) and Enter pressed; CellEndEdit then rebuilds the rows.
+        InEditorWithImport(Sub(editor)
+                               Dim grid As DataGridView = editor.DataGridView_EditBAP
+                               grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Column_UID").Value) = "3").Cells("Column_Dauer")
+                               grid.BeginEdit(True)
+                               grid.EditingControl.Text = "4"
+                               grid.EditingControl.PreProcessMessage(Message.Create(grid.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+
+                               Assert.False(grid.IsCurrentCellInEditMode)
+                               Dim plan As BauablaufplanStruktur = GetType(dlg_BAPEditor).GetField("BAPEdit", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(editor)
+                               Assert.Equal("4", TaskByName(plan, "Fundamente").Dauer)
+                           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAnExpandedSummaryTaskRemovesItWithItsSubtasks()
+        InEditorWithImport(Sub(editor)
+                               editor.TabControl_Menu.SelectedTab = editor.TabPage_Vrg
+                               editor.TreeView_EditBAP.SelectedNode = editor.TreeView_EditBAP.Nodes(0)
+                               AnswerDialogs(DialogResult.Yes, Sub() editor.Button_VorgangDelete.PerformClick())
+                               Assert.Equal({"Dach"}, editor.TreeView_EditBAP.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+                           End Sub)
     End Sub
 
 End Class

@@ -111,6 +111,43 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub StapelDruck_PrintsTheTickedPhotoWhenAnEarlierOneIsNot()
+        Dim ids As New List(Of Integer)
+        Dim file As String = MakeProject(ids)
+        CentralDataStore.ProjectData.PrintPath = NewTempFolder()
+        ' The first day gets two more photos; only the second of its three is ticked for the report.
+        Dim pic As String = Path.Combine(Path.GetDirectoryName(file), "baustelle.jpg")
+        DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, ids(0), 1))
+        DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, ids(0), 1))
+        Dim second As Integer = CInt(QueryScalar(file, "select id from bilder where ref_btb=" & ids(0) & " order by id limit 1 offset 1"))
+        DataBaseCenter.ExecuteSQLString("update bilder set print_btb=False where ref_btb=" & ids(0))
+        DataBaseCenter.ExecuteSQLString("update bilder set print_btb=True, txt='Zweites Foto' where id=" & second)
+        MainWindow.OpenBautagesberichte()
+
+        ' A failure of the print is kept, so that the dialog still closes.
+        Dim failure As Exception = Nothing
+        Dim tm = WhenShown(Of dlg_StapelDruck)(Function(f) f.ListView_BTB.Items.Count = 2,
+                                             Sub(f)
+                                                 f.Button_CheckAll.PerformClick()
+                                                 Try
+                                                     f.Button_DruckenBTB.PerformClick()
+                                                 Catch ex As Exception
+                                                     failure = ex
+                                                 End Try
+                                                 f.Button_Close.PerformClick()
+                                             End Sub)
+        dlg_StapelDruck.Init(CentralDataStore.Bautagesberichte)
+        tm.Dispose()
+
+        Assert.Null(failure)
+        Dim text As String = IO.File.ReadAllText(Path.Combine(CentralDataStore.ProjectData.PrintPath, CStr(QueryScalar(file, "select print_path from bautagesbericht where nr=" & ids(0)))))
+        Assert.Contains("[Bild: ", text)
+        Assert.Contains("Zweites Foto", text)
+        ' One photo block only: the unticked ones are left out.
+        Assert.Equal(2, text.Split({"Name: baustelle.jpg"}, StringSplitOptions.None).Length)
+    End Sub
+
+    <Fact>
     Public Sub FotoAuswertung_PrintWritesThePhotoDocumentation()
         Dim file As String = MakeProject(New List(Of Integer))
 

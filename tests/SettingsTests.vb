@@ -155,7 +155,9 @@ Public Class SettingsTests
         ' The dialog lists the backup once the project is read again.
         OpenProject(file)
         GetType(dlg_Sicherung).GetMethod("LoadBackupData", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Global.Qualevo.My.MyProject.Forms.dlg_Sicherung, Nothing)
-        Assert.Contains(Global.Qualevo.My.MyProject.Forms.dlg_Sicherung.ListView_Backups.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text.EndsWith("_projekt.mdb"))
+        ' Only the backup: History's row 0 holds the number of the latest entry and is no backup.
+        Dim rows = Global.Qualevo.My.MyProject.Forms.dlg_Sicherung.ListView_Backups.Items.Cast(Of ListViewItem)
+        Assert.EndsWith("_projekt.mdb", Assert.Single(rows).SubItems(1).Text)
     End Sub
 
     ''' <summary>Saves the print options through the dialog after change has set its boxes.</summary>
@@ -384,29 +386,98 @@ Public Class SettingsTests
         Assert.Equal(1L, CLng(QueryScalar(file, "select count(*) from ablauf_kalender_days where base=" & winter)))
     End Sub
 
-    <Fact>
-    Public Sub EditorMovesTopLevelTasksAndSwitchesTheCalculationOn()
-        Dim file As String = MakePlan()
+    ''' <summary>
+    ''' Opens the schedule editor as "BAP-Editor" does, runs act on it and closes it with "Schließen",
+    ''' answering the question to save (and "Vorgänge speichern?") with save.
+    ''' </summary>
+    Private Shared Sub InEditor(act As Action(Of dlg_BAPEditor), Optional save As Boolean = False)
         Dim editor As Global.Qualevo.dlg_BAPEditor = Global.Qualevo.My.MyProject.Forms.dlg_BAPEditor
         dlg_BAPEditor.Init()
         Try
             editor.TabControl_Menu.SelectedTab = editor.TabPage_Vrg
-            editor.TreeView_EditBAP.SelectedNode = NodeByTag(editor.TreeView_EditBAP.Nodes, 14)
-            editor.Button_VorgangMoveUp.PerformClick()
-            Assert.Equal({12, 14, 13}, editor.TreeView_EditBAP.Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).ToArray())
-            editor.Button_VorgangMoveDown.PerformClick()
-            Assert.Equal({12, 13, 14}, editor.TreeView_EditBAP.Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).ToArray())
-
-            editor.TabControl_Menu.SelectedTab = editor.TabPage_BAP
-            ' "Berechnung" switches the calculation on: Erdarbeiten (Mon 02.03.2026, 5 days) ends on Friday.
-            editor.RadioButton_CalcBAPAktiv.PerformClick()
-            Assert.True(editor.RadioButton_CalcBAPAktiv.Checked)
-            Dim plan As BauablaufplanStruktur = GetType(dlg_BAPEditor).GetField("BAPEdit", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(editor)
-            Assert.Equal(New Date(2026, 3, 6), plan.Vorgange(1).Ende.Date)
+            act(editor)
         Finally
             editor.TabControl_Menu.SelectedTab = editor.TabPage_BAP
-            AnswerDialogs(DialogResult.No, Sub() editor.Button_Close.PerformClick())
+            AnswerDialogs(If(save, DialogResult.Yes, DialogResult.No), Sub() editor.Button_Close.PerformClick())
         End Try
+    End Sub
+
+    ''' <summary>Selects the task uid in the editor's tree and clicks "Löschen", answering "Yes".</summary>
+    Private Shared Sub DeleteTask(editor As dlg_BAPEditor, uid As Integer)
+        editor.TreeView_EditBAP.SelectedNode = NodeByTag(editor.TreeView_EditBAP.Nodes, uid)
+        AnswerDialogs(DialogResult.Yes, Sub() editor.Button_VorgangDelete.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub EditorMovesTopLevelTasksAndSwitchesTheCalculationOn()
+        MakePlan()
+        InEditor(Sub(editor)
+                     editor.TreeView_EditBAP.SelectedNode = NodeByTag(editor.TreeView_EditBAP.Nodes, 14)
+                     editor.Button_VorgangMoveUp.PerformClick()
+                     Assert.Equal({12, 14, 13}, editor.TreeView_EditBAP.Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).ToArray())
+                     editor.Button_VorgangMoveDown.PerformClick()
+                     Assert.Equal({12, 13, 14}, editor.TreeView_EditBAP.Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).ToArray())
+
+                     editor.TabControl_Menu.SelectedTab = editor.TabPage_BAP
+                     ' "Berechnung" switches the calculation on: Erdarbeiten (Mon 02.03.2026, 5 days) ends on Friday.
+                     editor.RadioButton_CalcBAPAktiv.PerformClick()
+                     Assert.True(editor.RadioButton_CalcBAPAktiv.Checked)
+                     Dim plan As BauablaufplanStruktur = GetType(dlg_BAPEditor).GetField("BAPEdit", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(editor)
+                     Assert.Equal(New Date(2026, 3, 6), plan.Vorgange(1).Ende.Date)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditorGivesANewTaskAUIDNoOtherTaskHas()
+        ' "+ Vorgang" (15), "Löschen" of 13, which reloads the editor, and "+ Vorgang" again.
+        Dim file As String = MakePlan()
+        InEditor(Sub(editor)
+                     editor.Button_NewLevelVorgang.PerformClick()
+                     DeleteTask(editor, 13)
+                     editor.Button_NewLevelVorgang.PerformClick()
+                     Assert.Equal({12, 14, 15, 16}, editor.TreeView_EditBAP.Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).OrderBy(Function(t) t).ToArray())
+                 End Sub, save:=True)
+        Assert.Equal("12,14,15,16", CStr(QueryScalar(file, "select group_concat(id) from (select id from ablauf_struktur order by id)")))
+
+        ' A plan imported from MS Project (UIDs 1 to 5) into a new project.
+        OpenProject(CreateProject())
+        Dim schedule As String = Path.Combine(Path.GetDirectoryName(GetType(SettingsTests).Assembly.Location), "data", "schedule.xml")
+        InEditor(Sub(editor)
+                     editor.TabControl_Menu.SelectedTab = editor.TabPage_BAP
+                     AnswerDialogs(DialogResult.OK, Sub() editor.Button_ImportFromMSP.PerformClick(), editor.OpenFileDialog_MSP, schedule)
+                     editor.TabControl_Menu.SelectedTab = editor.TabPage_Vrg
+                     editor.Button_NewLevelVorgang.PerformClick()
+                     Assert.Equal(6, CInt(editor.TreeView_EditBAP.SelectedNode.Tag))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditorDeletesTheLastTask()
+        MakePlan()
+        InEditor(Sub(editor)
+                     For Each uid In {12, 13, 14}
+                         DeleteTask(editor, uid)
+                     Next
+                     Assert.Equal(0, editor.TreeView_EditBAP.Nodes.Count)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SubtaskMovedInTheEditorKeepsItsPlaceWhenSaved()
+        ' Erdarbeiten (12) gets the subtasks 15 and 16; "Liste hoch" moves 16 before 15.
+        Dim file As String = MakePlan()
+        InEditor(Sub(editor)
+                     editor.TreeView_EditBAP.SelectedNode = NodeByTag(editor.TreeView_EditBAP.Nodes, 12)
+                     editor.Button_NewSubLevelVorgang.PerformClick()
+                     editor.TreeView_EditBAP.SelectedNode = editor.TreeView_EditBAP.Nodes(0)
+                     editor.Button_NewSubLevelVorgang.PerformClick()
+                     editor.Button_VorgangMoveUp.PerformClick()
+                 End Sub, save:=True)
+        Assert.Equal("1.1", CStr(QueryScalar(file, "select nr from ablauf_struktur where id=16")))
+        Assert.Equal("1.2", CStr(QueryScalar(file, "select nr from ablauf_struktur where id=15")))
+        OpenProject(file)
+        Dim tree As TreeView = CentralDataStore.Bauablauf.TreeViewBAPAll
+        Assert.Equal({16, 15}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).ToArray())
     End Sub
 
 #End Region
