@@ -201,7 +201,14 @@ Partial Public Class DataBaseCenter
 
         Dim PersDR As DataRow
         ' If the table holds several rows, later rows overwrite earlier ones. Null columns leave
-        ' the value already in the store unchanged.
+        ' the field empty, not with the previous project's value.
+        CentralDataStore.ProjectData.ProjectName = ""
+        CentralDataStore.ProjectData.AG = ""
+        CentralDataStore.ProjectData.AN = ""
+        CentralDataStore.ProjectData.ProjectLeader = ""
+        CentralDataStore.ProjectData.BTBAuthor = ""
+        CentralDataStore.ProjectData.ProjectNumber = ""
+        CentralDataStore.ProjectData.CostNumber = ""
         For Each PersDR In PersDT.Rows
             If PersDR.IsNull("titel") = False Then CentralDataStore.ProjectData.ProjectName = PersDR("titel")
             If PersDR.IsNull("ag") = False Then CentralDataStore.ProjectData.AG = PersDR("ag")

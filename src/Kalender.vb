@@ -286,7 +286,7 @@ Public Class Kalender
             Next
 
             'Aktuell gewähltes Datum merken
-            SelectedDate = dayAnfang
+            SelectedDate = dayAnfang.Date
         End If
     End Sub
 

@@ -306,6 +306,12 @@ Partial Public Class MainWindow
 
                 DataBaseCenter.DeleteDataByKey("remarks", "ref_btb", BTBID.ToString, "", False)
                 DataBaseCenter.DeleteDataByKey("intern", "ref_btb", BTBID.ToString, "", False)
+                DataBaseCenter.DeleteDataByKey("behinderungen_btb", "ref_btb", BTBID.ToString, "", False)
+                ' Only the report's own photos (typ 1): an obstruction's photos (typ 2) hold its ID in ref_btb.
+                Using da As New System.Data.OleDb.OleDbDataAdapter("delete from bilder where typ=1 and ref_btb=?", DataBaseCenter.dbcon)
+                    da.SelectCommand.Parameters.AddWithValue("@key", BTBID)
+                    da.Fill(New DataTable)
+                End Using
                 DataBaseCenter.DeleteDataByKey("bautagesbericht", "nr", BTBID.ToString, "", False)
                 ' The report is removed from memory by date, then the reports are reopened at that
                 ' date.

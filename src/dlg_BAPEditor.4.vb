@@ -85,10 +85,10 @@ Partial Public Class dlg_BAPEditor
         tmpBAP.AnzahlVorgange = 0
         Dim FilerPSP As String = GetNodePSP(tvn)
         For i As Integer = 1 To Me.BAPEdit.AnzahlVorgange
-            ' InStr returns 1 only when PSPNr starts with FilerPSP, so the node and every task
-            ' under it are dropped and all others are kept in their order. Vorgange is filled from
-            ' index 1; if nothing remains, AnzahlVorgange is 0.
-            If InStr(Me.BAPEdit.Vorgange(i).PSPNr, FilerPSP) <> 1 Then
+            ' The node (PSPNr equal to FilerPSP) and every task under it (PSPNr starting with
+            ' FilerPSP and ".") are dropped and all others are kept in their order. Vorgange is
+            ' filled from index 1; if nothing remains, AnzahlVorgange is 0.
+            If Me.BAPEdit.Vorgange(i).PSPNr <> FilerPSP AndAlso InStr(Me.BAPEdit.Vorgange(i).PSPNr, FilerPSP & ".") <> 1 Then
                 tmpBAP.AnzahlVorgange += 1
                 ReDim Preserve tmpBAP.Vorgange(tmpBAP.AnzahlVorgange)
                 tmpBAP.Vorgange(tmpBAP.AnzahlVorgange) = Me.BAPEdit.Vorgange(i)

@@ -260,6 +260,10 @@ Public Class DailyReportTests
         Dim second As Integer = CentralDataStore.Bautagesberichte.BTB(IndexOf(New Date(2024, 3, 5))).ID
         DataBaseCenter.SaveLeistungToBTB(first, New BauleistungStruktur With {.Baufirma = "Firma A", .Leistungstext = "Schalung", .BAPVorgang = "", .Vertrag = True}, -1)
         DataBaseCenter.SaveRemarkInternToBTB(first, New RemarksInternStruktur With {.RefKat = 1, .Text = "Lieferung"}, "remarks", -1)
+        ' The report's photo and obstruction link, and a photo of obstruction 1 (typ 2), whose ID is the report's too.
+        DataBaseCenter.ExecuteSQLString("insert into bilder (ref_btb, typ, file) values (" & first & ", 1, 'btb.jpg')")
+        DataBaseCenter.ExecuteSQLString("insert into bilder (ref_btb, typ, file) values (" & first & ", 2, 'bb.jpg')")
+        DataBaseCenter.ExecuteSQLString("insert into behinderungen_btb (ref_bb, ref_btb) values (1, " & first & ")")
 
         Main.SetSelectionInBTBTable(first, Nothing)
         Dim seen = AnswerDialogs(DialogResult.Yes, Sub() Click(Main, "Button_MenüLöschenBTB_Click"))
@@ -268,6 +272,8 @@ Public Class DailyReportTests
         Assert.Equal(0L, CLng(QueryScalar(file, "select count(*) from bautagesbericht where nr=" & first)))
         Assert.Equal(0L, CLng(QueryScalar(file, "select count(*) from leistungen_ref where ref_btb=" & first)))
         Assert.Equal(0L, CLng(QueryScalar(file, "select count(*) from remarks where ref_btb=" & first)))
+        Assert.Equal("bb.jpg", CStr(QueryScalar(file, "select group_concat(file) from bilder")))
+        Assert.Equal(0L, CLng(QueryScalar(file, "select count(*) from behinderungen_btb")))
         Assert.Equal(1, CentralDataStore.Bautagesberichte.AnzahlBTB)
         Assert.Equal(second, CentralDataStore.Bautagesberichte.BTB(1).ID)
         Assert.Equal(1, CentralDataStore.Bautagesberichte.BTB(1).Nr)

@@ -225,6 +225,11 @@ Public Class EvaluationTests
         Assert.Equal("Rohbau GmbH", CentralDataStore.ProjectData.AN)
         Assert.Equal("P-2024-07", CStr(QueryScalar(file, "select projektnummer from projekt")))
         Assert.Equal(300, CentralDataStore.ProjectData.Logo.Width)
+
+        ' A project without project data, opened next, shows none of them.
+        OpenProject(CreateProject())
+        Assert.Equal("", Main.ToolStripStatusLabel_ProjektName.Text)
+        Assert.Equal("", CentralDataStore.ProjectData.AG)
     End Sub
 
     <Fact>

@@ -335,6 +335,35 @@ Public Class ObstructionTests
     End Sub
 
     <Fact>
+    Public Sub NewReportAfterClickingAnObstructionOpensOnItsStartDay()
+        ' The obstruction starts at 07:00 on the day after the reports; "Neu" then makes that day's report.
+        MakeSite(Obstruction("Behinderung", "A", Day1.AddDays(2).AddHours(7), Nothing))
+        ClickObstruction(1)
+        Dim editorDate As String = Nothing
+        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                    If Not f.Visible Then Continue For
+                                    If f.GetType().Name = "MessageBoxForm" Then
+                                        ' "... angelegt werden?" Yes, "Daten aus vorherigen ... übernehmen?" No.
+                                        f.DialogResult = If(CStr(f.GetType().GetField("msgbox_text", Flags).GetValue(f)).Contains("angelegt"), DialogResult.Yes, DialogResult.No)
+                                    ElseIf TypeOf f Is dlg_BTB Then
+                                        editorDate = DirectCast(f, dlg_BTB).Label_Datum.Text
+                                        DirectCast(f, dlg_BTB).Button_Close.PerformClick()
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+        Try
+            Main.Button_MenuNeuBTB_Click(Nothing, EventArgs.Empty)
+        Finally
+            tm.Dispose()
+        End Try
+
+        Assert.Equal(Day1.AddDays(2).ToString("ddd dd.MM.yy"), editorDate)
+    End Sub
+
+    <Fact>
     Public Sub AfterADeleteEditOpensTheObstructionLastClicked()
         MakeSite(Obstruction("Behinderung", "A", Day1, Nothing), Obstruction("Behinderung", "B", Day1, Nothing),
                  Obstruction("Behinderung", "C", Day1, Nothing), Obstruction("Behinderung", "D", Day1, Nothing))

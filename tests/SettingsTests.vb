@@ -463,6 +463,23 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub EditorDeletesOnlyTheTaskAndItsSubtasks()
+        ' Eleven top-level tasks, the first (12, PSP 1) with a subtask: deleting 12 keeps the tasks 10 and 11.
+        MakePlan()
+        InEditor(Sub(editor)
+                     For i = 1 To 8
+                         editor.Button_NewLevelVorgang.PerformClick()
+                     Next
+                     editor.TreeView_EditBAP.SelectedNode = NodeByTag(editor.TreeView_EditBAP.Nodes, 12)
+                     editor.Button_NewSubLevelVorgang.PerformClick()
+                     editor.TreeView_EditBAP.SelectedNode = editor.TreeView_EditBAP.Nodes(0)
+                     AnswerDialogs(DialogResult.Yes, Sub() editor.Button_VorgangDelete.PerformClick())
+                     Assert.Equal(10, editor.TreeView_EditBAP.Nodes.Count)
+                     Assert.Equal(10, editor.TreeView_EditBAP.GetNodeCount(True))
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SubtaskMovedInTheEditorKeepsItsPlaceWhenSaved()
         ' Erdarbeiten (12) gets the subtasks 15 and 16; "Liste hoch" moves 16 before 15.
         Dim file As String = MakePlan()
