@@ -21,10 +21,10 @@ Partial Public Class dlg_BTB
         ListView_Behinderungen.Groups.Add(New ListViewGroup("Fehlerhafte Behinderung"))
 
         For x = 1 To BB.AnzahlBehinderungen
-            ' A hindrance is listed if the report date lies between Anfang and Ende, if it has
-            ' begun and has no Ende yet, or if it has neither date. A missing date compares as
-            ' Nothing here.
-            If (BB.BehinderungenDaten(x).Anfang <= BTB.Datum And BB.BehinderungenDaten(x).Ende >= BTB.Datum) Or (BB.BehinderungenDaten(x).Anfang <= BTB.Datum And BB.BehinderungenDaten(x).Ende = Nothing) Or (BB.BehinderungenDaten(x).Anfang = Nothing And BB.BehinderungenDaten(x).Ende = Nothing) Then
+            ' A hindrance is listed if the report date lies between the day of Anfang and Ende, if
+            ' it has begun and has no Ende yet, or if it has neither date. A missing date compares
+            ' as Nothing here.
+            If (BB.BehinderungenDaten(x).Anfang.Date <= BTB.Datum And BB.BehinderungenDaten(x).Ende >= BTB.Datum) Or (BB.BehinderungenDaten(x).Anfang.Date <= BTB.Datum And BB.BehinderungenDaten(x).Ende = Nothing) Or (BB.BehinderungenDaten(x).Anfang = Nothing And BB.BehinderungenDaten(x).Ende = Nothing) Then
                 Me.ListView_Behinderungen.Items.Add("")
                 Me.ListView_Behinderungen.Items(Me.ListView_Behinderungen.Items.Count - 1).Tag = BB.BehinderungenDaten(x).ID
                 Me.ListView_Behinderungen.Items(Me.ListView_Behinderungen.Items.Count - 1).SubItems.Add(BB.BehinderungenDaten(x).Typ)

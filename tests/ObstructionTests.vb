@@ -335,11 +335,13 @@ Public Class ObstructionTests
     End Sub
 
     <Fact>
-    Public Sub NewReportAfterClickingAnObstructionOpensOnItsStartDay()
-        ' The obstruction starts at 07:00 on the day after the reports; "Neu" then makes that day's report.
+    Public Sub NewReportAfterClickingAnObstructionOpensOnItsStartDayAndListsIt()
+        ' The obstruction starts at 07:00 on the day after the reports; "Neu" then makes that day's
+        ' report, whose editor lists the obstruction.
         MakeSite(Obstruction("Behinderung", "A", Day1.AddDays(2).AddHours(7), Nothing))
         ClickObstruction(1)
         Dim editorDate As String = Nothing
+        Dim listed As Integer = -1
         Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -349,6 +351,7 @@ Public Class ObstructionTests
                                         f.DialogResult = If(CStr(f.GetType().GetField("msgbox_text", Flags).GetValue(f)).Contains("angelegt"), DialogResult.Yes, DialogResult.No)
                                     ElseIf TypeOf f Is dlg_BTB Then
                                         editorDate = DirectCast(f, dlg_BTB).Label_Datum.Text
+                                        listed = DirectCast(f, dlg_BTB).ListView_Behinderungen.Items.Count
                                         DirectCast(f, dlg_BTB).Button_Close.PerformClick()
                                     End If
                                 Next
@@ -361,6 +364,7 @@ Public Class ObstructionTests
         End Try
 
         Assert.Equal(Day1.AddDays(2).ToString("ddd dd.MM.yy"), editorDate)
+        Assert.Equal(1, listed)
     End Sub
 
     <Fact>
