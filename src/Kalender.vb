@@ -347,7 +347,8 @@ Public Class Kalender
                 For i = 0 To LabelListOfCalenderDays.Count - 1
                     Dim d = CDate(LabelListOfCalenderDays(i).Tag)
 
-                    If d >= dA And d <= dE Then
+                    ' The start day counts whatever the start time.
+                    If d >= dA.Date And d <= dE Then
                         LabelListOfCalenderDays(i).BackColor = Color.FromArgb(255, 255, 192, 192)
                     End If
                 Next

@@ -314,9 +314,10 @@ Partial Public Class MainWindow
                 End Using
                 DataBaseCenter.DeleteDataByKey("bautagesbericht", "nr", BTBID.ToString, "", False)
                 ' The report is removed from memory by date, then the reports are reopened at that
-                ' date.
+                ' date, and the obstructions, which hold its photos and work items, are reopened.
                 CentralDataOperations.DeleteBTB(Datum)
                 OpenBautagesberichte(Datum)
+                OpenBehinderungen()
                 ' As at the start, the last report is selected; the deleted one's ID must not stay selected.
                 If CentralDataStore.Bautagesberichte.AnzahlBTB > 0 Then SetSelectionInBTBTable(CentralDataStore.Bautagesberichte.BTB(CentralDataStore.Bautagesberichte.AnzahlBTB).ID, Nothing)
             End If

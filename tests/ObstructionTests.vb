@@ -394,6 +394,56 @@ Public Class ObstructionTests
         Assert.Equal("E", opened)
     End Sub
 
+    ' ------------------------------------------------------------------- slips of issue 21
+
+    <Fact>
+    Public Sub CalendarShadesTheStartDayOfAnObstructionWithAStartTime()
+        MakeSite(Obstruction("Behinderung", "A", Day1.AddHours(7), Day1.AddDays(1).AddHours(16)))
+
+        Dim shaded = Kalender.LabelListOfCalenderDays.Where(Function(l) l.BackColor = Color.FromArgb(255, 255, 192, 192)).Select(Function(l) CDate(l.Tag)).ToList()
+        Assert.Equal({Day1, Day1.AddDays(1)}, shaded)
+    End Sub
+
+    <Fact>
+    Public Sub ObstructionOpensWithoutTheLinkedReportDeletedJustBefore()
+        Dim file As String = MakeSite(Obstruction("Behinderung", "Kran", Day1, Nothing))
+        Dim pic As String = Path.Combine(Path.GetDirectoryName(file), "kran.jpg")
+        Using bmp As New Bitmap(400, 300)
+            bmp.Save(pic, Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim second As Integer = Bautagesberichte.BTB(2).ID
+        DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, second, 1))
+        OpenProject(file)
+        ' The second report's photo and work item go to the obstruction, then the report is deleted.
+        ClickObstruction(1)
+        WithDialog(Of dlg_Storung)(Function(f) f.ListView_BTB.Items.Count = 2,
+                                   Sub(f)
+                                       If Not f.Panel_BHAÜbersicht.Visible Then f.Button_BTBZuordnen.PerformClick()
+                                       ClickReport(f, 1)
+                                       ClickCell(f.DataGridView_FotoBTB, "Auswahl", 0)
+                                       For Each it As ListViewItem In f.ListView_BTB_Ress_Verfügbar.Items
+                                           it.Checked = True
+                                       Next
+                                       f.BTBBHA_Hinzufügen_ToolStripMenuItem.PerformClick()
+                                       f.Button_OptionsBTB.PerformClick()
+                                   End Sub,
+                                   Sub() Click("Button_MenuÄndernBHA_Click"))
+        Main.SetSelectionInBTBTable(second, Nothing)
+        AnswerDialogs(DialogResult.Yes, Sub() Click("Button_MenüLöschenBTB_Click"))
+
+        ClickObstruction(1)
+        Dim shown As New List(Of Integer)
+        WithDialog(Of dlg_Storung)(Function(f) f.TextBox_BHATitel.Text = "Kran",
+                                   Sub(f)
+                                       shown.Add(f.DataGridView_BHAFotos.Rows.Count)
+                                       shown.Add(f.ListView_BHA_Ressourcen.Items.Count)
+                                       f.Button1.PerformClick()
+                                   End Sub,
+                                   Sub() Click("Button_MenuÄndernBHA_Click"))
+
+        Assert.Equal({0, 0}, shown)
+    End Sub
+
     <Fact>
     Public Sub ObstructionWithoutAuthorOpensAfterADailyReportWithAuthorWasEdited()
         Dim nobody As BehinderungenBasisStruktur = Obstruction("Behinderung", "Kran", Day1, Nothing)
