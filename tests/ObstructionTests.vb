@@ -108,6 +108,18 @@ Public Class ObstructionTests
         Return file
     End Function
 
+    ''' <summary>Gives the report at this index of the list count photos (one JPEG file) and opens the project again.</summary>
+    Private Shared Sub AddReportPhotos(file As String, index As Integer, count As Integer)
+        Dim pic As String = Path.Combine(Path.GetDirectoryName(file), "kran.jpg")
+        Using bmp As New Bitmap(400, 300)
+            bmp.Save(pic, Imaging.ImageFormat.Jpeg)
+        End Using
+        For i = 1 To count
+            DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, Bautagesberichte.BTB(index).ID, 1))
+        Next
+        OpenProject(file)
+    End Sub
+
     ''' <summary>The titles in MainWindow's obstruction list, in its order (header rows have none).</summary>
     Private Shared Function ListedTitles() As String
         Return String.Join(";", Main.DataGridView_BHA.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(2).Value) <> "").Select(Function(r) CStr(r.Cells(4).Value)))
@@ -289,14 +301,7 @@ Public Class ObstructionTests
     <Fact>
     Public Sub OnlyTheSelectedPhotoIsLinkedAndItsPrintFlagToggles()
         Dim file As String = MakeSite(Obstruction("Behinderung", "Kran", Day1, Nothing))
-        Dim pic As String = Path.Combine(Path.GetDirectoryName(file), "kran.jpg")
-        Using bmp As New Bitmap(400, 300)
-            bmp.Save(pic, Imaging.ImageFormat.Jpeg)
-        End Using
-        For i = 1 To 2
-            DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, Bautagesberichte.BTB(1).ID, 1))
-        Next
-        OpenProject(file)
+        AddReportPhotos(file, 1, 2)
         ClickObstruction(1)
         Dim printFlags As New List(Of Boolean)
         WithDialog(Of dlg_Storung)(Function(f) f.ListView_BTB.Items.Count = 2,
@@ -407,13 +412,8 @@ Public Class ObstructionTests
     <Fact>
     Public Sub ObstructionOpensWithoutTheLinkedReportDeletedJustBefore()
         Dim file As String = MakeSite(Obstruction("Behinderung", "Kran", Day1, Nothing))
-        Dim pic As String = Path.Combine(Path.GetDirectoryName(file), "kran.jpg")
-        Using bmp As New Bitmap(400, 300)
-            bmp.Save(pic, Imaging.ImageFormat.Jpeg)
-        End Using
         Dim second As Integer = Bautagesberichte.BTB(2).ID
-        DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, second, 1))
-        OpenProject(file)
+        AddReportPhotos(file, 2, 1)
         ' The second report's photo and work item go to the obstruction, then the report is deleted.
         ClickObstruction(1)
         WithDialog(Of dlg_Storung)(Function(f) f.ListView_BTB.Items.Count = 2,
