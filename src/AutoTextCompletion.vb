@@ -13,13 +13,15 @@ Public Class AutoTextCompletion
         ' keystroke.
         If e.KeyValue = 9 And OptionsBTB.UserInput.AutoText = True Then
             TxtBox.Text = SetTextProposal(TxtBox, TxtProposal, LabelVorschlag)
+            TxtProposal = Nothing
         ElseIf e.KeyValue <> 9 And e.KeyValue <> 27 And TxtBox.Text <> "" And OptionsBTB.UserInput.AutoText = True Then
             Try
                 TxtProposal = GetTextProposal(TxtBox, LabelVorschlag)
             Catch
             End Try
-        ElseIf e.KeyValue = 27 Then
+        ElseIf e.KeyValue = 27 Or TxtBox.Text = "" Then
             LabelVorschlag.Visible = False
+            TxtProposal = Nothing
         End If
         Return TxtBox.Text
     End Function
@@ -82,6 +84,9 @@ Public Class AutoTextCompletion
     End Function
 
     Public Shared Function SetTextProposal(ByVal TxtBox As TextBox, ByVal WordVorschlag As WordCompletion, ByVal LabelVorschlag As Label) As String
+        If Not WordVorschlag.Found Then
+            Return TxtBox.Text
+        End If
 
         Dim TextSelectionStart As Integer = TxtBox.SelectionStart
         Dim StartZeile As String = TxtBox.GetFirstCharIndexOfCurrentLine
