@@ -204,8 +204,8 @@ Public Class BHAReport
                     End If
                 Next
 
-                ' The free text Urs_Witt_txt is appended only when the list text is not empty.
-                If BHAToPrint.Urs_Witt_listtxt <> "" Then
+                ' The free text Urs_Witt_txt is appended only when it is not empty.
+                If BHAToPrint.Urs_Witt_txt <> "" Then
                     .Cell(1, 1).Range.InsertAfter(BHAToPrint.Urs_Witt_txt)
                 End If
                 .Cell(1, 2).Range.InsertAfter(BHAToPrint.Urs_witt_memo)
@@ -716,7 +716,7 @@ Public Class BHAReport
                         'DD,MM,YY
                         objTable.Cell(1 + Wert, 1).Range.InsertAfter(BHAToPrint.BTB(j).Datum.ToShortDateString)
                         Dim creak As String = ""
-                        If BHAToPrint.BTB(j).Bauleistung(i).Vertrag = True Or BHAToPrint.BTB(j).Bauleistung(i).Regie = True Then
+                        If BHAToPrint.BTB(j).Bauleistung(i).Vertrag = True Then
                             creak = "Vertrag"
                         ElseIf BHAToPrint.BTB(j).Bauleistung(i).Nachtrag = True Then
                             creak = "Außervertragliche Leistung"
