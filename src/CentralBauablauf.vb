@@ -268,8 +268,7 @@ Public Class CentralBauablauf
                 AnfangAlt = BAP.Vorgange(i).Anfang
                 EndeAlt = BAP.Vorgange(i).Ende
                 ' These dates are sentinels for the minimum and the maximum. A summary without
-                ' children keeps them, its span turns negative, and the duration below falls back
-                ' to 1.
+                ' children keeps its previous dates.
                 AnfangNeu = CDate("01.01.3000")
                 EndeNeu = CDate("01.01.1949")
                 Dim SammelPSPNr As String = BAP.Vorgange(i).PSPNr
@@ -277,7 +276,7 @@ Public Class CentralBauablauf
 
                 For j As Integer = 1 To BAP.AnzahlVorgange
                     'Nur die untergeordneten Vorgänge des Sammlers
-                    If InStr(BAP.Vorgange(j).PSPNr, SammelPSPNr) = 1 And BAP.Vorgange(j).PSPNr <> SammelPSPNr Then
+                    If InStr(BAP.Vorgange(j).PSPNr, SammelPSPNr) = 1 AndAlso BAP.Vorgange(j).PSPNr <> SammelPSPNr AndAlso Not Char.IsDigit(BAP.Vorgange(j).PSPNr(SammelPSPNr.Length)) Then
                         If BAP.Vorgange(j).Anfang < AnfangNeu Then
                             AnfangNeu = BAP.Vorgange(j).Anfang
                         End If
@@ -287,13 +286,17 @@ Public Class CentralBauablauf
                     End If
                 Next
 
+                If AnfangNeu > EndeNeu Then
+                    AnfangNeu = AnfangAlt
+                    EndeNeu = EndeAlt
+                End If
+
                 BAP.Vorgange(i).Anfang = AnfangNeu
                 BAP.Vorgange(i).Ende = EndeNeu
                 Zeitraum = EndeNeu - AnfangNeu
-                ' The span in calendar days is passed as a duration walked from the new start.
-                ' Monday to Friday gives 4, and with a Monday to Friday calendar that yields
-                ' NettoDauer 3.
-                BAP.Vorgange(i).Dauer = CalcDauerWithFreeDays(AnfangNeu, Math.Max(1, Zeitraum.Days), BAP, BAP.Vorgange(i).UID).NettoDauer.ToString
+                ' The working days from the new start to the new end are counted, both days
+                ' included. Monday to Friday with a Monday to Friday calendar yields NettoDauer 5.
+                BAP.Vorgange(i).Dauer = CalcDauerByDatumVonBis(AnfangNeu, EndeNeu, BAP, BAP.Vorgange(i).UID).NettoDauer.ToString
                 ' The saved flag survives only if it was already set and neither date moved.
                 BAP.Vorgange(i).SaveStatus = (AnfangNeu = AnfangAlt And EndeNeu = EndeAlt) And BAP.Vorgange(i).SaveStatus
             End If
@@ -387,7 +390,7 @@ Public Class CentralBauablauf
                     NeueLinks &= UID.ToString & Link.Typ & Link.Offset & ";"
                     Gefunden = True
                 ElseIf AlteLinks <> "" Then
-                    NeueLinks &= UID.ToString & ";"
+                    NeueLinks &= UID.ToString & Link.Typ & ";"
                     Gefunden = True
                 End If
             ElseIf AlteLinks <> "" Then
@@ -436,7 +439,7 @@ Public Class CentralBauablauf
                     NeueLinks &= UID.ToString & Link.Typ & Link.Offset & ";"
                     Gefunden = True
                 ElseIf AlteLinks <> "" Then
-                    NeueLinks &= UID.ToString & ";"
+                    NeueLinks &= UID.ToString & Link.Typ & ";"
                     Gefunden = True
                 End If
             ElseIf AlteLinks <> "" Then
@@ -546,7 +549,7 @@ Public Class CentralBauablauf
                 ' passes or earlier in this pass. Passes repeat until one pass finds nothing
                 ' pending. Summary tasks are skipped here because their dates come from
                 ' UpdateSammelVorgang.
-                If Not MyBAP.Vorgange(iVrg).Calculated And Not MyBAP.Vorgange(iVrg).Sammel Then
+                If Not MyBAP.Vorgange(iVrg).Calculated And Not MyBAP.Vorgange(iVrg).Sammel And iCalculating <= MyBAP.AnzahlVorgange * 10 Then
                     'den Anfang und den direction Faktor in CalculatedVorganger ermitteln, sofern calculated wurde!
                     'Calculating darf nicht wieder auf True gesetzt werden (wenn einmal auf false, dann endgültig false!)
                     CalculatedVorganger = CalculateVorgang(MyBAP.Vorgange(iVrg), MyBAP)
@@ -868,9 +871,13 @@ Public Class CentralBauablauf
             ' are overwritten on every call.
             If BAP.Vorgange(i).VorgangerUID <> "" Then
                 BAP.Vorgange(i).VorgangerID = ReplaceLinkID(BAP.Vorgange(i).VorgangerUID, True, BAP)
+            Else
+                BAP.Vorgange(i).VorgangerID = ""
             End If
             If BAP.Vorgange(i).NachfolgerUID <> "" Then
                 BAP.Vorgange(i).NachfolgerID = ReplaceLinkID(BAP.Vorgange(i).NachfolgerUID, True, BAP)
+            Else
+                BAP.Vorgange(i).NachfolgerID = ""
             End If
         Next
     End Sub
@@ -992,7 +999,7 @@ Public Class CentralBauablauf
         Dim Returnvalue As String = ""
         If BAP.Kalender IsNot Nothing Then
             Index = Array.FindIndex(BAP.Kalender, Function(f As BauablaufKalenderStruktur) f.UID = KalenderUID)
-            Returnvalue = BAP.Kalender(Index).Name
+            If Index <> -1 Then Returnvalue = BAP.Kalender(Index).Name
         End If
         Return Returnvalue
     End Function
