@@ -849,14 +849,15 @@ Public Class CentralOperations
             ' The loop runs backwards, so removing a child does not shift the indices still to be
             ' visited.
             For i = tn.Nodes.Count - 1 To 0 Step -1
-                Dim retTmp As Boolean = CheckNodeForChilds(tn.Nodes(i))
+                Dim child As TreeNode = tn.Nodes(i)
+                Dim retTmp As Boolean = CheckNodeForChilds(child)
                 If i < tn.Nodes.Count - 1 Then
                     RetVal = RetVal Or retTmp
                 Else
                     RetVal = RetVal And retTmp
                 End If
                 If Not RetVal Then
-                    tn.Nodes(i).Remove()
+                    child.Remove()
                 End If
             Next
         ElseIf Not RetVal And tn.Text.Contains("[") Then
