@@ -79,7 +79,14 @@ Public Class dlg_StapelDruck
         ElseIf ListView_BTB.CheckedItems.Count = 0 Then
             MessageBox.Show("Keine Berichte zum Drucken ausgewählt.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
+            Dim CheckedNr As New List(Of String)
+            For Each CheckedItem As ListViewItem In ListView_BTB.CheckedItems
+                CheckedNr.Add(CheckedItem.Text)
+            Next
             Button_SelectTrgDir_Click(sender, e)
+            For Each RowItem As ListViewItem In ListView_BTB.Items
+                RowItem.Checked = CheckedNr.Contains(RowItem.Text)
+            Next
             If CentralDataStore.ProjectData.PrintPath <> "" Then
                 Button_DruckenBTB_Click(sender, e)
             End If
