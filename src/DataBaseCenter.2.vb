@@ -28,12 +28,13 @@ Partial Public Class DataBaseCenter
         Dim BauablaufQuery As String = "SELECT ablauf_struktur.*, ablauf_soll.von, ablauf_soll.bis " _
                                        & "FROM ablauf_struktur INNER JOIN ablauf_soll ON (ablauf_struktur.base = ablauf_soll.base) AND (ablauf_struktur.id = ablauf_soll.ref) "
         If ShownVrgOnly = True Then BauablaufQuery &= "where show=-1 "
-        If ActiveVrgOnly = True Then BauablaufQuery &= "where active=-1 "
+        If ActiveVrgOnly = True Then BauablaufQuery &= If(ShownVrgOnly = True, "and ", "where ") & "active=-1 "
         BauablaufQuery &= "order by nr1, nr2, nr3, nr4, nr5, nr6, nr7, nr8, nr9, nr10"
         ds.Tables.Add(dt)
 
         da = New OleDbDataAdapter(BauablaufQuery, DataBaseCenter.dbcon)
         da.Fill(dt)
+        If dt.Rows.Count > 5000 Then ReDim Preserve ActualBauablauf.Vorgange(dt.Rows.Count)
 
         If dt.Rows.Count > 0 Then
 
@@ -96,7 +97,7 @@ Partial Public Class DataBaseCenter
                     ActualBauablauf.Vorgange(CurrVrgNr).KalenderName = CentralBauablauf.GetKalenderNamebyUID(ActualBauablauf.Vorgange(CurrVrgNr).KalenderUID, ActualBauablauf)
                 End Try
 
-                ProgressWindow.ProgressBarRun(1, MainWindow.StatusStrip_MainWindow, MainWindow.ToolStripProgressBar_Main, MainWindow.ToolStripStatusLabel_Main, "Lade Bauablaufplan...(" & CurrVrgNr.ToString & "/" & (dt.Rows.Count - 1).ToString & ")")
+                ProgressWindow.ProgressBarRun(1, MainWindow.StatusStrip_MainWindow, MainWindow.ToolStripProgressBar_Main, MainWindow.ToolStripStatusLabel_Main, "Lade Bauablaufplan...(" & CurrVrgNr.ToString & "/" & dt.Rows.Count.ToString & ")")
             Next
 
             '' die anzahl der vorgänge ist gleich der letzten nummer der angezeigten vorgänge
@@ -250,7 +251,7 @@ Partial Public Class DataBaseCenter
                     where &= " and nr9=0"
                 End If
                 If nr10 <> "0" Then
-                    where &= " and nr10=" & nr10
+                    where &= " and nr10=0"
                 Else
                     where &= " and nr10=0"
                 End If
@@ -344,8 +345,8 @@ Partial Public Class DataBaseCenter
         da = New OleDbDataAdapter(SQL, DataBaseCenter.dbcon)
         da.Fill(dt)
 
-        drv = dt.Rows(0)
-        If Not System.DBNull.Value.Equals(drv(FieldName)) Then
+        If dt.Rows.Count > 0 Then drv = dt.Rows(0) Else drv = Nothing
+        If drv IsNot Nothing AndAlso Not System.DBNull.Value.Equals(drv(FieldName)) Then
             b = drv(FieldName)
             If b.Length > 0 Then
                 imageConverter = New System.Drawing.ImageConverter()
