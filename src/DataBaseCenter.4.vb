@@ -338,9 +338,12 @@ Partial Public Class DataBaseCenter
         Dim Bild() As Byte = imageConverter.ConvertTo(Img, GetType(Byte()))
         Dim dbcmd As New System.Data.OleDb.OleDbCommand(cmd, dbcon)
         dbcmd.Connection.Open()
-        dbcmd.Parameters.Add("@bild", System.Data.OleDb.OleDbType.LongVarBinary).Value = Bild
-        dbcmd.ExecuteNonQuery()
-        dbcmd.Connection.Close()
+        Try
+            dbcmd.Parameters.Add("@bild", System.Data.OleDb.OleDbType.LongVarBinary).Value = Bild
+            dbcmd.ExecuteNonQuery()
+        Finally
+            dbcmd.Connection.Close()
+        End Try
     End Sub
 
     Public Shared Sub SaveImageinDB(ByVal Bild As CentralDataStore.PictureStrukture)
@@ -364,12 +367,15 @@ Partial Public Class DataBaseCenter
         ' The command opens and closes the shared connection itself, so dbcon must be closed on
         ' entry; Open on an already open connection throws.
         dbcmd.Connection.Open()
-        ' OLE DB binds parameters by position, not by name, so the Add order must match the order
-        ' of @bild and @thumb in the SQL text.
-        dbcmd.Parameters.Add("@bild", System.Data.OleDb.OleDbType.LongVarBinary).Value = BildbinFull
-        dbcmd.Parameters.Add("@thumb", System.Data.OleDb.OleDbType.LongVarBinary).Value = BildbinThumb
-        dbcmd.ExecuteNonQuery()
-        dbcmd.Connection.Close()
+        Try
+            ' OLE DB binds parameters by position, not by name, so the Add order must match the order
+            ' of @bild and @thumb in the SQL text.
+            dbcmd.Parameters.Add("@bild", System.Data.OleDb.OleDbType.LongVarBinary).Value = BildbinFull
+            dbcmd.Parameters.Add("@thumb", System.Data.OleDb.OleDbType.LongVarBinary).Value = BildbinThumb
+            dbcmd.ExecuteNonQuery()
+        Finally
+            dbcmd.Connection.Close()
+        End Try
     End Sub
 
 
