@@ -244,6 +244,7 @@ Partial Public Class DataBaseCenter
         dsRess.Tables.Add(tblRess)
         adaRess = New OleDbDataAdapter(intSQL, dbcon)
         adaRess.Fill(tblRess)
+        ReDim returnBHARess.Ressource(Math.Max(1000, tblRess.Rows.Count))
 
         For Each rowRess In tblRess.Rows
             intResID = intResID + 1
@@ -345,7 +346,7 @@ Partial Public Class DataBaseCenter
             intSQL = intSQL & "Urs_Plan_Grund_list='" & Replace(BHA.Urs_Plan_Grund_list, "'", "''") & "',"
             intSQL = intSQL & "Urs_Plan_Grund_txt='" & Replace(BHA.Urs_Plan_Grund_txt, "'", "''") & "',"
             intSQL = intSQL & "Urs_Plan_Verus_list='" & Replace(BHA.Urs_Plan_Verus_list, "'", "''") & "',"
-            intSQL = intSQL & "Urs_Plan_Verurs_txt='" & Replace(BHA.Urs_Plan_Grund_txt, "'", "''") & "',"
+            intSQL = intSQL & "Urs_Plan_Verurs_txt='" & Replace(BHA.Urs_Plan_Verurs_txt, "'", "''") & "',"
             intSQL = intSQL & "Urs_Plan_memo='" & Replace(BHA.Urs_Plan_memo, "'", "''") & "',"
             intSQL = intSQL & "Urs_Anord_Grund_list='" & Replace(BHA.Urs_Anord_Grund_list, "'", "''") & "',"
             intSQL = intSQL & "Urs_Anord_Grund_txt='" & Replace(BHA.Urs_Anord_Grund_txt, "'", "''") & "',"
