@@ -58,6 +58,7 @@ Partial Public Class DataBaseCenter
                 Exit Do
             End If
         Loop
+        myOLEDBReader.Close()
 
         ' If the user answers No, the program carries on without the driver. Later connections
         ' through dbcon will then fail.
@@ -77,7 +78,7 @@ Partial Public Class DataBaseCenter
     ''' success. Any exception is swallowed, so callers never learn whether the compact ran.
     ''' </summary>
     Public Shared Sub CompactAndRepairDataBase(ByVal SrcFile As String)
-        Dim app As Access._Application
+        Dim app As Access._Application = Nothing
         Dim tempfile As String
 
         Try
@@ -100,6 +101,15 @@ Partial Public Class DataBaseCenter
 
         Catch ex As Exception
 
+        Finally
+            If app IsNot Nothing Then
+                Try
+                    app.Quit()
+                    Runtime.InteropServices.Marshal.ReleaseComObject(app)
+                Catch ex As Exception
+
+                End Try
+            End If
         End Try
     End Sub
 
@@ -276,8 +286,8 @@ Partial Public Class DataBaseCenter
         Dim mydataadapter As New OleDbDataAdapter
         Dim onerow As DataRow
         Dim h As Integer
-        ' Fixed size of 1001 by 1001. Only columns 0 and 1 are filled, and row 0 is reserved for
-        ' the count, so more than 1000 result rows would raise IndexOutOfRangeException.
+        ' At least 1001 by 1001, grown after the fill when more rows are returned. Only columns 0
+        ' and 1 are filled, and row 0 is reserved for the count.
         Dim back(1000, 1000) As String
 
         ' The table and field names are inserted as given. They must be valid Access identifiers,
@@ -287,6 +297,7 @@ Partial Public Class DataBaseCenter
         mydataset.Tables.Add(mydatatable)
         mydataadapter = New OleDbDataAdapter(cmdtext, dbcon)
         mydataadapter.Fill(mydatatable)
+        If mydatatable.Rows.Count > 1000 Then ReDim back(mydatatable.Rows.Count, 1000)
 
         ' For an empty result the loop never runs, so back(0,0) stays Nothing rather than "0".
         h = 0

@@ -6,6 +6,7 @@ Namespace Global.Microsoft.Office.Interop.Access
     Public Interface _Application
         Function CompactRepair(SourceFile As String, DestinationFile As String, Optional LogFile As Boolean = False) As Boolean
         Sub CloseCurrentDatabase()
+        Sub Quit()
     End Interface
 
     Public Class Application
@@ -16,6 +17,9 @@ Namespace Global.Microsoft.Office.Interop.Access
         End Function
 
         Public Sub CloseCurrentDatabase() Implements _Application.CloseCurrentDatabase
+        End Sub
+
+        Public Sub Quit() Implements _Application.Quit
         End Sub
     End Class
 
