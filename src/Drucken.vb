@@ -32,9 +32,9 @@ Public Class CentralDataOperations
     End Sub
 
     Public Shared Sub DeleteBTB(ByVal Datum As DateTime)
-        CentralDataStore.Bautagesberichte.AnzahlBTB -= 1
-        ' All entries with this date are removed, while the count drops by exactly one.
+        ' All entries with this date are removed, and the count follows the remaining entries.
         CentralDataStore.Bautagesberichte.BTB = CentralDataStore.Bautagesberichte.BTB.Where(Function(f) f.Datum <> Datum).ToArray
+        CentralDataStore.Bautagesberichte.AnzahlBTB = CentralDataStore.Bautagesberichte.BTB.Length - 1
         CentralDataStore.Bautagesberichte.BTB = CentralDataStore.Bautagesberichte.BTB.OrderBy(Function(f) f.Datum).ToArray
         For x = 1 To CentralDataStore.Bautagesberichte.AnzahlBTB
             CentralDataStore.Bautagesberichte.BTB(x).Nr = x
@@ -98,19 +98,19 @@ Public Class RemarksReport
         KopfInhalt = KopfInhalt & "\cell Typ"
         KopfInhalt = KopfInhalt & "\cell Kategorie"
         KopfInhalt = KopfInhalt & "\cell Eintrag"
-        KopfInhalt = KopfInhalt & "\row"
+        KopfInhalt = KopfInhalt & "\cell\row"
         sb.Append(KopfInhalt)                                                           'Gemeinsamer Kopf
 
         Dim Zeilen As String = Nothing
         For x = 0 To TableDGV.Rows.Count - 1
             ' Cells 0 to 5 of every row must hold a value, because ToString on Nothing throws.
-            Zeilen = Zeilen & "\intbl " & TableDGV.Rows(x).Cells(0).Value.ToString
-            Zeilen = Zeilen & "\cell " & TableDGV.Rows(x).Cells(1).Value.ToString
-            Zeilen = Zeilen & "\cell " & TableDGV.Rows(x).Cells(2).Value.ToString
-            Zeilen = Zeilen & "\cell " & TableDGV.Rows(x).Cells(3).Value.ToString
-            Zeilen = Zeilen & "\cell " & TableDGV.Rows(x).Cells(4).Value.ToString
-            Zeilen = Zeilen & "\cell " & TableDGV.Rows(x).Cells(5).Value.ToString
-            Zeilen = Zeilen & "\row"
+            Zeilen = Zeilen & "\intbl " & RtfText(TableDGV.Rows(x).Cells(0).Value.ToString)
+            Zeilen = Zeilen & "\cell " & RtfText(TableDGV.Rows(x).Cells(1).Value.ToString)
+            Zeilen = Zeilen & "\cell " & RtfText(TableDGV.Rows(x).Cells(2).Value.ToString)
+            Zeilen = Zeilen & "\cell " & RtfText(TableDGV.Rows(x).Cells(3).Value.ToString)
+            Zeilen = Zeilen & "\cell " & RtfText(TableDGV.Rows(x).Cells(4).Value.ToString)
+            Zeilen = Zeilen & "\cell " & RtfText(TableDGV.Rows(x).Cells(5).Value.ToString)
+            Zeilen = Zeilen & "\cell\row"
         Next
         sb.Append(Zeilen)                                                               'Dynamische Zeilen
         sb.Append("\pard")
@@ -122,7 +122,12 @@ Public Class RemarksReport
         rtb.SelectAll()
         rtb.Copy()
         Rpt.Paragraphs(Rpt.Paragraphs.Count).Range.Paste()
+        rtb.Dispose()
     End Sub
+
+    Private Shared Function RtfText(ByVal s As String) As String
+        Return s.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
 
     Public Shared Sub Header(ByVal Rpt As Word.Document)
         Dim Range As Word.Range
