@@ -67,6 +67,7 @@ Public Class FotoReport
                 ' runs only after Word has read that file.
                 FotoTable.Cell(1, 1).Range.InlineShapes.AddPicture(CentralOperations.SaveTempPictureFile(AktBild, False))
                 CentralOperations.SaveTempPictureFile(Nothing, True)
+                AktBild.Dispose()
 
 
                 ' "#" marks line breaks until the Replace below, so a "#" inside caption text also
@@ -85,7 +86,7 @@ Public Class FotoReport
                     row_Inhalt += "Bauleistung:" + vbNewLine + FotosToPrint.Rows(Row).Item("Bauleistung") + "#"
                 End If
                 If CentralDataStore.OptionsBTB.PrintFotoDoku.Fotos_Attr And FotosToPrint.Rows(Row).Item("Störung") <> "" Then
-                    row_Inhalt += "Ströung:" + vbNewLine + FotosToPrint.Rows(Row).Item("Störung") + "#"
+                    row_Inhalt += "Störung:" + vbNewLine + FotosToPrint.Rows(Row).Item("Störung") + "#"
                 End If
                 ' This is the last entry and needs no trailing "#".
                 If CentralDataStore.OptionsBTB.PrintFotoDoku.Fotos_Prop And FotosToPrint.Rows(Row).Item("Eigenschaften") <> "" Then
