@@ -10,6 +10,8 @@ Public Class Kalender
     Public Shared SelectedDate As DateTime
     Public Shared PanelListOfCalenderMonth As New List(Of FlowLayoutPanel)
     Public Shared LabelListOfCalenderDays As New List(Of Label)
+    Private Shared ReadOnly DayFontRegular As New Font("Microsoft Sans Serif", 8.25!)
+    Private Shared ReadOnly DayFontBold As New Font("Microsoft Sans Serif", 8.25!, FontStyle.Bold)
 
     ''' <summary>
     ''' Rebuilds the strip from one month before StartDate to three months after EndDate's month;
@@ -20,6 +22,9 @@ Public Class Kalender
         ' Clears any selection, since the labels it pointed at are about to be replaced.
         SelectedDate = Nothing
 
+        For c = flp.Controls.Count - 1 To 0 Step -1
+            flp.Controls(c).Dispose()
+        Next
         flp.Controls.Clear()
 
         If StartDate <> Nothing And EndDate <> Nothing Then
@@ -297,7 +302,7 @@ Public Class Kalender
     Public Shared Sub MarkAllBTBDay(ListBTB As BautagesberichteStruktur)
         'Alle Labels einmal "aufheben"
         For i = 0 To LabelListOfCalenderDays.Count - 1
-            LabelListOfCalenderDays(i).Font = New Font("Microsoft Sans Serif", 8.25!)
+            LabelListOfCalenderDays(i).Font = DayFontRegular
             LabelListOfCalenderDays(i).ForeColor = Color.DarkGray
         Next
 
@@ -313,7 +318,7 @@ Public Class Kalender
                 If LabelListOfCalenderDays(i).Tag = d.ToShortDateString Then
 
                     'Wenn gefunden, markieren   
-                    LabelListOfCalenderDays(i).Font = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Bold)
+                    LabelListOfCalenderDays(i).Font = DayFontBold
                     If flag Then
                         LabelListOfCalenderDays(i).ForeColor = Color.Green
                     Else
