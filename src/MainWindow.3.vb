@@ -160,7 +160,7 @@ Partial Public Class MainWindow
     Private Sub SetBHASelection(ByVal RowIndex As Integer)
         ' Header rows have an empty Cells(2), so clicking them changes neither the tab nor the
         ' selection.
-        If DataGridView_BHA.Rows(RowIndex).Cells(2).Value <> "" Then
+        If RowIndex >= 0 AndAlso DataGridView_BHA.Rows(RowIndex).Cells(2).Value <> "" Then
             TabControl_Menu.SelectedIndex = 2
             SetSelectionInBHATable(DataGridView_BHA.Rows(RowIndex).Tag, Nothing)
         End If
