@@ -52,10 +52,14 @@ Partial Public Class MainWindow
         ' other rows only get an outline.
         If DataGridView_BHA.Rows(e.RowIndex).Cells(2).Value = "" Then
             e.Graphics.FillRectangle(FarbLagen, New Rectangle(e.RowBounds.Left, e.RowBounds.Top, abszissenbreite, ordinatenbreite))
-            e.Graphics.DrawString(CStr(DataGridView_BHA.Rows(e.RowIndex).Tag), New Font("Microsoft Sans Serif", 8.25!), New SolidBrush(Color.Black), e.RowBounds.Left, topbias)
+            Using TextFont As New Font("Microsoft Sans Serif", 8.25!), TextBrush As New SolidBrush(Color.Black)
+                e.Graphics.DrawString(CStr(DataGridView_BHA.Rows(e.RowIndex).Tag), TextFont, TextBrush, e.RowBounds.Left, topbias)
+            End Using
         Else
             e.Graphics.DrawRectangle(TextLine, New Rectangle(e.RowBounds.Left, e.RowBounds.Top, abszissenbreite, ordinatenbreite))
         End If
+        FarbLagen.Dispose()
+        TextLine.Dispose()
     End Sub
 
     Private Sub DataGridView_BTB_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles DataGridView_BTB.RowPostPaint
@@ -75,10 +79,14 @@ Partial Public Class MainWindow
         ' An empty second cell marks a group row here.
         If DataGridView_BTB.Rows(e.RowIndex).Cells(1).Value = "" Then
             e.Graphics.FillRectangle(FarbLagen, New Rectangle(e.RowBounds.Left, e.RowBounds.Top, abszissenbreite, ordinatenbreite))
-            e.Graphics.DrawString(CStr(DataGridView_BTB.Rows(e.RowIndex).Tag), New Font("Microsoft Sans Serif", 8.25!), New SolidBrush(Color.Black), e.RowBounds.Left, topbias)
+            Using TextFont As New Font("Microsoft Sans Serif", 8.25!), TextBrush As New SolidBrush(Color.Black)
+                e.Graphics.DrawString(CStr(DataGridView_BTB.Rows(e.RowIndex).Tag), TextFont, TextBrush, e.RowBounds.Left, topbias)
+            End Using
         Else
             e.Graphics.DrawRectangle(TextLine, New Rectangle(e.RowBounds.Left, e.RowBounds.Top, abszissenbreite, ordinatenbreite))
         End If
+        FarbLagen.Dispose()
+        TextLine.Dispose()
     End Sub
 
     Private Sub DataGridView_BTB_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_BTB.CellClick
