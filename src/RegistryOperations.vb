@@ -53,7 +53,7 @@ Public Class RegistryOperations
     End Function
 
     Private Shared Sub CreateKey(RegPath As String, Key As String)
-        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(RegPath & "\" & Key)
+        My.Computer.Registry.SetValue(RegPath, Key, "")
     End Sub
 
     ''' <summary>
