@@ -114,7 +114,7 @@ Public Class UpdateDB
             da.Fill(dt)
             For Each dr In dt.Rows
                 'Feld wert
-                ListFirma.Add(dr("kat"))
+                If Not IsDBNull(dr("kat")) Then ListFirma.Add(dr("kat"))
             Next
             da.Dispose()
             ds.Dispose()
@@ -128,7 +128,7 @@ Public Class UpdateDB
             ' Contains keeps a kat only once when both resource tables list it.
             For Each dr In dt.Rows
                 'Feld wert wenn nicht vorhanden
-                If Not ListFirma.Contains(dr("kat")) Then ListFirma.Add(dr("kat"))
+                If Not IsDBNull(dr("kat")) AndAlso Not ListFirma.Contains(dr("kat")) Then ListFirma.Add(dr("kat"))
             Next
             da.Dispose()
             ds.Dispose()
@@ -208,7 +208,7 @@ Public Class UpdateDB
             SqlAdd = "alter table ablauf_struktur add column kalender_uid INTEGER"
             ExecuteSQLString(SqlAdd)
 
-            SqlInsert = "insert into update_liste (nr, bez) values (212,SQL)"
+            SqlInsert = "insert into update_liste (nr, bez) values (212,'" & SqlAdd & "')"
             ExecuteSQLString(SqlInsert)
         End If
 
@@ -218,7 +218,7 @@ Public Class UpdateDB
             SqlAdd = "alter table druckoptionen add column lst_firma bit"
             ExecuteSQLString(SqlAdd)
 
-            SqlInsert = "insert into update_liste (nr, bez) values (213,SQL)"
+            SqlInsert = "insert into update_liste (nr, bez) values (213,'" & SqlAdd & "')"
             ExecuteSQLString(SqlInsert)
         End If
 
@@ -229,7 +229,7 @@ Public Class UpdateDB
             SqlAdd = "alter table bautagesbericht alter column windgeschw float"
             ExecuteSQLString(SqlAdd)
 
-            SqlInsert = "insert into update_liste (nr, bez) values (214,SQL)"
+            SqlInsert = "insert into update_liste (nr, bez) values (214,'" & SqlAdd & "')"
             ExecuteSQLString(SqlInsert)
         End If
 
@@ -240,7 +240,7 @@ Public Class UpdateDB
             SqlAdd = "alter table bautagesbericht add column print_date DATETIME, print_path TEXT"
             ExecuteSQLString(SqlAdd)
 
-            SqlInsert = "insert into update_liste (nr, bez) values (215,SQL)"
+            SqlInsert = "insert into update_liste (nr, bez) values (215,'" & SqlAdd & "')"
             ExecuteSQLString(SqlInsert)
         End If
 
@@ -251,7 +251,7 @@ Public Class UpdateDB
             SqlAdd = "alter table behinderungen_daten add column print_date DATETIME, print_path TEXT"
             ExecuteSQLString(SqlAdd)
 
-            SqlInsert = "insert into update_liste (nr, bez) values (216,SQL)"
+            SqlInsert = "insert into update_liste (nr, bez) values (216,'" & SqlAdd & "')"
             ExecuteSQLString(SqlInsert)
         End If
 
@@ -262,7 +262,7 @@ Public Class UpdateDB
             SqlAdd = "alter table druckoptionen add column leistung_vrg_zuordnung_pfad bit"
             ExecuteSQLString(SqlAdd)
 
-            SqlInsert = "insert into update_liste (nr, bez) values (217,SQL)"
+            SqlInsert = "insert into update_liste (nr, bez) values (217,'" & SqlAdd & "')"
             ExecuteSQLString(SqlInsert)
         End If
 
@@ -272,7 +272,7 @@ Public Class UpdateDB
             SqlAdd = "alter table behinderungen_vorgang add column anfang DATETIME, ende DATETIME"
             ExecuteSQLString(SqlAdd)
 
-            SqlInsert = "insert into update_liste (nr, bez) values (218,SQL)"
+            SqlInsert = "insert into update_liste (nr, bez) values (218,'" & SqlAdd & "')"
             ExecuteSQLString(SqlInsert)
         End If
 

@@ -20,7 +20,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub NewProject_UpdateRunRecordsEveryStepOnceAndLeavesTheStandardCalendar()
         Dim file As String = NewOpenProject()
-        Dim expected As String() = {"200", "201", "202", "203", "205", "206", "207", "208", "209", "210", "211"}
+        Dim expected As String() = {"200", "201", "202", "203", "205", "206", "207", "208", "209", "210", "211", "212", "213", "214", "215", "216", "217", "218"}
         Assert.Equal(expected, UpdateSteps())
 
         ' Opening again runs the update check again: nothing is added twice.
