@@ -378,7 +378,7 @@ Partial Class dlg_AuswBilderFilter
         'RadioButton_TextModeAnd
         '
         Me.RadioButton_TextModeAnd.AutoSize = True
-        Me.RadioButton_TextModeAnd.BackColor = System.Drawing.SystemColors.Desktop
+        Me.RadioButton_TextModeAnd.BackColor = System.Drawing.Color.White
         Me.RadioButton_TextModeAnd.Location = New System.Drawing.Point(122, 9)
         Me.RadioButton_TextModeAnd.Name = "RadioButton_TextModeAnd"
         Me.RadioButton_TextModeAnd.Size = New System.Drawing.Size(74, 17)
