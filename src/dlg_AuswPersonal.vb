@@ -29,6 +29,7 @@ Public Class dlg_AuswPersonal
         ' The designer columns are removed; the grid's columns then come from PersTable once it is
         ' bound as DataSource.
         DataGridView_Pers.Columns.Clear()
+        PersTable.Rows.Clear()
         PersTable.Columns.Clear()
 
         PersTable.Columns.Add("ID", GetType(System.String))
@@ -190,6 +191,7 @@ Public Class dlg_AuswPersonal
     Private Sub ExportToCSV()
         Dim exportstring As String = "UID;BTB-Nr.;Datum;Firma;Qualifikation;Name;Anzahl;von;bis;AKh;BAS-Nr.;BAS;ML"
         ' The export always uses the default order, regardless of a user sort.
+        Dim OldSort As String = PersTable.DefaultView.Sort
         PersTable.DefaultView.Sort = "Datum,Firma,Qualifikation,Name"
         ' The rows are read from the grid, so only rows passing the current RowFilter are
         ' exported. Cells are addressed by column index, which reordering columns in the grid does
@@ -226,7 +228,7 @@ Public Class dlg_AuswPersonal
                 Exit For
             End If
         Next
-        PersTable.DefaultView.Sort = ""
+        PersTable.DefaultView.Sort = OldSort
         If SaveFileDialog_CSV.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim AusgabeText = New TextBox
             AusgabeText.Multiline = True
