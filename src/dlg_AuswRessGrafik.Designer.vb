@@ -245,7 +245,7 @@ Partial Class dlg_AuswRessGrafik
         '
         'SaveFileDialog_BMP
         '
-        Me.SaveFileDialog_BMP.Filter = "BMP | *.bmp |JPG |*.jpg"
+        Me.SaveFileDialog_BMP.Filter = "BMP|*.bmp|JPG|*.jpg"
         '
         'dlg_AuswRessGrafik
         '
