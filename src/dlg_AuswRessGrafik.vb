@@ -50,9 +50,9 @@ Public Class dlg_AuswRessGrafik
             ElseIf SrcMode = 2 Then
                 id = RessTable.Rows(i).Cells("Firma").Value + "-" + RessTable.Rows(i).Cells("Bezeichnung").Value + "-" + RessTable.Rows(i).Cells("Typ").Value
             End If
-            ' A series is opened each time the id changes. This relies on the RessID sort above
-            ' keeping the rows of one resource together.
-            If Not id = LastName Then
+            ' A series is opened each time the id changes, unless a series with that name
+            ' already exists, so equal names from different RessIDs share one series.
+            If Not id = LastName AndAlso Chart_Ress.Series.FindByName(id) Is Nothing Then
                 ' Neue Serie anlegen
                 Dim RessSeries As New System.Windows.Forms.DataVisualization.Charting.Series
                 RessSeries.ChartType = GraphType
@@ -151,10 +151,10 @@ Public Class dlg_AuswRessGrafik
         Dim ImageFormat As DataVisualization.Charting.ChartImageFormat
 
         If SaveFileDialog_BMP.ShowDialog = DialogResult.OK Then
-            ' The format follows the end of the file name, and this comparison is case-sensitive.
-            If SaveFileDialog_BMP.FileName.EndsWith("bmp") Then
+            ' The format follows the end of the file name, and this comparison ignores case.
+            If SaveFileDialog_BMP.FileName.EndsWith("bmp", StringComparison.OrdinalIgnoreCase) Then
                 ImageFormat = DataVisualization.Charting.ChartImageFormat.Bmp
-            ElseIf SaveFileDialog_BMP.FileName.EndsWith("jpg") Then
+            ElseIf SaveFileDialog_BMP.FileName.EndsWith("jpg", StringComparison.OrdinalIgnoreCase) Then
                 ImageFormat = DataVisualization.Charting.ChartImageFormat.Jpeg
             End If
             Chart_Ress.SaveImage(SaveFileDialog_BMP.FileName, ImageFormat)
