@@ -108,11 +108,14 @@ Public Class dlg_AuswRessourcenFilter
         DateTimePicker_bis.MaxDate = "31.12.9998"
 
         ' The picker range is narrowed to the incoming filter's dates even when FilterDateAktiv is
-        ' False.
-        DateTimePicker_von.MinDate = Filter.FilterDateMin
-        DateTimePicker_von.MaxDate = Filter.FilterDateMax
-        DateTimePicker_bis.MinDate = Filter.FilterDateMin
-        DateTimePicker_bis.MaxDate = Filter.FilterDateMax
+        ' False, as long as both dates lie within the range the picker supports.
+        If Filter.FilterDateMin >= DateTimePicker.MinimumDateTime And
+           Filter.FilterDateMax >= DateTimePicker.MinimumDateTime Then
+            DateTimePicker_von.MinDate = Filter.FilterDateMin
+            DateTimePicker_von.MaxDate = Filter.FilterDateMax
+            DateTimePicker_bis.MinDate = Filter.FilterDateMin
+            DateTimePicker_bis.MaxDate = Filter.FilterDateMax
+        End If
         If Filter.FilterDateAktiv Then
             DateTimePicker_von.Value = Filter.FilterDateMin
             DateTimePicker_bis.Value = Filter.FilterDateMax
