@@ -41,6 +41,7 @@ Public Class dlg_AuswertungEinträge
             ' BoldedDates is only filled for rows that pass the filter, so Min and Max exist only
             ' when the grid has rows. The calendar range and the filter's date bounds are reset to
             ' the span of the shown entries.
+            MonthCalendar_Einträge.MaxDate = DateTimePicker.MaximumDateTime
             MonthCalendar_Einträge.MinDate = MonthCalendar_Einträge.BoldedDates.Min
             MonthCalendar_Einträge.MaxDate = MonthCalendar_Einträge.BoldedDates.Max
             MonthCalendar_Einträge.SelectionStart = MonthCalendar_Einträge.BoldedDates.Min
@@ -57,7 +58,7 @@ Public Class dlg_AuswertungEinträge
             DataGridView1.Rows.Add(BTBNr.ToString)
             ' Gives an ISO 8601 week number: weeks start on Monday, and week 1 holds the year's
             ' first Thursday. For example, Friday 1 January 2021 falls in week 53.
-            DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(1).Value = DatePart(DateInterval.WeekOfYear, Datum, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+            DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(1).Value = (Datum.AddDays(3 - (CInt(Datum.DayOfWeek) + 6) Mod 7).DayOfYear - 1) \ 7 + 1
             DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(2).Value = Datum.ToShortDateString
             DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(3).Value = Typ
             DataGridView1.Rows(DataGridView1.Rows.Count - 1).Cells(4).Value = Kat
@@ -102,10 +103,10 @@ Public Class dlg_AuswertungEinträge
     Private Sub Button_Filter_Click(sender As Object, e As EventArgs) Handles Button_Filter.Click
         Filter = dlg_AuswertungEinträgeFilter.Init(Filter)
         ' A category filter on one type leaves only that type's checkbox checked and enabled.
-        CheckBox_Intern.Checked = Filter.FilterInternAktiv And Not Filter.FilterRemarksAktiv
-        CheckBox_Intern.Enabled = Filter.FilterInternAktiv And Not Filter.FilterRemarksAktiv
-        CheckBox_Remarks.Checked = Not Filter.FilterInternAktiv And Filter.FilterRemarksAktiv
-        CheckBox_Remarks.Enabled = Not Filter.FilterInternAktiv And Filter.FilterRemarksAktiv
+        CheckBox_Intern.Checked = Filter.FilterInternAktiv Or Not Filter.FilterRemarksAktiv
+        CheckBox_Intern.Enabled = Filter.FilterInternAktiv Or Not Filter.FilterRemarksAktiv
+        CheckBox_Remarks.Checked = Not Filter.FilterInternAktiv Or Filter.FilterRemarksAktiv
+        CheckBox_Remarks.Enabled = Not Filter.FilterInternAktiv Or Filter.FilterRemarksAktiv
         ' With no category filter, both types are shown and both checkboxes can be used again.
         If Not Filter.FilterRemarksAktiv And Not Filter.FilterInternAktiv Then
             CheckBox_Intern.Checked = True
