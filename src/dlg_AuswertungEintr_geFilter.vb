@@ -56,8 +56,8 @@ Public Class dlg_AuswertungEinträgeFilter
             Next
         End If
     End Sub
-    Private Sub dlg_AuswertungEinträgeFilter_Load(sender As Object, e As EventArgs) Handles Me.Load
-        LoadData()
+    Private Sub dlg_AuswertungEinträgeFilter_Load(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then LoadData()
     End Sub
     Private Sub Button_Apply_Click(sender As Object, e As EventArgs) Handles Button_Apply.Click
         FilterEinträge.FilterDateAktiv = CheckBox_Datum.Checked
