@@ -24,6 +24,7 @@ Public Class dlg_AuswertungGerate
         'Lade Auswertung des Gerätes
         DataGridView_Ger.Columns.Clear()
 
+        GerTable.Rows.Clear()
         GerTable.Columns.Clear()
         GerTable.Columns.Add("ID", GetType(String))
         GerTable.Columns.Add("RessID", GetType(Integer))
