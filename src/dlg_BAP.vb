@@ -69,6 +69,7 @@ Public Class dlg_BAP
     ''' Rebuilds only the points; the bars, the boxes and the X range stay as they are.
     ''' </summary>
     Public Sub RefreshIstData(BTB As CentralDataStore.BautagesberichteStruktur, Optional UseFilter As Boolean = False, Optional FilterOpt As dlg_AuswBauleistungFilter.FilterBauleistungen = Nothing)
+        Me.Bautagesberichte = BTB
         If UseFilter Then
             Me.Filter = FilterOpt
         End If
@@ -123,10 +124,10 @@ Public Class dlg_BAP
             Dim minDate As Date = Filter.FilterDateMin
             Dim maxDate As Date = Filter.FilterDateMax
 
-            OutputZeit = (VrgAnfang < minDate And VrgEnde > minDate And VrgEnde < maxDate) 'Vorgang beginnt vor min. Datum Und endet nach min. Datum endet vor max Datum
-            OutputZeit = OutputZeit Or (VrgAnfang > minDate And VrgEnde < maxDate) 'Vorgang beginnt nach min. Datum Und endet vor max Datum
-            OutputZeit = OutputZeit Or (VrgAnfang > minDate And VrgAnfang < maxDate And VrgEnde > maxDate) 'Vorgang beginnt vor max. Datum Und endet nach max. Datum
-            OutputZeit = OutputZeit Or (VrgAnfang < minDate And VrgEnde > maxDate) 'Vorgang beginnt vor min. Datum Und endet nach max. Datum
+            OutputZeit = (VrgAnfang <= minDate And VrgEnde >= minDate And VrgEnde <= maxDate) 'Vorgang beginnt vor min. Datum Und endet nach min. Datum endet vor max Datum
+            OutputZeit = OutputZeit Or (VrgAnfang >= minDate And VrgEnde <= maxDate) 'Vorgang beginnt nach min. Datum Und endet vor max Datum
+            OutputZeit = OutputZeit Or (VrgAnfang >= minDate And VrgAnfang <= maxDate And VrgEnde >= maxDate) 'Vorgang beginnt vor max. Datum Und endet nach max. Datum
+            OutputZeit = OutputZeit Or (VrgAnfang <= minDate And VrgEnde >= maxDate) 'Vorgang beginnt vor min. Datum Und endet nach max. Datum
         End If
 
         Return Output And OutputZeit
@@ -343,10 +344,15 @@ Public Class dlg_BAP
         ser.SmartLabelStyle.MinMovingDistance = 2
         ser.SmartLabelStyle.MaxMovingDistance = 50
 
-        ' Labels are always set but start transparent, matching the unchecked label checkbox;
+        ' Labels are always set and their colour follows the label checkbox;
         ' showing them is a colour change without a reload.
-        ser.LabelForeColor = Color.Transparent
-        ser.SmartLabelStyle.CalloutLineColor = Color.Transparent
+        If CheckBox_LabelIstLst.Checked Then
+            ser.LabelForeColor = Color.Black
+            ser.SmartLabelStyle.CalloutLineColor = Color.Black
+        Else
+            ser.LabelForeColor = Color.Transparent
+            ser.SmartLabelStyle.CalloutLineColor = Color.Transparent
+        End If
         Chart_BAP.Series.Add(ser)
 
         ' The progress bar advances once per daily report.
@@ -475,11 +481,8 @@ Public Class dlg_BAP
         End If
 
         If Filter.FilterBAPActiv Then
-            ' CheckedNumbers is ';'-separated; the tests cover a single entry, an entry after a
-            ' separator and one before a separator.
-            OK = OK And (Filter.FilterBAPSelection.CheckedNumbers = Vrg Or
-                Filter.FilterBAPSelection.CheckedNumbers.Contains(";" & Vrg) Or
-                Filter.FilterBAPSelection.CheckedNumbers.Contains(Vrg & ";"))
+            ' CheckedNumbers is ';'-separated; Vrg must equal one whole entry.
+            OK = OK And (Array.IndexOf(Split(Filter.FilterBAPSelection.CheckedNumbers, ";"), Vrg) >= 0)
         End If
 
         Return OK
@@ -517,7 +520,7 @@ Public Class dlg_BAP
         ' Any failure, such as a double-click away from a point (PointIndex -1) or outside a chart
         ' area, is swallowed and the click does nothing.
         Try
-            If Not Result.ChartArea.Name = Nothing Then
+            If Not Result.ChartArea.Name = Nothing AndAlso Result.Series IsNot Nothing AndAlso Result.Series.Name = "Lst" Then
                 Dim dp As DataVisualization.Charting.DataPoint = Chart_BAP.Series("Lst").Points(Result.PointIndex)
                 ' CustomProperties is empty for points without a stored ID.
                 If dp.CustomProperties <> "" Then
