@@ -142,8 +142,8 @@ Partial Public Class dlg_BAPEditor
 
     Public Shared Sub SwitchOffCalcBAP()
         ' This acts on the form's default instance. The click handler flips the check state, so
-        ' the result depends on the current state.
-        dlg_BAPEditor.RadioButton_CalcBAPAktiv_Click(Nothing, Nothing)
+        ' it is only called while calculation is switched on.
+        If dlg_BAPEditor.RadioButton_CalcBAPAktiv.Checked Then dlg_BAPEditor.RadioButton_CalcBAPAktiv_Click(Nothing, Nothing)
 
     End Sub
 
