@@ -71,6 +71,8 @@ Public Class dlg_BAPKalender
         Dim KalenderName As String
         Dim i As Integer
 
+        If ComboBox_Kalender.SelectedItem Is Nothing Then Exit Sub
+
         Frage = MessageBox.Show("Kalender speichern?", "Speichern Kalender", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
         If Frage = DialogResult.No Then Exit Sub 'Aktion wurde nicht bestätigt
 
@@ -79,8 +81,17 @@ Public Class dlg_BAPKalender
         KalenderName = ComboBox_Kalender.SelectedItem.ToString
         KalenderIndex = GetKalenderIndexByName(ComboBox_Kalender.SelectedItem.ToString, TmpBAP)
 
+        For i = 0 To DataGridView_BAPKalender.Rows.Count - 2
+            If Not IstDatum(DataGridView_BAPKalender.Rows(i).Cells(1).Value) OrElse Not IstDatum(DataGridView_BAPKalender.Rows(i).Cells(2).Value) Then
+                MessageBox.Show("Ungültiges Datum in Zeile " & (i + 1).ToString, "Speichern Kalender", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
+        Next
+
         'Kalenderdaten setzen
         'Ausnahmen
+        TmpBAP.Kalender(KalenderIndex).AnzahlFeiertage = 0
+        ReDim TmpBAP.Kalender(KalenderIndex).FreieTage(0)
         For i = 0 To DataGridView_BAPKalender.Rows.Count - 2
             ' Entries are 1-based with index 0 unused; resizing each pass leaves the upper bound
             ' equal to the number of grid rows.
@@ -104,13 +115,14 @@ Public Class dlg_BAPKalender
 
         'Kalender speichern
         Call SaveKalenderOptions(TmpBAP.Kalender(KalenderIndex))
+        NeedToSave = True
 
         'Daten aus Datenbank aktuallisieren und Ansicht updaten
         Call GetBauablaufplanKalender(TmpBAP) 'Daten aus der DB lesen und in globale Variable schreiben
         LoadKalender()
-        ' FindString matches the first entry that starts with the text, ignoring case, and gives
+        ' FindStringExact matches the first entry equal to the text, ignoring case, and gives
         ' -1 if none does; changing the index reloads the grid through SelectedIndexChanged.
-        ComboBox_Kalender.SelectedIndex = ComboBox_Kalender.FindString(KalenderName)
+        ComboBox_Kalender.SelectedIndex = ComboBox_Kalender.FindStringExact(KalenderName)
         Me.TextBox_NeuKalendername.Text = "" 'Kalendername zurücksetzen
 
     End Sub
@@ -121,7 +133,7 @@ Public Class dlg_BAPKalender
     End Sub
 
     Private Sub ComboBox_Kalender_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_Kalender.SelectedIndexChanged
-        LoadKalenderFreieTage(ComboBox_Kalender.SelectedIndex)
+        If ComboBox_Kalender.SelectedIndex <> -1 Then LoadKalenderFreieTage(ComboBox_Kalender.SelectedIndex)
     End Sub
 
     ''' <summary>
@@ -177,6 +189,7 @@ Public Class dlg_BAPKalender
     Private Sub Button_SpeichernKalender_Click(sender As Object, e As EventArgs) Handles Button_SpeichernKalender.Click
         'Neuen Kalender speichern
         SaveNewKalenderToDB(Me.TextBox_NeuKalendername.Text)
+        NeedToSave = True
 
         'Daten aus Datenbank aktuallisieren und Ansicht updaten
         Call GetBauablaufplanKalender(TmpBAP) 'Daten aus der DB lesen und in globale Variable schreiben
@@ -192,6 +205,8 @@ Public Class dlg_BAPKalender
     Private Sub Button_DeleteKalender_Click(sender As Object, e As EventArgs) Handles Button_DeleteKalender.Click
         Dim UID As Double
 
+        If ComboBox_Kalender.SelectedItem Is Nothing Then Exit Sub
+
         'Rückfrage zum Löschen des Kalenders
         If (MessageBox.Show("Das Löschen eines Kalenders wirkt sich auch die Ablaufplanberechnung aus!" + vbNewLine + vbNewLine +
                             "Soll der Kalender " & ComboBox_Kalender.SelectedItem.ToString & " gelöscht werden?", "Löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes) _
@@ -200,6 +215,7 @@ Public Class dlg_BAPKalender
             UID = GetKalenderUIDByName(ComboBox_Kalender.SelectedItem.ToString, TmpBAP)
 
             Call DeleteKalender(UID)
+            NeedToSave = True
             Call GetBauablaufplanKalender(TmpBAP)
             ' The deleted calendar is gone from the list, so the first calendar is selected again.
             LoadKalender()
@@ -211,6 +227,10 @@ Public Class dlg_BAPKalender
     Private Sub Button_Close_Click_1(sender As Object, e As EventArgs) Handles Button_Close.Click
         Me.Close()
     End Sub
+
+    Private Shared Function IstDatum(Wert As Object) As Boolean
+        Return Wert Is Nothing OrElse IsDate(Wert)
+    End Function
 
 #End Region
 
