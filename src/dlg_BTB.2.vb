@@ -113,8 +113,8 @@ Partial Public Class dlg_BTB
 
         'Lade Intern Daten
         Me.ListView_Intern.Items.Clear()
-        ' "?" differs from every category text, including the empty one, so the first entry always
-        ' opens a group.
+        Me.ListView_Intern.Groups.Clear()
+        ' "?" differs from every category text, including the empty one.
         Dim SearchCat As String = "?"
 
         For x As Integer = 1 To BTB.InternCount
@@ -135,12 +135,14 @@ Partial Public Class dlg_BTB
                 TVF(0).ImageIndex = 1
             End If
             'Gruppen:
-            If SearchCat <> ActCat Then
+            Dim GrpIndex As Integer = CentralOperations.ExistGroupInListView(Me.ListView_Intern, ActCat)
+            If GrpIndex = -1 Then
                 Me.ListView_Intern.Groups.Add(New ListViewGroup(ActCat))
+                GrpIndex = Me.ListView_Intern.Groups.Count - 1
             End If
-            ' The item always joins the newest group, which is the one just opened or the one for
-            ' the same category.
-            Me.ListView_Intern.Items(Me.ListView_Intern.Items.Count - 1).Group = ListView_Intern.Groups(Me.ListView_Intern.Groups.Count - 1)
+            ' The item joins the group of its category, which is the one just opened or the one
+            ' found for the same category.
+            Me.ListView_Intern.Items(Me.ListView_Intern.Items.Count - 1).Group = ListView_Intern.Groups(GrpIndex)
             SearchCat = ActCat
         Next
     End Sub
@@ -174,6 +176,7 @@ Partial Public Class dlg_BTB
 
         'Lade Remarks Daten
         Me.ListView_Remarks.Items.Clear()
+        Me.ListView_Remarks.Groups.Clear()
         Dim SearchCat As String = "?"
 
         For x As Integer = 1 To BTB.RemarksCount
@@ -191,10 +194,12 @@ Partial Public Class dlg_BTB
                 TVF(0).ImageIndex = 1
             End If
             'Gruppen:
-            If SearchCat <> ActCat Then
+            Dim GrpIndex As Integer = CentralOperations.ExistGroupInListView(Me.ListView_Remarks, ActCat)
+            If GrpIndex = -1 Then
                 Me.ListView_Remarks.Groups.Add(New ListViewGroup(ActCat))
+                GrpIndex = Me.ListView_Remarks.Groups.Count - 1
             End If
-            Me.ListView_Remarks.Items(Me.ListView_Remarks.Items.Count - 1).Group = ListView_Remarks.Groups(Me.ListView_Remarks.Groups.Count - 1)
+            Me.ListView_Remarks.Items(Me.ListView_Remarks.Items.Count - 1).Group = ListView_Remarks.Groups(GrpIndex)
             SearchCat = ActCat
         Next
     End Sub
