@@ -225,7 +225,7 @@ Partial Public Class dlg_BTB
             ' If no device has this id, FindIndex returns -1 and the index below throws.
             Dim i As Integer = Array.FindIndex(Ressources.Gerate, Function(g As GerateStruktur) g.id = ID)
             Label_GerID.Text = CStr(Ressources.Gerate(i).id)
-            ListView_Pers.FindItemWithText(Ressources.Personal(i).id.ToString)
+            ListView_Ger.FindItemWithText(Ressources.Gerate(i).id.ToString)
 
             'kontrolle auf vorhandene Ressourcen in der Baustelle
             Dim x As Boolean = False
@@ -310,6 +310,7 @@ Partial Public Class dlg_BTB
                         ' Label_PersID; the next line reads that label, so this assignment must
                         ' come first.
                         TreeView_Pers.SelectedNode = u2
+                        If Not PersHinzufügenToolStripMenuItem.Enabled Then Continue For
                         pers.id = CInt(Label_PersID.Text)
                         pers.Count = CInt(NumericUpDown_PersCount.Value)
                         pers.ZeitVon = MaskedTextBox_PersZeitVon.Text
