@@ -35,7 +35,7 @@ Partial Public Class dlg_BTB
 
             FindAndSetFirmaInToolStrip(sangabe)
 
-        Else
+        ElseIf ListView_Ger.CheckedItems.Count = 0 Then
             MessageBox.Show("Keine Geräte ausgewählt.", "Hinweis!", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
@@ -381,8 +381,8 @@ Partial Public Class dlg_BTB
             'End
             SetDefaults()
 
-        Else
-            MessageBox.Show("Keine Leistungen zum löschen gewählt.", "Hinweis!", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
+        ElseIf ListView_Leistungen.CheckedItems.Count = 0 Then
+            MessageBox.Show("Keine Leistungen zum löschen gewählt.", "Hinweis!", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
     End Sub
