@@ -193,7 +193,7 @@ Partial Public Class dlg_BTB
                 SetCheckStatusInCheckedListBox(True, CheckedListBox_BHA_Urs_Vorl_Verur, BB.BehinderungenDaten(IndexBehinderungen).Urs_Vorl_Verus_list)
 
                 TextBox_BHA_Urs_Vorl_txt.Text = BB.BehinderungenDaten(IndexBehinderungen).Urs_Vorl_Grund_txt
-                TextBox_BHA_Urs_Vorl_Verus_txt.Text = BB.BehinderungenDaten(IndexBehinderungen).Urs_Vorl_Verus_list
+                TextBox_BHA_Urs_Vorl_Verus_txt.Text = BB.BehinderungenDaten(IndexBehinderungen).Urs_Vorl_Verurs_txt
                 TextBox_BHA_Urs_Vorl_memo.Text = BB.BehinderungenDaten(IndexBehinderungen).Urs_Vorl_memo
 
 
