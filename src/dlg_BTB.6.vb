@@ -76,11 +76,11 @@ Partial Public Class dlg_BTB
         Dim BHA As BehinderungenBasisStruktur = SaveBehinderung(_BHA)
         ' Links to BAP items are saved only when Label_BHABAP shows text.
         If Not Label_BHABAP.Text = "" Then
-            SaveBHABAP(CheckedTreeViewData.CheckedNumbers, _BHA.Nr)
+            SaveBHABAP(CheckedTreeViewData.CheckedNumbers, BHA.Nr)
             ReDim _BHA.BAP.Vorgange(10000)
             ' The array is replaced by the result of GetBAPForBHA, and AnzahlVorgange is then its
             ' last index. For example, 4 elements give AnzahlVorgange = 3.
-            _BHA.BAP.Vorgange = GetBAPForBHA(_BHA.Nr)
+            _BHA.BAP.Vorgange = GetBAPForBHA(BHA.Nr)
             _BHA.BAP.AnzahlVorgange = _BHA.BAP.Vorgange.Length - 1
         End If
         ' The order matters. The form is reset, the central store is reloaded, and then the list
@@ -241,7 +241,7 @@ Partial Public Class dlg_BTB
                 BTB.FlagFotos = BTB.FotosCount > 0
                 LoadFotosBTB()
             Else
-                If OpenFileDialog_Fotos.FileNames.Count > 100 Then
+                If OpenFileDialog_Fotos.FileNames.Count + BTB.FotosCount > 100 Then
                     MessageBox.Show("Es können nur max. 100 Fotos hinzugefügt werden!", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
