@@ -89,6 +89,7 @@ Partial Public Class dlg_BTB
             FotoBTBErweiterteEigenschaftenToolStripMenuItem.Enabled = True
 
             ' Matched by header text, so renaming the column header stops the toggle.
+            If e.RowIndex < 0 Then Exit Sub
             Select Case DataGridView_FotosBTB.Columns(e.ColumnIndex).HeaderText
                 Case "Drucken"
                     Dim DBNO As Object
@@ -468,10 +469,12 @@ Partial Public Class dlg_BTB
                     End If
                     ' Parenting the combo to the list view makes the subitem bounds usable as its
                     ' location.
-                    ComboBox_EditPersChange.Parent = ListView_Pers
-                    ComboBox_EditPersChange.Visible = True
-                    ComboBox_EditPersChange.Location = ListView_Pers.SelectedItems(0).GetSubItemAt(e.X, e.Y).Bounds.Location
-                    ComboBox_EditPersChange.Width = MyColumnWidth
+                    If ListView_Pers.SelectedItems(0).GetSubItemAt(e.X, e.Y) IsNot Nothing Then
+                        ComboBox_EditPersChange.Parent = ListView_Pers
+                        ComboBox_EditPersChange.Visible = True
+                        ComboBox_EditPersChange.Location = ListView_Pers.SelectedItems(0).GetSubItemAt(e.X, e.Y).Bounds.Location
+                        ComboBox_EditPersChange.Width = MyColumnWidth
+                    End If
                 Else
                     ComboBox_EditPersChange.Visible = False
                 End If
