@@ -28,9 +28,9 @@ Partial Public Class dlg_BTB
         ' itself.
         If BTB.Bearbeiter = "" Then BTB.Bearbeiter = CentralDataStore.ProjectData.BTBAuthor
 
-        ' FindString matches the first item that starts with the text, ignoring case, and returns
+        ' FindStringExact matches the first item equal to the text, ignoring case, and returns
         ' -1 if none does.
-        dlg_BTB.ComboBox_Bearbeiter.SelectedIndex = dlg_BTB.ComboBox_Bearbeiter.FindString(BTB.Bearbeiter)
+        dlg_BTB.ComboBox_Bearbeiter.SelectedIndex = dlg_BTB.ComboBox_Bearbeiter.FindStringExact(BTB.Bearbeiter)
 
         ' An author missing from the list is still shown as free text.
         If dlg_BTB.ComboBox_Bearbeiter.SelectedIndex = -1 Then dlg_BTB.ComboBox_Bearbeiter.Text = BTB.Bearbeiter
