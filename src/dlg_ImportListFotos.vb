@@ -48,6 +48,7 @@ Public Class dlg_ImportListFotos
                 ' The width is fixed at 100 and the height keeps the aspect ratio, e.g. 4000x3000
                 ' gives scale 0.75 and a 100x75 thumbnail.
                 Dim thumb As Bitmap = bmp.GetThumbnailImage(100, 100 * scale, Nothing, IntPtr.Zero)
+                bmp.Dispose()
                 Dim idx As Integer = -1
                 Dim dt As Date
                 ' The round trip through "dd.MM.yyyy" drops the time, so a report matches on the
@@ -116,6 +117,7 @@ Public Class dlg_ImportListFotos
 
         ProgressWindow.ProgressBarSettings(True, DataGridView_Fotos.Rows.Count, "Bilder importieren...", Me.StatusStrip_BTB, ToolStripProgressBar_BTB, ToolStripStatusLabel_BTB)
         Dim i As Integer = 0
+        Dim imported As Integer = 0
         DataGridView_Fotos.Visible = False
         For Each dr As DataGridViewRow In DataGridView_Fotos.Rows
 
@@ -147,17 +149,18 @@ Public Class dlg_ImportListFotos
                     CentralDataStore.Bautagesberichte.BTB(idx).FotosCount = CentralDataStore.Bautagesberichte.BTB(idx).Fotos(0).Count
                     dr.Cells("Status").Value = My.Resources.check2_all_green
                     dr.Cells("Bem").Value = "In BTB-Nr.: " & CentralDataStore.Bautagesberichte.BTB(idx).Nr.ToString & " / Datum: " & CentralDataStore.Bautagesberichte.BTB(idx).Datum.ToShortDateString & " gespeichert."
+                    imported += 1
                 End If
 
-                ' Every checked row is counted here, including rows the check above skipped, and
-                ' the final message shows this count.
+                ' Every checked row is counted here for the progress bar, including rows the
+                ' check above skipped; the final message shows only the saved images.
                 i += 1
                 'reset progress
                 ProgressWindow.ProgressBarRun(1, Me.StatusStrip_BTB, Me.ToolStripProgressBar_BTB, ToolStripStatusLabel_BTB, "Bilder importieren...(" & i.ToString & "/" & DataGridView_Fotos.Rows.Count.ToString & ")")
             End If
         Next
 
-        MessageBox.Show(i.ToString & " Bilder importiert.", "Vorgangsdaten", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show(imported.ToString & " Bilder importiert.", "Vorgangsdaten", MessageBoxButtons.OK, MessageBoxIcon.Information)
         DataGridView_Fotos.Visible = True
 
 
