@@ -254,6 +254,18 @@ Public Class dlg_OptionsBTB
     End Sub
 
     Private Sub Button_Apply_Click(sender As Object, e As EventArgs) Handles Button_Apply.Click
+        ' Both numbers are converted before any option is changed. CInt throws on empty or
+        ' non-numeric text.
+        Dim btbNr As Integer
+        Dim azMax As Integer
+        Try
+            btbNr = CInt(TextBox_BTBNr.Text)
+            azMax = CInt(TextBox_AZMax.Text)
+        Catch ex As InvalidCastException
+            MessageBox.Show("Bitte geben Sie eine gültige Zahl ein.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End Try
+
         OptionsBTB.UserInput.GerateOnOFF = True
         OptionsBTB.UserInput.PersonalOnOFF = CheckBox_Personal.Checked
         OptionsBTB.UserInput.GerateOnOFF = CheckBox_Gerate.Checked
@@ -262,8 +274,8 @@ Public Class dlg_OptionsBTB
         OptionsBTB.UserInput.RemarksOnOFF = CheckBox_Remarks.Checked
         OptionsBTB.UserInput.InternOnOFF = CheckBox_Intern.Checked
         OptionsBTB.UserInput.FotoOnOFF = CheckBox_FotoDoku.Checked
-        ' CInt throws on empty or non-numeric text.
-        OptionsBTB.UserInput.BTBStartNumber = CInt(TextBox_BTBNr.Text)
+        ' Converted at the start of this method.
+        OptionsBTB.UserInput.BTBStartNumber = btbNr
 
         OptionsBTB.UserInput.Lst_Typ = CheckBox_LstTyp.Checked
         OptionsBTB.UserInput.Lst_Art = CheckBox_LstArt.Checked
@@ -276,8 +288,8 @@ Public Class dlg_OptionsBTB
         OptionsBTB.Arbeitszeit.StdAZ_von = MaskedTextBox_AZVon.Text
         OptionsBTB.Arbeitszeit.StdAZ_bis = MaskedTextBox_AZBis.Text
         OptionsBTB.Arbeitszeit.StdAZ_Pause = MaskedTextBox_AZPause.Text
-        ' CInt throws on empty or non-numeric text.
-        OptionsBTB.Arbeitszeit.StdAZ_max = CInt(TextBox_AZMax.Text)
+        ' Converted at the start of this method.
+        OptionsBTB.Arbeitszeit.StdAZ_max = azMax
 
         Dim optionBTB As CentralDataStore.OptionsBTB
         DataBaseCenter.SaveOptionsBTB(optionBTB)
