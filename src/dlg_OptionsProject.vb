@@ -64,8 +64,15 @@ Public Class dlg_OptionsProject
         ' With multiselect on, FileName holds only the first chosen file.
         If OpenFileDialog_Fotos.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
-            Dim newImage = New Bitmap(OpenFileDialog_Fotos.FileName)
+            Dim newImage As Bitmap
+            Using fileImage As New Bitmap(OpenFileDialog_Fotos.FileName)
+                newImage = New Bitmap(fileImage)
+            End Using
+            Dim oldImage = PictureBox_Logo.Image
             PictureBox_Logo.Image = CType(newImage, Image)
+            If oldImage IsNot Nothing AndAlso oldImage IsNot CentralDataStore.ProjectData.Logo Then
+                oldImage.Dispose()
+            End If
 
         End If
 
