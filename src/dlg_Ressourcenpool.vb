@@ -73,7 +73,16 @@ Public Class dlg_Ressourcenpool
 		End If
 	End Sub
 	Private Sub LoadFirmen()
+		Dim oldItems(ToolStrip_Firma.Items.Count - 1) As ToolStripItem
+		ToolStrip_Firma.Items.CopyTo(oldItems, 0)
 		ToolStrip_Firma.Items.Clear()
+		For Each oldItem As ToolStripItem In oldItems
+			If oldItem IsNot ToolStripButton1 Then
+				If oldItem.Image IsNot Nothing Then oldItem.Image.Dispose()
+				oldItem.Font.Dispose()
+			End If
+			oldItem.Dispose()
+		Next
 		' Firmen is read from index 1 up to AnzahlFirmen.
 		For i = 1 To Ressources.AnzahlFirmen
 			Dim btn As New ToolStripButton()
@@ -203,7 +212,7 @@ Public Class dlg_Ressourcenpool
 		ComboBox_GerGruppe.Enabled = Status And (Not CheckBox_GerUsed.Checked Or Mode_New_Ger)
 		GerSpeichernToolStripMenuItem.Enabled = Status
 		GerLöschenToolStripMenuItem3.Enabled = Status
-		CheckBox_GerAktiv.Checked = Status
+		If Mode_New_Ger Then CheckBox_GerAktiv.Checked = Status
 
 	End Sub
 	Private Sub SetPersMode(Status As Boolean)
@@ -222,7 +231,7 @@ Public Class dlg_Ressourcenpool
 		ComboBox_PersGruppe.Enabled = Status And (Not CheckBox_PersUsed.Checked Or Mode_New_Pers)
 		PersSpeichernToolStripMenuItem.Enabled = Status
 		PersLöschenToolStripMenuItem.Enabled = Status
-		CheckBox_PersAktiv.Checked = Status
+		If Mode_New_Pers Then CheckBox_PersAktiv.Checked = Status
 	End Sub
 
 
