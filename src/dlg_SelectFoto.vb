@@ -52,8 +52,8 @@ Public Class dlg_SelectFoto
                     SelectedFotos(SelectedFotoCount) = LocalFotos(PictureID)
                 End If
             Next x
-            ReDim Preserve SelectedFotos(SelectedFotoCount)
         End If
+        ReDim Preserve SelectedFotos(SelectedFotoCount)
         Close()
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
