@@ -262,7 +262,7 @@ LoadBTBListview:
                 'Füge Einträge Spaltenweise hinzu
                 ListView_BHA_Ressourcen.Items.Add("")
                 'Icon
-                ListView_BHA_BTB.Items(ListView_BHA_BTB.Items.Count - 1).ImageIndex = 19
+                ListView_BHA_Ressourcen.Items(ListView_BHA_Ressourcen.Items.Count - 1).ImageIndex = 19
 
                 'Spalte Count Anzahl der Einheiten (x Mann)
                 ListView_BHA_Ressourcen.Items(ListView_BHA_Ressourcen.Items.Count - 1).SubItems.Add(BB.BTB(i).Personal(p).Count)
