@@ -165,12 +165,12 @@ Partial Public Class dlg_Storung
     End Sub
     Private Sub DataGridView_FotoBTB_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_FotoBTB.CellClick
         ' The column is found by header text, so renaming the "Auswahl" header stops the toggle.
-        If DataGridView_FotoBTB.Columns(e.ColumnIndex).HeaderText = "Auswahl" Then
+        If e.RowIndex >= 0 AndAlso DataGridView_FotoBTB.Columns(e.ColumnIndex).HeaderText = "Auswahl" Then
             DataGridView_FotoBTB.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Not (DataGridView_FotoBTB.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
         End If
     End Sub
     Private Sub DataGridView_BHAFotos_CellClick_1(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_BHAFotos.CellClick
-        If DataGridView_BHAFotos.Columns(e.ColumnIndex).HeaderText = "Drucken" Then
+        If e.RowIndex >= 0 AndAlso DataGridView_BHAFotos.Columns(e.ColumnIndex).HeaderText = "Drucken" Then
             Dim id As Integer
 
             ' The value is toggled first, then read back into BB.Fotos and the bilder table, so
