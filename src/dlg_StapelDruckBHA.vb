@@ -75,7 +75,14 @@ Public Class dlg_StapelDruckBHA
         ElseIf ListView_BHA.CheckedItems.Count = 0 Then
             MessageBox.Show("Keine Behinderungen zum Drucken ausgewählt.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
+            Dim CheckedNr As New List(Of String)
+            For Each CheckedItem As ListViewItem In ListView_BHA.CheckedItems
+                CheckedNr.Add(CheckedItem.Text)
+            Next
             Button_SelectTrgDir_Click(sender, e)
+            For Each RowItem As ListViewItem In ListView_BHA.Items
+                RowItem.Checked = CheckedNr.Contains(RowItem.Text)
+            Next
             If CentralDataStore.ProjectData.PrintPath <> "" Then
                 Button_DruckenBHA_Click(sender, e)
             End If
