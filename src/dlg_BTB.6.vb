@@ -56,12 +56,12 @@ Partial Public Class dlg_BTB
         _BHA.Urs_Vorl_Grund_list = GetCheckStatusInCheckedListBox(CheckedListBox_BHA_Urs_Vorl)
         _BHA.Urs_Vorl_Grund_txt = TextBox_BHA_Urs_Vorl_txt.Text
         _BHA.Urs_Vorl_Verus_list = GetCheckStatusInCheckedListBox(CheckedListBox_BHA_Urs_Vorl_Verur)
-        _BHA.Urs_Vorl_Verurs_txt = TextBox_BHA_Urs_Vorl_txt.Text
+        _BHA.Urs_Vorl_Verurs_txt = TextBox_BHA_Urs_Vorl_Verus_txt.Text
         _BHA.Urs_Vorl_memo = TextBox_BHA_Urs_Vorl_memo.Text
         _BHA.Urs_Plan_Grund_list = GetCheckStatusInCheckedListBox(CheckedListBox_BHA_Urs_Plan_Grund_list)
         _BHA.Urs_Plan_Grund_txt = TextBox_BHA_Urs_Plan_Grund_txt.Text
         _BHA.Urs_Plan_Verus_list = GetCheckStatusInCheckedListBox(CheckedListBox_BHA_Urs_Plan_Verus_list)
-        _BHA.Urs_Plan_Grund_txt = TextBox_BHA_Urs_Anord_Verurs_txt.Text
+        _BHA.Urs_Plan_Verurs_txt = TextBox_BHA_Urs_Plan_Verurs_txt.Text
         _BHA.Urs_Plan_memo = TextBox_BHA_Urs_Plan_memo.Text
         _BHA.Urs_Anord_Grund_list = GetCheckStatusInCheckedListBox(CheckedListBox_BHA_Urs_Anord_Grund_list)
         _BHA.Urs_Anord_Grund_txt = TextBox_BHA_Urs_Anord_Grund_txt.Text
