@@ -482,8 +482,8 @@ Public Class BHAReport
 
                 Next
                 For i = 0 To 4
-                    If i = 4 Then .Cell(2, 2).Range.InsertAfter(BHAToPrint.Urs_Plan_Verurs_txt)
-                    If InStr(1, BHAToPrint.Urs_Anord_Verus_listtxt, VCreak(i)) > 0 And i < 4 Or i = 4 And BHAToPrint.Urs_Plan_Verurs_txt <> "" Then
+                    If i = 4 Then .Cell(2, 2).Range.InsertAfter(BHAToPrint.Urs_Anord_Verurs_txt)
+                    If InStr(1, BHAToPrint.Urs_Anord_Verus_listtxt, VCreak(i)) > 0 And i < 4 Or i = 4 And BHAToPrint.Urs_Anord_Verurs_txt <> "" Then
                         .Cell(2, 2).Range.InsertAfter(VCreak(i) & vbNewLine)
                         bin = bin + 1
                     End If
