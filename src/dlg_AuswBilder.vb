@@ -34,6 +34,7 @@ Public Class dlg_AuswBilder
 
         ' The column order is fixed: other handlers read Cells(0) as the ID and Cells(3) as the
         ' date.
+        FotoTable.Rows.Clear()
         FotoTable.Columns.Clear()
         FotoTable.Columns.Add("ID", GetType(String))
         FotoTable.Columns.Add("Drucken", GetType(Boolean))
