@@ -198,7 +198,7 @@ Public Class dlg_BAPKalender
 
         LoadKalender()
         ' Must run before the name box is cleared on the next line.
-        ComboBox_Kalender.SelectedIndex = ComboBox_Kalender.FindString(Me.TextBox_NeuKalendername.Text)
+        ComboBox_Kalender.SelectedIndex = ComboBox_Kalender.FindStringExact(Me.TextBox_NeuKalendername.Text)
         Me.TextBox_NeuKalendername.Text = "" 'Kalendername zurücksetzen
     End Sub
 
