@@ -155,6 +155,9 @@ Public Class DailyReportTests
                                            f.TreeView_Pers.Nodes(0).Nodes(0).Nodes(0).Checked = True
                                            f.MaskedTextBox_PersZeitVon.Text = "07:00"
                                            f.PersHinzufügenToolStripMenuItem.PerformClick()
+                                           ' Meier is a single person: ticked and added again, he is not stored a second time.
+                                           f.TreeView_Pers.Nodes(0).Nodes(0).Nodes(0).Checked = True
+                                           Click(f, "PersHinzufügenToolStripMenuItem_Click")
                                            ' Weather, then the author: its TextChanged saves the general data.
                                            f.ComboBox_TempMin.Text = "5"
                                            f.CheckBox_Sonne.Checked = True
@@ -167,6 +170,7 @@ Public Class DailyReportTests
                            Sub() Click(Main, "Button_MenuÄndernBTB_Click"))
 
         Assert.Equal("07:00", CStr(QueryScalar(file, "select zeit_von from ressourcen_personal_ref where ref_btb=" & id)))
+        Assert.Equal(1L, CLng(QueryScalar(file, "select count(*) from ressourcen_personal_ref where ref_btb=" & id)))
         Assert.Equal("Schulz", CStr(saved(0)))
         Assert.Equal(5.0, CDbl(saved(1)))
         Assert.Equal(-1L, CLng(saved(2)))

@@ -167,12 +167,16 @@ Public Class ObstructionTests
                                        f.TextBox_BHATitel.Text = "Stromausfall"
                                        f.MaskedTextBox_BHAVon.Text = "02.03.2026 07:00"
                                        f.MaskedTextBox_BHABis.Text = "03.03.2026 17:00"
+                                       f.TextBox_BHA_Urs_Plan_Grund_txt.Text = "Pläne fehlen"
+                                       f.TextBox_BHA_Urs_Plan_Verurs_txt.Text = "Architekt"
                                        f.Button_OptionsBTB.PerformClick()
                                    End Sub,
                                    Sub() Click("Button_MenuNeuBHA_Click"))
 
         Assert.Equal(1L, CLng(QueryScalar(file, "select count(*) from behinderungen_daten where bb_nr=2 and lfdnr=1 and stortyp='Störbericht' and bez_kurz='Stromausfall'")))
         Assert.Equal(New Date(2026, 3, 3, 17, 0, 0), CDate(QueryScalar(file, "select ende from behinderungen_daten where bb_nr=2")))
+        ' The planning cause keeps its own free text beside the reason's.
+        Assert.Equal("Architekt", CStr(QueryScalar(file, "select Urs_Plan_Verurs_txt from behinderungen_daten where bb_nr=2")))
         ' No schedule task was picked, so none is linked.
         Assert.Equal(0L, CLng(QueryScalar(file, "select count(*) from behinderungen_vorgang where ref_bb=2")))
         Assert.Equal("Stromausfall", Selected().BezKurz)
@@ -470,6 +474,8 @@ Public Class ObstructionTests
         ' A Störbericht no. 1 caused only by an order and a Stundenlohnleistung no. 1, neither with a date.
         Dim ordered As BehinderungenBasisStruktur = Obstruction("Störbericht", "Strom", Day1, Nothing)
         ordered.Urs_Anord_Grund_list = "0"
+        ordered.Urs_Anord_Verurs_txt = "Statiker"
+        ordered.Urs_Witt_txt = "Hagel"
         Dim file As String = MakeSite(ordered, Obstruction("Stundenlohnleistung", "Regie", Day1, Nothing))
         CentralDataStore.ProjectData.PrintPath = NewTempFolder()
         WithDialog(Of dlg_StapelDruckBHA)(Function(f) f.ListView_BHA.Items.Count = 2,
@@ -486,6 +492,8 @@ Public Class ObstructionTests
             Dim text As String = IO.File.ReadAllText(Path.Combine(CentralDataStore.ProjectData.PrintPath, name))
             Assert.Contains("Bezeichnung: | " & title, text)
             Assert.Equal(title = "Strom", text.Contains("Geänderte Leistungen | "))
+            ' Free texts are printed even where no box of their section is ticked.
+            Assert.Equal(title = "Strom", text.Contains("Statiker") AndAlso text.Contains("Hagel"))
         Next
     End Sub
 

@@ -84,6 +84,12 @@ Public Class SettingsTests
                                         ' Saving a category reloads the boxes, so the times come after it.
                                         f.MaskedTextBox_AZVon.Text = "07:00"
                                         f.MaskedTextBox_AZBis.Text = "16:00"
+                                        ' An empty maximum is refused with a message, and nothing is stored.
+                                        Dim azMax As String = f.TextBox_AZMax.Text
+                                        f.TextBox_AZMax.Text = ""
+                                        Assert.Single(AnswerDialogs(DialogResult.OK, Sub() f.Button_Apply.PerformClick()))
+                                        Assert.NotEqual("07:00", QueryScalar(file, "select bsz_von from projekt").ToString())
+                                        f.TextBox_AZMax.Text = azMax
                                         f.Button_Apply.PerformClick()
                                     End Sub)
 
@@ -254,6 +260,32 @@ Public Class SettingsTests
         bap.Vorgange(2).KalenderUID = CentralBauablauf.GetKalenderUIDByName("Winter", bap)
         CentralBauablauf.CalcCompleteBAP(bap)
         Assert.Equal(New Date(2027, 1, 6), bap.Vorgange(2).Ende.Date)
+
+        ' Each task waits for another in a ring: the calculation gives up with its message.
+        bap.Vorgange(1).VorgangerUID = "14"
+        bap.Vorgange(2).VorgangerUID = "12"
+        bap.Vorgange(3).VorgangerUID = "13"
+        Assert.Single(AnswerDialogs(DialogResult.OK, Sub() CentralBauablauf.CalcCompleteBAP(bap)))
+    End Sub
+
+    <Fact>
+    Public Sub SummaryTaskSpansTheWorkingDaysOfItsOwnSubtasksOnly()
+        MakePlan()
+        Dim bap As BauablaufplanStruktur = CentralDataStore.Bauablauf
+        ' Erdarbeiten (1) sums up 1.1 from Mon 02.03. to Fri 06.03.2026; task 10 is no subtask of it.
+        ' Fundamente (2) is a summary with no subtasks yet.
+        bap.AnzahlVorgange = 5
+        ReDim Preserve bap.Vorgange(5)
+        bap.Vorgange(1).Sammel = True
+        bap.Vorgange(2).Sammel = True
+        bap.Vorgange(4) = Task(15, 1, "Aushub", New Date(2026, 3, 2))
+        bap.Vorgange(4).PSPNr = "1.1"
+        bap.Vorgange(5) = Task(16, 10, "Außenanlagen", New Date(2026, 6, 1))
+        bap = CentralBauablauf.UpdateSammelVorgang(bap)
+
+        Assert.Equal({New Date(2026, 3, 2), New Date(2026, 3, 6)}, {bap.Vorgange(1).Anfang.Date, bap.Vorgange(1).Ende.Date})
+        Assert.Equal("5", bap.Vorgange(1).Dauer)
+        Assert.Equal({New Date(2026, 3, 9), New Date(2026, 3, 13)}, {bap.Vorgange(2).Anfang.Date, bap.Vorgange(2).Ende.Date})
     End Sub
 
 #End Region
@@ -311,6 +343,17 @@ Public Class SettingsTests
                                             End Sub))
         Assert.Equal(0L, CLng(QueryScalar(file, "select aktiv from ressourcen_personal where pers_name='Müller'")))
         Assert.Equal(0L, CLng(QueryScalar(file, "select aktiv from ressourcen_gerat where typ_bez='CAT 320'")))
+
+        ' Picked in the pool again, both show as inactive.
+        Dim persId As Integer = CInt(QueryScalar(file, "select id from ressourcen_personal where pers_name='Müller'"))
+        Dim gerId As Integer = CInt(QueryScalar(file, "select id from ressourcen_gerat where typ_bez='CAT 320'"))
+        ShowAndDo(Of dlg_Ressourcenpool)(Sub() dlg_Ressourcenpool.Init(),
+                                        Sub(f)
+                                            f.TreeView_Pers.SelectedNode = NodeByTag(f.TreeView_Pers.Nodes, persId)
+                                            f.TreeView_Ger.SelectedNode = NodeByTag(f.TreeView_Ger.Nodes, gerId)
+                                            Assert.False(f.CheckBox_PersAktiv.Checked OrElse f.CheckBox_GerAktiv.Checked)
+                                            f.Button_Close.PerformClick()
+                                        End Sub)
     End Sub
 
     <Fact>
