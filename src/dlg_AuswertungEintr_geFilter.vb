@@ -56,7 +56,7 @@ Public Class dlg_AuswertungEinträgeFilter
             Next
         End If
     End Sub
-    Private Sub dlg_AuswertungEinträgeFilter_Load(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+    Private Sub dlg_AuswertungEinträgeFilter_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then LoadData()
     End Sub
     Private Sub Button_Apply_Click(sender As Object, e As EventArgs) Handles Button_Apply.Click
