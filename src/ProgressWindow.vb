@@ -28,7 +28,7 @@ Public Class ProgressWindow
         ' A Maximum of zero marks the bar as idle, so increments are ignored until the next start.
         If ProgBar.Maximum > 0 Then
 
-            ProgBar.Value = CInt(Math.Min(CLng(ProgBar.Value) + Inkrement, CLng(ProgBar.Maximum)))
+            ProgBar.Value = CInt(Math.Min(ProgBar.Value + Inkrement, ProgBar.Maximum))
             If msg <> "" Then ProgLabel.Text = msg
             ProgStrip.Update()
             ProgStrip.Refresh()
