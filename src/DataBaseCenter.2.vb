@@ -250,11 +250,7 @@ Partial Public Class DataBaseCenter
                 Else
                     where &= " and nr9=0"
                 End If
-                If nr10 <> "0" Then
-                    where &= " and nr10=0"
-                Else
-                    where &= " and nr10=0"
-                End If
+                where &= " and nr10=0"
 
                 SQL = "update ablauf_struktur set show=-1 where " & where
                 ExecuteSQLString(SQL)
