@@ -1,5 +1,5 @@
 ''' <summary>
-''' The project file (issue 5): a new project made by CreatNewProject and opened by
+''' The project file: a new project made by CreatNewProject and opened by
 ''' SetDBConnection, reports and obstructions written and read through DataBaseCenter and
 ''' CentralDataStore as the program calls them.
 ''' </summary>

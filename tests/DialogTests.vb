@@ -1,7 +1,7 @@
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' The three dialogs of issue 7, each driven through the call its callers make: the modal dialog
+''' Three dialogs, each driven through the call its callers make: the modal dialog
 ''' is answered by a timer that works its controls the way a user would.
 ''' </summary>
 Public Class DialogTests

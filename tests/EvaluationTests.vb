@@ -5,7 +5,7 @@ Imports Microsoft.Win32
 ''' Exit and reopen (J1, J4), project data (J5), the serial check in the info dialog (J6) and the
 ''' evaluations of personnel, equipment, photos and entries (J31 to J34), each through the call its
 ''' menu button makes, on a project with ten daily reports made by the program's save functions; the
-''' work-performed evaluation and the schedule chart on a project with a schedule (issue 13).
+''' work-performed evaluation and the schedule chart on a project with a schedule.
 ''' </summary>
 Public Class EvaluationTests
 

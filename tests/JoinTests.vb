@@ -1,10 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The mended joins of the program's own code (issue 3) and the parts that nothing started
-''' (issue 9): work items and their schedule tasks, remark categories, the schedule editor's
-''' calendars, the progress chart, the demo limit of the work-performed CSV, and the BauSIM start's
-''' export and section analysis. Each runs on a project made for the test.
+''' The mended joins of the program's own code and the parts that nothing started: work items
+''' and their schedule tasks, remark categories, the schedule editor's calendars, the progress
+''' chart, the demo limit of the work-performed CSV, and the BauSIM start's export and section
+''' analysis. Each runs on a project made for the test.
 ''' </summary>
 Public Class JoinTests
 

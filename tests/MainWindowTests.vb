@@ -1,5 +1,5 @@
 ''' <summary>
-''' MainWindow's view (issue 4): the controls InitializeComponent creates, filled by the program's
+''' MainWindow's view: the controls InitializeComponent creates, filled by the program's
 ''' own StartProject on a project made for the test.
 ''' </summary>
 Public Class MainWindowTests

@@ -325,7 +325,7 @@ Public Class ObstructionTests
         Assert.Equal({True, False}, printFlags)
     End Sub
 
-    ' ------------------------------------------------------------------- slips of issue 12
+    ' ------------------------------------------------------------------- rules the jobs rest on
 
     <Fact>
     Public Sub ObstructionWithoutTypeIsListedUnderTheEmptyTypeAndTheProjectOpensAgain()
@@ -402,8 +402,6 @@ Public Class ObstructionTests
 
         Assert.Equal("E", opened)
     End Sub
-
-    ' ------------------------------------------------------------------- slips of issue 21
 
     <Fact>
     Public Sub CalendarShadesTheStartDayOfAnObstructionWithAStartTime()
