@@ -1,4 +1,0 @@
-Partial Class dlg_BTB
-    Inherits System.Windows.Forms.Form
-
-End Class
