@@ -9,17 +9,16 @@ Public Class AutoTextCompletion
 
     Public Shared Function AutoText(ByVal TxtBox As TextBox, ByVal LabelVorschlag As Label, ByVal e As KeyEventArgs) As String
         WordList = CentralDataStore.ProjectData.Leistungswörter
-        ' Key code 9 is Tab and 27 is Escape. Tab inserts the proposal stored on the previous
-        ' keystroke.
-        If e.KeyValue = 9 And OptionsBTB.UserInput.AutoText = True Then
+        ' Tab inserts the proposal stored on the previous keystroke.
+        If e.KeyCode = Keys.Tab And OptionsBTB.UserInput.AutoText = True Then
             TxtBox.Text = SetTextProposal(TxtBox, TxtProposal, LabelVorschlag)
             TxtProposal = Nothing
-        ElseIf e.KeyValue <> 9 And e.KeyValue <> 27 And TxtBox.Text <> "" And OptionsBTB.UserInput.AutoText = True Then
+        ElseIf e.KeyCode <> Keys.Tab And e.KeyCode <> Keys.Escape And TxtBox.Text <> "" And OptionsBTB.UserInput.AutoText = True Then
             Try
                 TxtProposal = GetTextProposal(TxtBox, LabelVorschlag)
             Catch
             End Try
-        ElseIf e.KeyValue = 27 Or TxtBox.Text = "" Then
+        ElseIf e.KeyCode = Keys.Escape Or TxtBox.Text = "" Then
             LabelVorschlag.Visible = False
             TxtProposal = Nothing
         End If
