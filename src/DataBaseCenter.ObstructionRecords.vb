@@ -238,8 +238,6 @@ Partial Public Class DataBaseCenter
         Dim intResID As Int64 = 0
         Dim intSQL As String
 
-        ReDim returnBHARess.Ressource(1000)
-
         intSQL = "SELECT * from behinderungen_ressourcen order by ref_bb, ref_btb, typ_ressource"
         dsRess.Tables.Add(tblRess)
         adaRess = New OleDbDataAdapter(intSQL, dbcon)
