@@ -212,6 +212,8 @@ Public Class EvaluationTests
                                                     f.TextBox_AG.Text = "Stadt Musterhausen"
                                                     f.TextBox_AN.Text = "Rohbau GmbH"
                                                     f.TextBox_Projektnummer.Text = "P-2024-07"
+                                                    ' An empty folder, so that Mono's dialog makes no thumbnails (see the photo test).
+                                                    f.OpenFileDialog_Fotos.InitialDirectory = NewTempFolder()
                                                     AnswerDialogs(DialogResult.OK, Sub() f.Button_AddLogo.PerformClick(), f.OpenFileDialog_Fotos, logo)
                                                     f.Button_Apply.PerformClick()
                                                 End Sub)
@@ -331,6 +333,7 @@ Public Class EvaluationTests
             WhenDrawn(Sub(f)
                           f.Button_GraphAsLine.PerformClick()
                           series = f.Chart_Ress.Series.Select(Function(s) s.Name).ToArray()
+                          f.SaveFileDialog_BMP.InitialDirectory = Path.GetDirectoryName(jpg)
                           AnswerDialogs(DialogResult.OK, Sub() f.Button_ExportBMP.PerformClick(), f.SaveFileDialog_BMP, jpg)
                       End Sub, AddressOf Ausw.Button_Grafik.PerformClick)
             Assert.Equal({"Hebezeug-Kran-LTM 1050", "Kumulativ"}, series)
