@@ -258,8 +258,9 @@ Partial Public Class dlg_AnalyseAbschnitte
                 Dim bhaEndsNachDatumPos As Boolean = DatumPos <= Behinderungen.BehinderungenDaten(iBHA).Ende
 
                 Dim NextBHANewBhaUIDDateIsBigger As Boolean = True
-                ' Before a section is open, the successor limit does not apply.
-                If OldBHANewBhaUID <> "?" Then
+                ' Before a section is open, and in the section without disruptions, the successor
+                ' limit does not apply.
+                If OldBHANewBhaUID <> "?" And OldBHANewBhaUID <> "-1" Then
                     ' NextBHANewBhaUIDDateIsBigger is False only when the earliest successor start
                     ' on or after DatumPos is DatumPos itself. On that day every disruption is
                     ' skipped and the key falls back to "-1", so the running section closes. The
@@ -311,7 +312,8 @@ Partial Public Class dlg_AnalyseAbschnitte
             End If
 
             ' First day of a section: it is registered with Anfang = Ende = DatumPos and numbered
-            ' with the new count, then the day is consumed.
+            ' with the new count, then the day is consumed; the last day is left to the closing
+            ' branch.
             If OldBHANewBhaUID = "?" And FileName <> "" Then 'erster Abschnitt
                 Neu.Abschnitt(1).Anfang = DatumPos
                 Neu.Abschnitt(1).Ende = DatumPos
@@ -321,13 +323,16 @@ Partial Public Class dlg_AnalyseAbschnitte
                 Abschnitte.Abschnitt(Abschnitte.AnzahlAbschnitte).Nr = Abschnitte.AnzahlAbschnitte
 
                 OldBHANewBhaUID = FileName
-                DatumPos = DatumPos.AddDays(1)
+                If lastDay = False Then DatumPos = DatumPos.AddDays(1)
             ElseIf OldBHANewBhaUID = FileName And lastDay = False Then 'aktuell gültigen Abschnitt verlängern
                 Abschnitte.Abschnitt(Abschnitte.AnzahlAbschnitte).Ende = DatumPos
                 DatumPos = DatumPos.AddDays(1)
             ElseIf FileName <> "" Or lastDay = True Then 'Neuer Abschnitt
 
-                If lastDay = True Then
+                ' The running section takes the last day when it has the same key or was opened on
+                ' it; otherwise the last day gets a section of its own in the next passes.
+                Dim TakesLastDay As Boolean = lastDay And (OldBHANewBhaUID = FileName Or Abschnitte.Abschnitt(Abschnitte.AnzahlAbschnitte).Anfang = DatumPos)
+                If TakesLastDay = True Then
                     Abschnitte.Abschnitt(Abschnitte.AnzahlAbschnitte).Ende = DatumPos
                 End If
 
@@ -449,12 +454,12 @@ Partial Public Class dlg_AnalyseAbschnitte
                     Abschnitte.AnzahlAbschnitte -= 1
                     ReDim Preserve Abschnitte.Abschnitt(Abschnitte.AnzahlAbschnitte)
 
-                    DatumPos = DatumPos.AddDays(1)
                 End If
 
-                ' Resetting to "?" makes the next pass take the first-section branch. When the
-                ' closed section was kept, DatumPos has not moved, so the new section starts on
-                ' the day that ended the old one.
+                ' Resetting to "?" makes the next pass take the first-section branch. Unless the
+                ' closed section took the last day, DatumPos has not moved, so the new section
+                ' starts on the day that ended the old one.
+                If TakesLastDay = True Then DatumPos = DatumPos.AddDays(1)
                 OldBHANewBhaUID = "?"
             Else
                 DatumPos = DatumPos.AddDays(1)

@@ -155,6 +155,37 @@ Public Class JoinTests
     End Sub
 
     <Fact>
+    Public Sub SectionAnalysisStartsAndEndsEachSectionOnTheDaysItsObstructionsChange()
+        Dim file As String = MakeSite(0)
+        ' Work on task 12 on day 0 and on 13 on days 3 and 4; "Frost" on 12 on day 0, "Regen" on 13,
+        ' whose work starts with it, on day 3. Both count in the analysis ("bauzeitneutral").
+        For d = 0 To 4
+            Dim id As Integer = DataBaseCenter.CreateNewBTB(Day1.AddDays(d))
+            If d <> 1 And d <> 2 Then DataBaseCenter.SaveLeistungToBTB(id, Work("Leistung " & d, If(d = 0, "12", "13")), -1)
+        Next
+        For Each table In {"behinderungen_daten", "behinderungen_vorgang", "behinderungen_btb"}
+            DataBaseCenter.ExecuteSQLString("delete from " & table)
+        Next
+        For Each s In {Tuple.Create("Frost", 0, "12"), Tuple.Create("Regen", 3, "13")}
+            Dim bha As BehinderungenBasisStruktur = DataBaseCenter.SaveBehinderung(New BehinderungenBasisStruktur With {
+                .ID = -1, .Typ = "Behinderung", .BezKurz = s.Item1, .Datum = Day1.AddDays(s.Item2), .Anfang = Day1.AddDays(s.Item2), .Ende = Day1.AddDays(s.Item2)})
+            DataBaseCenter.SaveBHABAP(s.Item3, bha.Nr.ToString)
+        Next
+        DataBaseCenter.ExecuteSQLString("update behinderungen_daten set bauzeitneutral=True")
+        OpenProject(file)
+
+        Dim sections As dlg_AnalyseAbschnitte.Abschnitte_Struktur = dlg_AnalyseAbschnitte.InitFromBauSim()
+        Try
+            ' Days 1 and 2, with nothing running, are left out; "Regen" starts on day 3 and the last
+            ' day is a section of its own.
+            Assert.Equal({"0-0 (1) BAS: Frost", "3-3 (1) BAS: Regen", "4-4 (1) Vrg: Fundamente"},
+                         sections.Abschnitt.Skip(1).Select(Function(a) (a.Anfang - Day1).Days & "-" & (a.Ende - Day1).Days & " " & a.Name))
+        Finally
+            dlg_AnalyseAbschnitte.RemoteClose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SectionAnalysisForBauSimTakesAnObstructionOnTheLastTask()
         Dim file As String = MakeSite(4)
         ' "Frost" also on 14 "Mauerwerk", which has no successor.
