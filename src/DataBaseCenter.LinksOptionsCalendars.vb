@@ -51,7 +51,7 @@ Partial Public Class DataBaseCenter
             If LstID = -1 Then
                 SaveString = "delete from behinderungen_leistungen where ref_bb=" & BBNr.ToString & " And ref_btb=" & BTBNr.ToString
             Else
-                SaveString = "delete from behinderungen_leistungen where ref_bb=" & BBNr.ToString & " And ref_btb=" & BTBNr.ToString & "and ref_lst=" & LstID.ToString
+                SaveString = "delete from behinderungen_leistungen where ref_bb=" & BBNr.ToString & " And ref_btb=" & BTBNr.ToString & " and ref_lst=" & LstID.ToString
             End If
             ExecuteSQLString(SaveString)
 
@@ -276,10 +276,6 @@ Partial Public Class DataBaseCenter
     Public Shared Sub LoadFirmen()
         Dim queryString As String
 
-        ' The array is 1-based with room for 100 companies and is trimmed to AnzahlFirmen after
-        ' the loop.
-        ReDim CentralDataStore.Ressources.Firmen(100)
-
         Dim PersDS As New DataSet
         Dim PersDT As New DataTable
         Dim PersDA As New OleDbDataAdapter
@@ -289,6 +285,9 @@ Partial Public Class DataBaseCenter
         PersDA = New OleDbDataAdapter(queryString, dbcon)
 
         PersDA.Fill(PersDT)
+        ' The array is 1-based with room for at least 100 companies and is trimmed to
+        ' AnzahlFirmen after the loop.
+        ReDim CentralDataStore.Ressources.Firmen(Math.Max(100, PersDT.Rows.Count))
         CentralDataStore.Ressources.AnzahlFirmen = 0
         Dim PersDR As DataRow
         For Each PersDR In PersDT.Rows

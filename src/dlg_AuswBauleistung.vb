@@ -120,13 +120,13 @@ Public Class dlg_AuswBauleistung
 
             Dim FilterTextTerm As String()
 
-            ' Line breaks count as spaces. Each word is used as a regular expression, so
-            ' characters like "." or "(" keep their regex meaning. An empty word from two spaces
-            ' is an empty pattern and matches any text.
-            FilterTextTerm = Filter.FilterText.Replace(vbNewLine, " ").Split(New Char() {" "c})
+            ' Line breaks count as spaces. Each word is searched for as plain text, so
+            ' characters like "." or "(" match themselves. Repeated spaces give no empty word.
+            FilterTextTerm = Filter.FilterText.Replace(vbNewLine, " ").Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
 
 
             For i = 0 To UBound(FilterTextTerm) Step 1
+                FilterTextTerm(i) = Regex.Escape(FilterTextTerm(i))
 
                 ' In "UND" mode every word must match, so the result starts True. In any other
                 ' mode one match is enough, so it starts False.
@@ -153,7 +153,7 @@ Public Class dlg_AuswBauleistung
         'Filter 4: Firmenauswahl
         If Filter.FilterFirmaActiv Then
             ' The entry passes only if its firm is among the checked names.
-            FilterFirmaMatch = Filter.FilterFirmaSelection.CheckedNames.Contains(Lst.Baufirma)
+            FilterFirmaMatch = (";" & Filter.FilterFirmaSelection.CheckedNames & ";").Contains(";" & Lst.Baufirma & ";")
             FilterLstMatch = FilterLstMatch And FilterFirmaMatch
         End If
 
@@ -189,10 +189,10 @@ Public Class dlg_AuswBauleistung
 
             For i = 1 To CentralDataStore.Behinderungen.AnzahlBehinderungen
 
-                ' CheckedNumbers is a ";"-separated list; a disruption counts if its ID is the
-                ' whole list or stands next to a ";". The entry passes when a selected disruption
+                ' CheckedNumbers is a ";"-separated list; a disruption counts if its ID is one of
+                ' its items. The entry passes when a selected disruption
                 ' lists a report of the same date holding an entry with the same ID.
-                If Filter.FilterBBSelection.CheckedNumbers = CentralDataStore.Behinderungen.BehinderungenDaten(i).ID.ToString Or Filter.FilterBBSelection.CheckedNumbers.Contains(";" & CentralDataStore.Behinderungen.BehinderungenDaten(i).ID.ToString) Or Filter.FilterBBSelection.CheckedNumbers.Contains(CentralDataStore.Behinderungen.BehinderungenDaten(i).ID.ToString & ";") Then
+                If (";" & Filter.FilterBBSelection.CheckedNumbers & ";").Contains(";" & CentralDataStore.Behinderungen.BehinderungenDaten(i).ID.ToString & ";") Then
 
                     For b = 1 To CentralDataStore.Behinderungen.BehinderungenDaten(i).AnzahlBTB
 
@@ -333,7 +333,7 @@ Public Class dlg_AuswBauleistung
                     Me.DataGridView_Abschnitte.Rows.Add(Bautagesberichte.BTB(i).Bauleistung(j).ID.ToString & "#" & i.ToString & "#" & j.ToString, Bautagesberichte.BTB(i).Nr, DatePart(DateInterval.WeekOfYear, Bautagesberichte.BTB(i).Datum, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays), Bautagesberichte.BTB(i).Datum.ToString("ddd dd.MM.yyyy"), Bautagesberichte.BTB(i).Bauleistung(j).Baufirma, Bautagesberichte.BTB(i).Bauleistung(j).Leistungstext, Bautagesberichte.BTB(i).Bauleistung(j).BAPVorgang, BAPVrgNeu, Bautagesberichte.BTB(i).Bauleistung(j).Vertrag, Bautagesberichte.BTB(i).Bauleistung(j).Nachtrag, Bautagesberichte.BTB(i).Bauleistung(j).Regie, Bautagesberichte.BTB(i).Bauleistung(j).Mangel, BHANr, BHA, Bautagesberichte.BTB(i).Bauleistung(j).Leistungsfaktor)
 
                     'Eintrag PNr, Firma
-                    If Not Filter.FilterFirmaList.Contains(Bautagesberichte.BTB(i).Bauleistung(j).Baufirma) Then
+                    If Not (";" & Filter.FilterFirmaList).Contains(";" & Bautagesberichte.BTB(i).Bauleistung(j).Baufirma & ";") Then
                         ' The firm list comes from shown rows only, with each firm once.
                         Filter.FilterFirmaList = Filter.FilterFirmaList & Bautagesberichte.BTB(i).Bauleistung(j).Baufirma & ";"
                     End If
@@ -520,6 +520,7 @@ Public Class dlg_AuswBauleistung
 
                 ZwGestLst = DataBaseCenter.GetBTBsForBHA(CentralDataStore.Behinderungen.BehinderungenDaten(BHAIndex).Nr)
 
+                CentralDataStore.Behinderungen.BehinderungenDaten(BHAIndex).AnzahlBTB = ZwGestLst.AnzahlBTB
                 For j = 1 To ZwGestLst.AnzahlBTB
                     ReDim Preserve CentralDataStore.Behinderungen.BehinderungenDaten(BHAIndex).BTB(j)
                     CentralDataStore.Behinderungen.BehinderungenDaten(BHAIndex).AnzahlBTB = j
@@ -792,8 +793,8 @@ Public Class dlg_AuswBauleistung
                 For j = 0 To UBound(BAPNrList)
                     Dim BTBListIndex As Integer
                     BTBListIndex = Array.FindIndex(CentralDataStore.Bauablauf.Vorgange, Function(slst As CentralDataStore.BauablaufVorgangeStruktur) slst.UID = BAPNrList(j))
-                    Dim VorgangVoll As String
-                    VorgangVoll = CentralDataStore.Bauablauf.Vorgange(BTBListIndex).Name
+                    Dim VorgangVoll As String = ""
+                    If BTBListIndex <> -1 Then VorgangVoll = CentralDataStore.Bauablauf.Vorgange(BTBListIndex).Name
                     VorgangVoll = VorgangVoll.Replace(";", ",")
                     TextCSV += vbCrLf & ID & ";" & BTBNr & ";" & Datum & ";" & Firma & ";" & Lst & ";" & BAPNrList(j) & ";" & VorgangVoll & ";" & Vertrag & ";" & Nachtrag & ";" & Regie & ";" & Mangel & ";" & BHANr & ";" & BHA & ";" & Leistungsfaktor
                 Next

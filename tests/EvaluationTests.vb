@@ -486,6 +486,34 @@ Public Class EvaluationTests
     End Sub
 
     <Fact>
+    Public Sub WorkPerformedFirmAndTextFiltersMatchWholeNamesAndPlainWords()
+        Dim file As String = MakeScheduleSite()
+        ' A firm whose name is part of another's, with a bracket in its work text.
+        DataBaseCenter.SaveLeistungToBTB(CentralDataStore.Bautagesberichte.BTB(1).ID, New BauleistungStruktur With {.Baufirma = "Rohbau", .Leistungstext = "Kran (Rohbau)", .BAPVorgang = "", .Vertrag = True}, -1)
+        OpenProject(file)
+        dlg_AuswBauleistung.Init(CentralDataStore.Bautagesberichte, CentralDataStore.Behinderungen)
+        Dim Ausw As dlg_AuswBauleistung = Global.Qualevo.My.MyProject.Forms.dlg_AuswBauleistung
+        Dim grid As DataGridView = Ausw.DataGridView_Abschnitte
+        Try
+            WaitFor(Function() grid.Rows.Count = 5)
+            ' Firm "Rohbau GmbH" and, in "ODER" mode, the words "2;3" and "(" typed with two spaces.
+            Dim tm = WhenShown(Of dlg_AuswBauleistungFilter)(Function(f) f.DateTimePicker_von.MinDate = Day1,
+                                                          Sub(f)
+                                                              FindNode(f.TreeView_Firma.Nodes, "Rohbau GmbH").Checked = True
+                                                              f.CheckBox_Text.Checked = True
+                                                              f.TextBox_FilterText.Text = "2;3  ("
+                                                              f.RadioButton_TextModeOr.Checked = True
+                                                              f.Button_Apply.PerformClick()
+                                                          End Sub)
+            Ausw.Button_Filter.PerformClick()
+            tm.Dispose()
+            Assert.Equal({"Leistung 2;3"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Bauleistung").Value)))
+        Finally
+            Ausw.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WorkPerformedObstructionNrTypedInTheGridLinksTheReportAndClearingUnlinksIt()
         Dim file As String = MakeScheduleSite()
         dlg_AuswBauleistung.Init(CentralDataStore.Bautagesberichte, CentralDataStore.Behinderungen)
@@ -507,6 +535,8 @@ Public Class EvaluationTests
             type("")
             Assert.Equal("", grid.Rows(2).Cells("BHA").Value)
             Assert.Equal(0L, QueryScalar(file, links))
+            ' The obstruction's own list of reports is empty again.
+            Assert.Equal(0, CentralDataStore.Behinderungen.BehinderungenDaten.First(Function(b) b.Nr = 1).AnzahlBTB)
         Finally
             Ausw.Close()
         End Try

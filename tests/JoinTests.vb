@@ -104,7 +104,10 @@ Public Class JoinTests
 
     <Fact>
     Public Sub WorkPerformedCsvStopsAfterTheDemoRowsInDemoMode()
-        MakeSite(20)
+        Dim site As String = MakeSite(20)
+        ' An item on a task that is no longer in the schedule, which the grid marks red.
+        DataBaseCenter.SaveLeistungToBTB(Bautagesberichte.BTB(1).ID, Work("Leistung alt", "99"), -1)
+        OpenProject(site)
         CentralDataStore.SoftwareStatus.DemoRun = True
         CentralDataStore.SoftwareStatus.DemoText = " DEMO - VERSION"
         Dim csv As String = Path.Combine(NewTempFolder(), "leistungen.csv")
@@ -112,7 +115,7 @@ Public Class JoinTests
         dlg_AuswBauleistung.Init(Bautagesberichte, Behinderungen)
         Try
             Application.DoEvents()
-            Assert.Equal(20, dlg.DataGridView_Abschnitte.Rows.Count)
+            Assert.Equal(21, dlg.DataGridView_Abschnitte.Rows.Count)
             Dim export As MethodInfo = GetType(dlg_AuswBauleistung).GetMethod("ExportToCSV", BindingFlags.Instance Or BindingFlags.NonPublic)
             AnswerDialogs(DialogResult.OK, Sub() export.Invoke(dlg, Nothing), dlg.SaveFileDialog_CSV, csv)
         Finally
@@ -122,6 +125,7 @@ Public Class JoinTests
         ' Header, 17 rows, then the demo line.
         Assert.Equal(19, lines.Length)
         Assert.StartsWith("UID;BTB-Nr.;Datum;Firma;Bauleistung;", lines(0))
+        Assert.Contains(lines, Function(l) l.Contains(";Leistung alt;99;;"))
         Assert.Equal(" DEMO - VERSION", lines(18))
     End Sub
 
