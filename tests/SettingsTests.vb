@@ -127,6 +127,13 @@ Public Class SettingsTests
         Assert.Equal(1L, CLng(QueryScalar(file, "select count(*) from ressourcen_firmen where firma='Bau GmbH'")))
         Assert.Equal("Bau GmbH", CStr(QueryScalar(file, "select kat from ressourcen_personal where bez='Polier' and pers_name='Müller'")))
         Assert.Equal(-1L, CLng(QueryScalar(file, "select aktiv from ressourcen_personal where pers_name='Müller'")))
+
+        ' A pool of more than 100 companies loads whole.
+        For i = 1 To 100
+            DataBaseCenter.ExecuteSQLString("insert into ressourcen_firmen (firma) values('Firma " & i & "')")
+        Next
+        DataBaseCenter.LoadFirmen()
+        Assert.Equal(101, CentralDataStore.Ressources.AnzahlFirmen)
     End Sub
 
     ''' <summary>Ticks "Aktiv", daily, in dir and saves through the backup dialog; returns the message boxes seen.</summary>
