@@ -108,20 +108,19 @@ Public Class BHAReport
                             Dim ID As Integer = BHAToPrint.Fotos(i).Attributes(u).RefTyp
                             If NR = 1 Then
                                 Dim idx As Integer = CInt("-1")
-                                ' FindIndex returns -1 when no Vorgang has this UID, and indexing
-                                ' with -1 then throws, so the referenced entry must exist. Type
-                                ' values other than 1 and 2 add no text.
+                                ' FindIndex returns -1 when no Vorgang has this UID; such an
+                                ' attribute adds no text. Type values other than 1 and 2 add no
+                                ' text.
                                 idx = Array.FindIndex(Of CentralDataStore.BauablaufVorgangeStruktur)(CentralDataStore.Bauablauf.Vorgange, Function(f As CentralDataStore.BauablaufVorgangeStruktur) f.UID = ID)
-                                txt += CentralDataStore.Bauablauf.Vorgange(idx).FullPath & "#"
+                                If idx <> -1 Then txt += CentralDataStore.Bauablauf.Vorgange(idx).FullPath & "#"
                             ElseIf NR = 2 Then
                                 Dim idx1 As Integer = CInt("-1")
                                 Dim idx2 As Integer = CInt("-1")
-                                ' Both lookups must succeed. The photo's ref_BTB must match a
-                                ' Bautagesbericht and ID a Bauleistung within it, otherwise an
-                                ' index of -1 throws.
+                                ' The photo's ref_BTB must match a Bautagesbericht, otherwise an
+                                ' index of -1 throws. A Bauleistung that is gone adds no text.
                                 idx1 = Array.FindIndex(Of CentralDataStore.BautagesberichtStruktur)(CentralDataStore.Bautagesberichte.BTB, Function(f As CentralDataStore.BautagesberichtStruktur) f.ID = BHAToPrint.Fotos(i).ref_BTB)
                                 idx2 = Array.FindIndex(Of CentralDataStore.BauleistungStruktur)(CentralDataStore.Bautagesberichte.BTB(idx1).Bauleistung, Function(f As CentralDataStore.BauleistungStruktur) f.ID = ID)
-                                txt += CentralDataStore.Bautagesberichte.BTB(idx1).Bauleistung(idx2).Leistungstext & "#"
+                                If idx2 <> -1 Then txt += CentralDataStore.Bautagesberichte.BTB(idx1).Bauleistung(idx2).Leistungstext & "#"
                             End If
                             ' An extra "#" after the last attribute leaves a blank line before the
                             ' properties block.

@@ -164,12 +164,12 @@ Public Class BTBReport
                                 Case MasterFactory.Foto_Attribute.Ablauf
                                     Dim fd As Integer = "-1"
                                     fd = Array.FindIndex(Bauablauf.Vorgange, Function(f) f.UID = AttBTBotoUID)
-                                    txtBTBothoType += Bauablauf.Vorgange(fd).FullPath & "#"
+                                    If fd <> -1 Then txtBTBothoType += Bauablauf.Vorgange(fd).FullPath & "#"
 
                                 Case MasterFactory.Foto_Attribute.Leistung
                                     Dim fd As Integer = "-1"
                                     fd = Array.FindIndex(BTBToPrint.Bauleistung, Function(f) f.ID = AttBTBotoUID)
-                                    txtBTBothoType += BTBToPrint.Bauleistung(fd).Leistungstext & "#"
+                                    If fd <> -1 Then txtBTBothoType += BTBToPrint.Bauleistung(fd).Leistungstext & "#"
                             End Select
 
                             ' An extra '#' after the last attribute leaves an empty line before
@@ -591,7 +591,7 @@ Public Class BTBReport
         For i = 0 To SRCLV.Groups.Count - 1
             Dim LeistungString As String = ""
             itemstring &= "\intbl " & LV_Lst.Groups(i).Header & "\par"
-            itemstring += "\Cell "
+            itemstring += "\cell "
             For c = 0 To SRCLV.Groups(i).Items.Count - 1
                 If LeistungString.Length = 0 Then
                     ' A CRLF inside a text becomes \par so that multi-line texts stay inside the

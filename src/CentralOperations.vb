@@ -496,10 +496,10 @@ Public Class CentralOperations
                 Select Case Typ
                     Case 1
                         BA_Ind = Array.FindIndex(CentralDataStore.Bauablauf.Vorgange, Function(f) f.UID = AttributeRefID)
-                        BA = BA & "- " & CentralDataStore.Bauablauf.Vorgange(BA_Ind).FullPath & vbCrLf
+                        If BA_Ind <> -1 Then BA = BA & "- " & CentralDataStore.Bauablauf.Vorgange(BA_Ind).FullPath & vbCrLf
                     Case 2
                         LST_Ind = Array.FindIndex(CentralDataStore.Bautagesberichte.BTB(BTB_ID).Bauleistung, Function(f) f.ID = AttributeRefID)
-                        LST = LST & "- " & CentralDataStore.Bautagesberichte.BTB(BTB_ID).Bauleistung(LST_Ind).Leistungstext & vbCrLf
+                        If LST_Ind <> -1 Then LST = LST & "- " & CentralDataStore.Bautagesberichte.BTB(BTB_ID).Bauleistung(LST_Ind).Leistungstext & vbCrLf
                     Case 3
                         BHA_Ind = Array.FindIndex(CentralDataStore.Behinderungen.BehinderungenDaten, Function(f) f.Nr = AttributeRefID)
                         ' Unlike the other two lists, Behinderung entries get no line break, so

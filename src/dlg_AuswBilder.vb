@@ -76,16 +76,16 @@ Public Class dlg_AuswBilder
                 For k = 1 To Bautagesberichte.BTB(i).Fotos(j).CountAttributes
                     Dim iTyp As Integer = Bautagesberichte.BTB(i).Fotos(j).Attributes(k).Typ
                     Dim iRefTyp As Integer = Bautagesberichte.BTB(i).Fotos(j).Attributes(k).RefTyp
-                    ' FindIndex returns -1 when the referenced entry is missing. Indexing with it
-                    ' then throws, so every attribute must point to an existing entry.
+                    ' FindIndex returns -1 when the referenced entry is missing. A schedule step or
+                    ' work item that is gone adds no line; an obstruction must exist.
                     Dim RefID As Integer = "-1"
                     Select Case iTyp
                         Case 1  'Bauablauf
                             RefID = Array.FindIndex(CentralDataStore.Bauablauf.Vorgange, Function(f) f.UID = iRefTyp)
-                            xBAString = xBAString & "- " & CentralDataStore.Bauablauf.Vorgange(RefID).FullPath & vbNewLine
+                            If RefID <> -1 Then xBAString = xBAString & "- " & CentralDataStore.Bauablauf.Vorgange(RefID).FullPath & vbNewLine
                         Case 2  'Bauleistung
                             RefID = Array.FindIndex(Bautagesberichte.BTB(i).Bauleistung, Function(f) f.ID = iRefTyp)
-                            xBauLstString = xBauLstString & "- " & Bautagesberichte.BTB(i).Bauleistung(RefID).Leistungstext & vbNewLine
+                            If RefID <> -1 Then xBauLstString = xBauLstString & "- " & Bautagesberichte.BTB(i).Bauleistung(RefID).Leistungstext & vbNewLine
                         Case 3  'Behinderungen
                             RefID = Array.FindIndex(Behinderungen.BehinderungenDaten, Function(f) f.Nr = iRefTyp)
                             xBehString = xBehString & "- " & Behinderungen.BehinderungenDaten(RefID).LfdNr.ToString & " - " & Behinderungen.BehinderungenDaten(RefID).BezKurz

@@ -42,8 +42,11 @@ Public Class dlg_AuswBilderFilter
 
         If DialogResult = Windows.Forms.DialogResult.OK Then
             Filter.FilterDateAktiv = CheckBox_Datum.Checked
-            Filter.FilterDateMin = DateTimePicker_von.Value
-            Filter.FilterDateMax = DateTimePicker_bis.Value
+            ' The dates double as the pickers' bounds, so they change only with the date filter on.
+            If CheckBox_Datum.Checked Then
+                Filter.FilterDateMin = DateTimePicker_von.Value
+                Filter.FilterDateMax = DateTimePicker_bis.Value
+            End If
             Filter.FilterBAPSelection = GetCheckedNodeFromTreeview(TreeView_BAP)
             ' The tree filters have no checkbox of their own; each counts as active only when at
             ' least one node is checked.
@@ -119,7 +122,8 @@ Public Class dlg_AuswBilderFilter
                                 Dim Index As Integer = -1
                                 Index = Array.FindIndex(Bautagesberichte.BTB(i).Bauleistung, Function(f) f.ID = RefTyp)
                                 ' One node is added per matching photo attribute, so the same work
-                                ' item can appear more than once.
+                                ' item can appear more than once. A work item that is gone adds none.
+                                If Index = -1 Then Continue For
                                 TreeView_Lst.Nodes.Add(Bautagesberichte.BTB(i).Bauleistung(Index).Leistungstext)
                                 ' The Tag holds the ID that SetCheckedNodesByTagInTreeview matches
                                 ' against when restoring checks.

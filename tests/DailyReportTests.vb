@@ -239,6 +239,8 @@ Public Class DailyReportTests
         SaveJpeg(pic, Nothing)
         DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, id, 1))
         DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, id, 1))
+        ' The second photo names a work item that was deleted since.
+        DataBaseCenter.ExecuteSQLString("insert into bilder_ref (ref_bild,typ,ref_typ) values(" & QueryScalar(file, "select max(id) from bilder").ToString & ",2,9999)")
         MainWindow.OpenBautagesberichte()
         Main.SetSelectionInBTBTable(id, Nothing)
         Dim left As Long = -1

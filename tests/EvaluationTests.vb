@@ -380,19 +380,30 @@ Public Class EvaluationTests
 
     <Fact>
     Public Sub PhotoEvaluationZoomsAndSavesTheFilteredPhoto()
-        MakeSite()
+        Dim file As String = MakeSite()
+        ' The first photo also names a work item that was deleted since.
+        DataBaseCenter.ExecuteSQLString("insert into bilder_ref (ref_bild,typ,ref_typ) values(" & QueryScalar(file, "select min(id) from bilder").ToString & ",2,9999)")
+        OpenProject(file)
         dlg_AuswBilder.Init(CentralDataStore.Bautagesberichte, CentralDataStore.Behinderungen)
         Dim Ausw As dlg_AuswBilder = Global.Qualevo.My.MyProject.Forms.dlg_AuswBilder
         Dim grid As DataGridView = Ausw.DataGridView_Foto
         Try
             WaitFor(Function() grid.Rows.Count = 3)
-            Dim tm = WhenShown(Of dlg_AuswBilderFilter)(Function(f) f.TreeView_Lst.Nodes.Count = 3,
+            ' Applied once without the date filter, the work items of all days stay to choose from.
+            Dim tm = WhenShown(Of dlg_AuswBilderFilter)(Function(f) f.TreeView_Lst.Nodes.Count > 0, Sub(f) f.Button_Apply.PerformClick())
+            Ausw.Button_Filter.PerformClick()
+            tm.Dispose()
+            Dim offered As Integer = 0
+            Global.Qualevo.My.MyProject.Forms.dlg_AuswBilderFilter.TreeView_Lst.Nodes.Clear()
+            tm = WhenShown(Of dlg_AuswBilderFilter)(Function(f) f.TreeView_Lst.Nodes.Count > 0,
                                                       Sub(f)
-                                                          FindNode(f.TreeView_Lst.Nodes, "Schalung Wand Achse 1").Checked = True
+                                                          offered = f.TreeView_Lst.Nodes.Count
+                                                          If offered = 3 Then FindNode(f.TreeView_Lst.Nodes, "Schalung Wand Achse 1").Checked = True
                                                           f.Button_Apply.PerformClick()
                                                       End Sub)
             Ausw.Button_Filter.PerformClick()
             tm.Dispose()
+            Assert.Equal(3, offered)
             Assert.Equal(1, grid.Rows.Count)
             grid.Rows(0).Selected = True
 

@@ -50,6 +50,10 @@ Public Class ReportTests
             DataBaseCenter.SaveLeistungToBTB(id, NewLeistung("Stahlbau KG", "Zusatzbewehrung Decke " & (3 + d), False, True), -1)
             DataBaseCenter.SaveRemarkInternToBTB(id, New RemarksInternStruktur With {.RefKat = 1, .Text = "Lieferung verspätet am Tag " & (d + 1)}, "remarks", -1)
             DataBaseCenter.SaveImageinDB(CentralOperations.GetResizedImagesByFileName(pic, id, 1))
+            ' The photo still names a work item and a task that were deleted since.
+            For typ = 1 To 2
+                DataBaseCenter.ExecuteSQLString("insert into bilder_ref (ref_bild,typ,ref_typ) values(" & QueryScalar(file, "select max(id) from bilder").ToString & "," & typ & ",9999)")
+            Next
         Next
         ' The photo's print flags, as the report dialog and the photo evaluation set them.
         DataBaseCenter.ExecuteSQLString("update bilder set print_btb=True, print_global=True")
@@ -103,7 +107,8 @@ Public Class ReportTests
             Assert.Contains("Luft: " & (2 + d) & "°C bis 12°C", text)
             Assert.Contains((3 + d) & vbTab & "Rohbau GmbH - Maurer - Müller" & Demo, text)
             Assert.Contains("1" & vbTab & "Hebezeug - Kran - LTM 1050" & Demo, text)
-            Assert.Contains("Schalung Wand Achse " & (3 + d) & Demo, text)
+            ' The work texts stand in the wide third column of their company's row.
+            Assert.Contains(vbTab & vbTab & " Schalung Wand Achse " & (3 + d) & Demo, text)
             Assert.Contains("(Nachtrag)  Zusatzbewehrung Decke " & (3 + d) & Demo, text)
             Assert.Contains("Lieferung verspätet am Tag " & (d + 1), text)
             Assert.Contains("Name: baustelle.jpg", text)
